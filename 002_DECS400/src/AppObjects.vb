@@ -1,0 +1,7 @@
+''' <summary>
+''' Shared instances; BuildInfo imports this class and names them directly.
+''' </summary>
+Public Class AppObjects
+    Public Shared AppUtils As New AppUtilities
+    Public Shared AppScreens As New Screens
+End Class

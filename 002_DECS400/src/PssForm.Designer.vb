@@ -1,0 +1,56 @@
+Partial Class PssForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents LinkLabel19 As System.Windows.Forms.LinkLabel
+    Public WithEvents TextBox51 As System.Windows.Forms.TextBox
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Public WithEvents TextBox52 As System.Windows.Forms.TextBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Public WithEvents TextBox53 As System.Windows.Forms.TextBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Public WithEvents TextBox73 As System.Windows.Forms.TextBox
+    Friend WithEvents Label91 As System.Windows.Forms.Label
+    Public WithEvents TextBox74 As System.Windows.Forms.TextBox
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Public WithEvents TextBox75 As System.Windows.Forms.TextBox
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel20 As System.Windows.Forms.LinkLabel
+    Public WithEvents TextBox76 As System.Windows.Forms.TextBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Public WithEvents TextBox77 As System.Windows.Forms.TextBox
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Public WithEvents TextBox78 As System.Windows.Forms.TextBox
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel21 As System.Windows.Forms.LinkLabel
+    Public WithEvents TextBox79 As System.Windows.Forms.TextBox
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents LinkLabel22 As System.Windows.Forms.LinkLabel
+    Public WithEvents TextBox80 As System.Windows.Forms.TextBox
+    Friend WithEvents Label98 As System.Windows.Forms.Label
+    Friend WithEvents CustomCheckBox1 As CalnoVex.CustomCheckBox
+    Friend WithEvents CustomComboBox As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox1 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox2 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox3 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox4 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox5 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox6 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox7 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox8 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox9 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox10 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox11 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox12 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox13 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox14 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox15 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox16 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox17 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox18 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox19 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox20 As CalnoVex.CustomComboBox
+    Friend WithEvents CustomComboBox21 As CalnoVex.CustomComboBox
+    Friend WithEvents Label99 As System.Windows.Forms.Label
+    Friend WithEvents Label100 As System.Windows.Forms.Label
+    Friend WithEvents llPSSModelInfo As System.Windows.Forms.LinkLabel
+End Class
