@@ -119,9 +119,9 @@ Public Class SettingsUtilities
     '***************************************************************************
     '***************************************************************************
 
-    Public XML_Params As SettingsUtilities.XML_Parameters
+    Public Shared XML_Params As SettingsUtilities.XML_Parameters
     Public XML_Tables As SettingsUtilities.XML_DataTables
-    Public NonXML_Tables As SettingsUtilities.NonXML_DataTables
+    Public Shared NonXML_Tables As SettingsUtilities.NonXML_DataTables
 
     ''' <summary>
     ''' Stored in place of a missing value, so the string fields set from it are never Nothing after
