@@ -32,6 +32,12 @@ Public Interface ICommunicationPort
     ''' </summary>
     Event StartConnectionTimer()
 
+    ReadOnly Property Connected() As Boolean
+    ReadOnly Property Available() As Integer
+    ReadOnly Property BaudRate() As Integer
+    ReadOnly Property ActiveIP() As String
+    ReadOnly Property Method() As ConnectionMethod
+
     ''' <summary>
     ''' Sends out the unique call sign of the device
     ''' </summary>

@@ -15,54 +15,54 @@ Partial Class DiscoveryDetails
     'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    Friend WithEvents BaslerLabel1 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents BaslerLabel2 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents BaslerLabel3 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents BaslerLabel4 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents uiSN As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents uiMac As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents uiDeviceID As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents uiIP As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents BaslerLabel5 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents BaslerLabel6 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents BaslerLabel7 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents uiAppVer As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents BaslerLabel8 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents uiNetwork As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents uiStyleNum As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents uiBoot As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents uiClose As Basler.BESTCOMS.CustomControls.BaslerButton
-    Friend WithEvents uiModelNum As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents BaslerLabel9 As Basler.BESTCOMS.CustomControls.BaslerLabel
-    Friend WithEvents uiPort As Basler.BESTCOMS.CustomControls.BaslerTextBox
-    Friend WithEvents BaslerLabel10 As Basler.BESTCOMS.CustomControls.BaslerLabel
+    Friend WithEvents BaslerLabel1 As CustomControls.BaslerLabel
+    Friend WithEvents BaslerLabel2 As CustomControls.BaslerLabel
+    Friend WithEvents BaslerLabel3 As CustomControls.BaslerLabel
+    Friend WithEvents BaslerLabel4 As CustomControls.BaslerLabel
+    Friend WithEvents uiSN As CustomControls.BaslerTextBox
+    Friend WithEvents uiMac As CustomControls.BaslerTextBox
+    Friend WithEvents uiDeviceID As CustomControls.BaslerTextBox
+    Friend WithEvents uiIP As CustomControls.BaslerTextBox
+    Friend WithEvents BaslerLabel5 As CustomControls.BaslerLabel
+    Friend WithEvents BaslerLabel6 As CustomControls.BaslerLabel
+    Friend WithEvents BaslerLabel7 As CustomControls.BaslerLabel
+    Friend WithEvents uiAppVer As CustomControls.BaslerTextBox
+    Friend WithEvents BaslerLabel8 As CustomControls.BaslerLabel
+    Friend WithEvents uiNetwork As CustomControls.BaslerTextBox
+    Friend WithEvents uiStyleNum As CustomControls.BaslerTextBox
+    Friend WithEvents uiBoot As CustomControls.BaslerTextBox
+    Friend WithEvents uiClose As CustomControls.BaslerButton
+    Friend WithEvents uiModelNum As CustomControls.BaslerTextBox
+    Friend WithEvents BaslerLabel9 As CustomControls.BaslerLabel
+    Friend WithEvents uiPort As CustomControls.BaslerTextBox
+    Friend WithEvents BaslerLabel10 As CustomControls.BaslerLabel
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Dim resources As System.Resources.ResourceManager = New System.Resources.ResourceManager(GetType(DiscoveryDetails))
-        Me.BaslerLabel1 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiSN = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.uiMac = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel2 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiDeviceID = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel3 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiIP = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel4 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiNetwork = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel5 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiStyleNum = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel6 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiBoot = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel7 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiAppVer = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel8 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiClose = New Basler.BESTCOMS.CustomControls.BaslerButton
-        Me.uiModelNum = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel9 = New Basler.BESTCOMS.CustomControls.BaslerLabel
-        Me.uiPort = New Basler.BESTCOMS.CustomControls.BaslerTextBox
-        Me.BaslerLabel10 = New Basler.BESTCOMS.CustomControls.BaslerLabel
+        Me.BaslerLabel1 = New CustomControls.BaslerLabel
+        Me.uiSN = New CustomControls.BaslerTextBox
+        Me.uiMac = New CustomControls.BaslerTextBox
+        Me.BaslerLabel2 = New CustomControls.BaslerLabel
+        Me.uiDeviceID = New CustomControls.BaslerTextBox
+        Me.BaslerLabel3 = New CustomControls.BaslerLabel
+        Me.uiIP = New CustomControls.BaslerTextBox
+        Me.BaslerLabel4 = New CustomControls.BaslerLabel
+        Me.uiNetwork = New CustomControls.BaslerTextBox
+        Me.BaslerLabel5 = New CustomControls.BaslerLabel
+        Me.uiStyleNum = New CustomControls.BaslerTextBox
+        Me.BaslerLabel6 = New CustomControls.BaslerLabel
+        Me.uiBoot = New CustomControls.BaslerTextBox
+        Me.BaslerLabel7 = New CustomControls.BaslerLabel
+        Me.uiAppVer = New CustomControls.BaslerTextBox
+        Me.BaslerLabel8 = New CustomControls.BaslerLabel
+        Me.uiClose = New CustomControls.BaslerButton
+        Me.uiModelNum = New CustomControls.BaslerTextBox
+        Me.BaslerLabel9 = New CustomControls.BaslerLabel
+        Me.uiPort = New CustomControls.BaslerTextBox
+        Me.BaslerLabel10 = New CustomControls.BaslerLabel
         Me.SuspendLayout()
         '
         'BaslerLabel1

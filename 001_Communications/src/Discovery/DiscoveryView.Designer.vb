@@ -17,14 +17,14 @@ Partial Class DiscoveryView
 
     Friend WithEvents IPAddress As System.Windows.Forms.ColumnHeader
     Friend WithEvents SerialNumber As System.Windows.Forms.ColumnHeader
-    Friend WithEvents uiRefresh As Basler.BESTCOMS.CustomControls.BaslerButton
-    Friend WithEvents uiConnect As Basler.BESTCOMS.CustomControls.BaslerButton
-    Friend WithEvents uiAdd As Basler.BESTCOMS.CustomControls.BaslerButton
-    Friend WithEvents uiCancel As Basler.BESTCOMS.CustomControls.BaslerButton
+    Friend WithEvents uiRefresh As CustomControls.BaslerButton
+    Friend WithEvents uiConnect As CustomControls.BaslerButton
+    Friend WithEvents uiAdd As CustomControls.BaslerButton
+    Friend WithEvents uiCancel As CustomControls.BaslerButton
     Friend WithEvents uiDeviceList As System.Windows.Forms.ListView
     Friend WithEvents DeviceID As System.Windows.Forms.ColumnHeader
-    Friend WithEvents uiDetails As Basler.BESTCOMS.CustomControls.BaslerButton
-    Friend WithEvents uiAddAll As Basler.BESTCOMS.CustomControls.BaslerButton
+    Friend WithEvents uiDetails As CustomControls.BaslerButton
+    Friend WithEvents uiAddAll As CustomControls.BaslerButton
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
@@ -35,12 +35,12 @@ Partial Class DiscoveryView
         Me.SerialNumber = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.IPAddress = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
         Me.DeviceID = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
-        Me.uiRefresh = New Basler.BESTCOMS.CustomControls.BaslerButton()
-        Me.uiConnect = New Basler.BESTCOMS.CustomControls.BaslerButton()
-        Me.uiAdd = New Basler.BESTCOMS.CustomControls.BaslerButton()
-        Me.uiCancel = New Basler.BESTCOMS.CustomControls.BaslerButton()
-        Me.uiDetails = New Basler.BESTCOMS.CustomControls.BaslerButton()
-        Me.uiAddAll = New Basler.BESTCOMS.CustomControls.BaslerButton()
+        Me.uiRefresh = New CustomControls.BaslerButton()
+        Me.uiConnect = New CustomControls.BaslerButton()
+        Me.uiAdd = New CustomControls.BaslerButton()
+        Me.uiCancel = New CustomControls.BaslerButton()
+        Me.uiDetails = New CustomControls.BaslerButton()
+        Me.uiAddAll = New CustomControls.BaslerButton()
         Me.SuspendLayout()
         '
         'uiDeviceList

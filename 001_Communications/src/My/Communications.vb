@@ -247,13 +247,13 @@ Public Class RS232
 		End Get
 	End Property
 
-	Public ReadOnly Property BaudRate() As Integer
+	Public ReadOnly Property BaudRate() As Integer Implements ICommunicationPort.BaudRate
 		Get
 			Return _serialConn.BaudRate
 		End Get
 	End Property
 
-	Public ReadOnly Property ActiveIP() As String
+	Public ReadOnly Property ActiveIP() As String Implements ICommunicationPort.ActiveIP
 		Get
 			' A serial link has no address; this always returns DEFAULT_IP_ADDRESS.
 			Return DEFAULT_IP_ADDRESS
