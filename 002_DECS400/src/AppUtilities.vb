@@ -577,7 +577,7 @@ Public Class AppUtilities
     'parsing the command line parameters
     Private Function GetCommandLineArgs() As String()
         Dim sSplitBy As String = " "
-        Dim sArgs As String = Command()
+        Dim sArgs As String = Interaction.Command()
         ' Command() excludes the program name. Splitting on single spaces makes repeated spaces
         ' yield empty entries and breaks quoted arguments apart. An empty command line gives one
         ' empty entry.

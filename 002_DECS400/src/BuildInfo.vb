@@ -466,7 +466,7 @@ Module BuildInfo
     Public Sub RefreshVersionControls()
 
         ' Literal indexes follow FirmwareIndex; test mode shows the full version text.
-        With CType(AppScreens.r(AppScreens.ScnName(eScnName.SystemConfig)), SysConfigForm)
+        With CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
 
             .lblPCVersion.Text = AppUtils.Settings.Item(PC_TABLE)(0).Current
             If Not AppTest.TestMode Then

@@ -30,7 +30,7 @@ Public Class CommConfigure
             ' save the comm configuration
             AppObjects.AppUtils.Comm.CommSettings.Save()
             ' reinitialize the communications object
-            AppObjects.AppUtils.Comm.Connect(ICommunicationPort.ConnectionMethod.SERIAL, "", AppObjects.AppUtils.Comm.CommSettings.PortName, CInt(AppObjects.AppUtils.Comm.CommSettings.BAUD))
+            AppObjects.AppUtils.Comm.Connect(ICommunicationPort.ConnectionMethod.SerialRS232, "", AppObjects.AppUtils.Comm.CommSettings.PortName, CInt(AppObjects.AppUtils.Comm.CommSettings.BAUD))
             ' close the settings window
             Close()
         Catch ex As Exception

@@ -48,7 +48,7 @@ Partial Public Class CommEthernet
                 AppObjects.AppUtils.Comm.CommSettings.Save()
 
                 ' try to connect now
-                AppObjects.AppUtils.Comm.Connect(Communications.ICommunicationPort.ConnectionMethod.Ethernet, IPAddress, "COM1", 9600)
+                AppObjects.AppUtils.Comm.Connect(Global.Communications.ICommunicationPort.ConnectionMethod.Ethernet, IPAddress, "COM1", 9600)
             End If
 
         Catch ex As Exception

@@ -897,20 +897,20 @@ Public Class Communications
 
         AppObjects.AppUtils.IOLabels.ReadAll()
 
-        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(EnumScreens.SETTINGS_ADJUST)), SettingsAdjustForm)
+        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.SETADJUST)), SettingsAdjustForm)
             .EnableLimiterSettings()
         End With
 
-        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(EnumScreens.SYSCONIFIG)), SysConfigForm)
+        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
             .EnableCTSelection()
         End With
 
-        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(EnumScreens.LIMITER)), LimiterForm)
+        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.LIMITERS)), LimiterForm)
             .UEL.ReadRatedkVA()
             .UEL.UpdateMaxValues()
         End With
 
-        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(EnumScreens.DATA_LOG)), DataLogForm)
+        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.DATALOG)), DataLogForm)
             .UpdateLogandTrending()
         End With
 
@@ -1414,7 +1414,7 @@ Public Class Communications
                                 Disconnect()
                             End If
 
-                        Case ICommunicationPort.ConnectionMethod.Serial
+                        Case ICommunicationPort.ConnectionMethod.SerialRS232
                             _modemConnection = False
 
                             MyBase.Connect(connMethod, ipAddress, comPort, baudRate)
@@ -1455,8 +1455,8 @@ Public Class Communications
         Finally
             EnableDisableOptions()
 
-            CType(AppScreens.r(AppScreens.ScnName(EnumScreens.SYSCONIFIG)), SysConfigForm).cboVoltageSensing.SelectedIndex = AppObjects.AppUtils.AppSettingsUtils.GetSetting(CType(AppScreens.r(AppScreens.ScnName(EnumScreens.SYSCONIFIG)), SysConfigForm).cboVoltageSensing)
-            AppObjects.AppUtils.Special.HandleVoltageSensingSelection(CType(AppScreens.r(AppScreens.ScnName(EnumScreens.SYSCONIFIG)), SysConfigForm).cboVoltageSensing.SelectedIndex)
+            CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm).cboVoltageSensing.SelectedIndex = AppObjects.AppUtils.AppSettingsUtils.GetSetting(CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm).cboVoltageSensing)
+            AppObjects.AppUtils.Special.HandleVoltageSensingSelection(CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm).cboVoltageSensing.SelectedIndex)
 
             ' The fifth dot-separated field of FIRMWARE entry 2 is taken as the revision number.
             ' If the string has fewer than five fields, the lookup throws.
@@ -1521,15 +1521,15 @@ Public Class Communications
         '############################
         '# Change code for SysConfig
         AppScreens.InitScreensByCC()
-        AppScreens.RefreshScreen(EnumScreens.TESTING)
-        AppScreens.RefreshScreen(EnumScreens.SYSCONIFIG)
-        AppScreens.RefreshScreen(EnumScreens.DATA_LOG)
+        AppScreens.RefreshScreen(Screens.Index.METER)
+        AppScreens.RefreshScreen(Screens.Index.CFG)
+        AppScreens.RefreshScreen(Screens.Index.DATALOG)
 
         'disable unit style select in window as soon  device is connected
-        AppObjects.AppUtils.UnitStyleCodes.ControlsEnable(False, CType(AppScreens.r(AppScreens.ScnName(EnumScreens.SYSCONIFIG)), SysConfigForm))
+        AppObjects.AppUtils.UnitStyleCodes.ControlsEnable(False, CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm))
 
         Dim mysysconfigform As SysConfigForm
-        mysysconfigform = CType(AppScreens.r(AppScreens.ScnName(EnumScreens.SYSCONIFIG)), SysConfigForm)
+        mysysconfigform = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
         mysysconfigform.InitAuxInputControls()
 
         mysysconfigform.LimiterSettings()
@@ -1742,7 +1742,7 @@ Public Class Communications
                 If MeterThread.PauseTask Then
                     MeterThread.PauseTask = False
                 End If
-                With CType(AppScreens.r(AppScreens.ScnName(EnumScreens.METER)), MeterForm)
+                With CType(AppScreens.r(AppScreens.ScnName(Screens.Index.METER)), MeterForm)
                     .PauseRefreshTask = False
                 End With
                 AppTest.UpdateTestWindow("Starting Metering Requested.", "")
@@ -1759,7 +1759,7 @@ Public Class Communications
             If MeterThread IsNot Nothing Then
                 MeterThread.PauseTask = True
                 AppTest.UpdateTestWindow("Meter com paused", "")
-                Dim f As MeterForm = CType(AppScreens.r(AppScreens.ScnName(EnumScreens.METER)), MeterForm)
+                Dim f As MeterForm = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.METER)), MeterForm)
                 AppTest.UpdateTestWindow("Meter refresh paused", "")
                 With MeterThread.Thread
 
@@ -1961,7 +1961,7 @@ Public Class Communications
         DestroyMeterThread()
         BuildInfo.RefreshFirmwareVersionInfo("")
         'enable unit style select in window as soon device is disconnected
-        AppObjects.AppUtils.UnitStyleCodes.ControlsEnable(True, CType(AppScreens.r(AppScreens.ScnName(EnumScreens.SYSCONIFIG)), SysConfigForm))
+        AppObjects.AppUtils.UnitStyleCodes.ControlsEnable(True, CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm))
         AppObjects.AppUtils.FileIO.UpdateLog("Communications Closed", "")
 
         EnableDisableOptions()
@@ -1970,13 +1970,13 @@ Public Class Communications
 
         AppScreens.ReinitializeScreens()
 
-        RaiseEvent RefreshScreens(EnumScreens.SYSCONIFIG)
-        RaiseEvent RefreshScreens(EnumScreens.DATA_LOG)
+        RaiseEvent RefreshScreens(Screens.Index.CFG)
+        RaiseEvent RefreshScreens(Screens.Index.DATALOG)
         AppObjects.AppUtils.DoDelay(AppScreens.MainMDI, 500)
 
         AppScreens.MainMDI.WaitBox.Visible = False
         AppScreens.MainMDI.Cursor = Cursors.Default
-        CType(AppScreens.r(AppScreens.ScnName(EnumScreens.SYSCONIFIG)), SysConfigForm).reInitAuxInputControls()
+        CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm).reInitAuxInputControls()
     End Sub
 
 

@@ -34,7 +34,7 @@ Public Class ComtradeDownload
 		AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 	End Sub
 
-	Public Sub New(ByRef decsDataHandler As Communications.DECS.IDecsDataHandler, ByVal xModemPort As Communications.XModem.IXModemPort)
+	Public Sub New(ByRef decsDataHandler As Global.Communications.DECS.IDecsDataHandler, ByVal xModemPort As Global.Communications.XModem.IXModemPort)
 		'
 		' Use this constructor for production
 		'
@@ -295,14 +295,14 @@ Public Class ComtradeDownload
 			5000, _
 			False, _
 			True _
-			) = Communications.DECS.DecsASCIIProtocol.SendStatus.Success Then
+			) = Global.Communications.DECS.DecsASCIIProtocol.SendStatus.SendOK Then
 
 			' Command got through.  Prepare to download data.
 			cmdOk = True
 
 		Else
 			' Command failed -- cleanup
-			uiTransferState.Text = XModemFileTransfer.TransferStatus.AbortSignal.ToString()
+			uiTransferState.Text = XModemFileTransfer.TransferStatus.Failed.ToString()
 			ClearTransferStatus()
 		End If
 
@@ -312,13 +312,13 @@ Public Class ComtradeDownload
 			' Setup download 
 			uiFileName.Text = fileName
 
-			_transfer = New XModemFileTransfer(Communications.XModem.XModemProtocol.XModem1K, AppUtils.Comm.GetXModemPort())
+			_transfer = New XModemFileTransfer(Global.Communications.XModem.XModemProtocol.XModem1K, AppUtils.Comm.GetXModemPort())
 
 			' The file counts as good only if XModem ends with EndOfTransmission and the device
 			' then reports TRANSMIT_SUCCESS. Either alone is not enough.
-			If _transfer.Download(fileName) = XModemFileTransfer.TransferStatus.EndOfTransmissionSignal Then
+			If _transfer.Download(fileName) = XModemFileTransfer.TransferStatus.Completed Then
 				If AppUtils.Comm.GetResponse(True, decsResponse, AppUtils.DataLog.Responses.TRANSMIT_SUCCESS, 500, 5000, False, "<UNKNOWN>") = _
-				Communications.DECS.DecsASCIIProtocol.SendStatus.Success Then
+				Global.Communications.DECS.DecsASCIIProtocol.SendStatus.SendOK Then
 					fileOk = True
 				End If
 			End If

@@ -138,8 +138,8 @@ Public Class GainForm
       Icon = ResourceUtilities.GetEmbeddedIcon("BaslerIcon_2013.ico")
       ' Handlers and tooltips are wired before the refresh task starts, so controls it refreshes
       ' already have their handlers attached.
-      Control.InitEventHandlers(tabMain.TabPages, Nothing)
-      Control.CreateToolTips(ToolTip, tabMain, Nothing)
+      AppUtils.Control.InitEventHandlers(tabMain.TabPages, Nothing)
+      AppUtils.Control.CreateToolTips(ToolTip, tabMain, Nothing)
 
       _RefreshThread = New RefreshTask(Me, tabMain.TabPages, 250)
 
@@ -153,7 +153,7 @@ Public Class GainForm
     Catch ex As Exception
       ' Any failure is only logged. If it happens before the RefreshTask is assigned,
       ' _RefreshThread stays Nothing.
-      FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.CrLf & ex.StackTrace, "")
+      AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.CrLf & ex.StackTrace, "")
     End Try
 
   End Sub
@@ -164,7 +164,7 @@ Public Class GainForm
       ' so the form still closes.
       _RefreshThread.Stop()
     Catch ex As Exception
-      FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.CrLf & ex.StackTrace, "")
+      AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.CrLf & ex.StackTrace, "")
     End Try
 
   End Sub
@@ -233,7 +233,7 @@ Public Class GainForm
   ''' second argument.
   ''' </summary>
   Private Sub UpdateLog_Handler(ByVal Message As String) Handles _RefreshThread.UpdateLog
-    FileIO.UpdateLog(Message, "")
+    AppUtils.FileIO.UpdateLog(Message, "")
   End Sub
 
   ''' <summary>
@@ -253,7 +253,7 @@ Public Class GainForm
 
     ' The refresh task is unpaused here only when Comm reports no connection. When connected, its
     ' pause state is left as it is.
-    If Not Comm.IsConnected Then RefreshThreadPauseTask = False
+    If Not AppUtils.Comm.IsConnected Then RefreshThreadPauseTask = False
   End Sub
 
   Private Sub btnCalcPID2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCalcPID2.Click
@@ -264,7 +264,7 @@ Public Class GainForm
     frm.Text = frm.Text & MLString.ml_string(1368, " - Secondary Settings Group")
     frm.ShowDialog(Me)
 
-    If Not Comm.IsConnected Then RefreshThreadPauseTask = False
+    If Not AppUtils.Comm.IsConnected Then RefreshThreadPauseTask = False
   End Sub
 
   Private Sub Label8_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Label8.Click
@@ -403,7 +403,7 @@ Public Class GainForm
 
     ' While Control.InvalidData is set, switching tabs is cancelled, so the user stays on the page
     ' until the entry is corrected.
-    If Control.InvalidData Then e.Cancel = True
+    If AppUtils.Control.InvalidData Then e.Cancel = True
 
 
   End Sub

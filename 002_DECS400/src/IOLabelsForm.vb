@@ -52,7 +52,7 @@ Public Class IOLabelsForm
         Catch ex As Exception
             ' A failure here is only logged, so the form still opens, possibly without a refresh
             ' task.
-            FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.NewLine & ex.StackTrace, "")
+            AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.NewLine & ex.StackTrace, "")
         End Try
 
     End Sub
@@ -73,7 +73,7 @@ Public Class IOLabelsForm
             'end the thread immediately
             _RefreshThread.StopTask = True
         Catch ex As Exception
-            FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.NewLine & ex.StackTrace, "")
+            AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.NewLine & ex.StackTrace, "")
         End Try
 
 

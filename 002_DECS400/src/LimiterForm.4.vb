@@ -21,7 +21,7 @@ Partial Public Class LimiterForm
                 Dim ndx As String = SettingsUtilities.GetTableNdx(ctl)
                 ' The display value is the stored value divided by the entry's scale. The stored
                 ' value itself is left unchanged.
-                ctl.Text = Format(GetCurrent(table, ndx) / GetScale(table, ndx), GetFormat(table, ndx))
+                ctl.Text = Format(AppUtils.AppSettingsUtils.GetCurrent(table, ndx) / AppUtils.AppSettingsUtils.GetScale(table, ndx), AppUtils.AppSettingsUtils.GetFormat(table, ndx))
             End If
         Next         'ctl
     End Sub
@@ -58,15 +58,15 @@ Partial Public Class LimiterForm
             ' saved value divided by the scale, while SetCurrent gets the unscaled value. For
             ' example, 2000 with a scale of 1000 shows as 2. No display format is applied here,
             ' unlike the refresh in EnableSummingPointParams.
-            uiKw4_2.Text = (_kw4_2val / GetScale(uiKw4_2))
-            SetCurrent(uiKw4_2, _kw4_2val)
-            uiKVar4_2.Text = (_kvar4_2val / GetScale(uiKVar4_2))
-            SetCurrent(uiKVar4_2, _kvar4_2val)
+            uiKw4_2.Text = (_kw4_2val / AppUtils.AppSettingsUtils.GetScale(uiKw4_2))
+            AppUtils.AppSettingsUtils.SetCurrent(uiKw4_2, _kw4_2val)
+            uiKVar4_2.Text = (_kvar4_2val / AppUtils.AppSettingsUtils.GetScale(uiKVar4_2))
+            AppUtils.AppSettingsUtils.SetCurrent(uiKVar4_2, _kvar4_2val)
 
-            uiKw5_2.Text = (_kw5_2val / GetScale(uiKw5_2))
-            SetCurrent(uiKw5_2, _kw5_2val)
-            uiKVar5_2.Text = (_kvar5_2val / GetScale(uiKVar5_2))
-            SetCurrent(uiKVar5_2, _kvar5_2val)
+            uiKw5_2.Text = (_kw5_2val / AppUtils.AppSettingsUtils.GetScale(uiKw5_2))
+            AppUtils.AppSettingsUtils.SetCurrent(uiKw5_2, _kw5_2val)
+            uiKVar5_2.Text = (_kvar5_2val / AppUtils.AppSettingsUtils.GetScale(uiKVar5_2))
+            AppUtils.AppSettingsUtils.SetCurrent(uiKVar5_2, _kvar5_2val)
             ' Replots only after all four points are set, so the curve is drawn from the restored
             ' values.
             UEL.PlotUELData(Limiter.UEL.Group.TWO)
@@ -81,21 +81,21 @@ Partial Public Class LimiterForm
     Private Sub ui3PointCurve2_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ui3PointCurve2.Click
         If UEL IsNot nothing Then
             'put in public values in case user wishes to reinstate 5 point values
-            _kw4_2val = GetCurrent(uiKw4_2)
-            _kvar4_2val = GetCurrent(uiKvar4_2)
-            _kw5_2val = GetCurrent(uiKw5_2)
-            _kvar5_2val = GetCurrent(uiKvar5_2)
+            _kw4_2val = AppUtils.AppSettingsUtils.GetCurrent(uiKw4_2)
+            _kvar4_2val = AppUtils.AppSettingsUtils.GetCurrent(uiKvar4_2)
+            _kw5_2val = AppUtils.AppSettingsUtils.GetCurrent(uiKw5_2)
+            _kvar5_2val = AppUtils.AppSettingsUtils.GetCurrent(uiKvar5_2)
 
             ' Both the displayed text and the stored current value are zeroed, so the two stay in
             ' step.
             uiKw4_2.Text = "0"
-            SetCurrent(uiKw4_2, "0")
+            AppUtils.AppSettingsUtils.SetCurrent(uiKw4_2, "0")
             uiKVar4_2.Text = "0"
-            SetCurrent(uiKVar4_2, "0")
+            AppUtils.AppSettingsUtils.SetCurrent(uiKVar4_2, "0")
             uiKw5_2.Text = "0"
-            SetCurrent(uiKw5_2, "0")
+            AppUtils.AppSettingsUtils.SetCurrent(uiKw5_2, "0")
             uiKVar5_2.Text = "0"
-            SetCurrent(uiKvar5_2, "0")
+            AppUtils.AppSettingsUtils.SetCurrent(uiKvar5_2, "0")
             ' Replots after zeroing, so points 4 and 5 are drawn at 0.
             UEL.PlotUELData(Limiter.UEL.Group.TWO)
         end if
@@ -107,19 +107,19 @@ Partial Public Class LimiterForm
     Private Sub ui3PointCurve1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ui3PointCurve1.Click
         If UEL IsNot nothing Then
             'put in public values in case user wishes to reinstate 5 point values
-            _kw4_1val = GetCurrent(uiKw4_1)
-            _kvar4_1val = GetCurrent(uiKvar4_1)
-            _kw5_1val = GetCurrent(uiKw5_1)
-            _kvar5_1val = GetCurrent(uiKvar5_1)
+            _kw4_1val = AppUtils.AppSettingsUtils.GetCurrent(uiKw4_1)
+            _kvar4_1val = AppUtils.AppSettingsUtils.GetCurrent(uiKvar4_1)
+            _kw5_1val = AppUtils.AppSettingsUtils.GetCurrent(uiKw5_1)
+            _kvar5_1val = AppUtils.AppSettingsUtils.GetCurrent(uiKvar5_1)
 
             uiKw4_1.Text = "0"
-            SetCurrent(uiKw4_1, "0")
+            AppUtils.AppSettingsUtils.SetCurrent(uiKw4_1, "0")
             uiKVar4_1.Text = "0"
-            SetCurrent(uiKVar4_1, "0")
+            AppUtils.AppSettingsUtils.SetCurrent(uiKVar4_1, "0")
             uiKw5_1.Text = "0"
-            SetCurrent(uiKw5_1, "0")
+            AppUtils.AppSettingsUtils.SetCurrent(uiKw5_1, "0")
             uiKVar5_1.Text = "0"
-            SetCurrent(uiKvar5_1, "0")
+            AppUtils.AppSettingsUtils.SetCurrent(uiKvar5_1, "0")
             UEL.PlotUELData(Limiter.UEL.Group.ONE)
         End If
     End Sub
@@ -129,15 +129,15 @@ Partial Public Class LimiterForm
     ''' </summary>
     Public Sub ui5PointCurve1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ui5PointCurve1.Click
         If UEL IsNot nothing Then
-            uiKw4_1.Text = (_kw4_1val / GetScale(uiKw4_1))
-            SetCurrent(uiKw4_1, _kw4_1val)
-            uiKVar4_1.Text = (_kvar4_1val / GetScale(uiKVar4_1))
-            SetCurrent(uiKVar4_1, _kvar4_1val)
+            uiKw4_1.Text = (_kw4_1val / AppUtils.AppSettingsUtils.GetScale(uiKw4_1))
+            AppUtils.AppSettingsUtils.SetCurrent(uiKw4_1, _kw4_1val)
+            uiKVar4_1.Text = (_kvar4_1val / AppUtils.AppSettingsUtils.GetScale(uiKVar4_1))
+            AppUtils.AppSettingsUtils.SetCurrent(uiKVar4_1, _kvar4_1val)
 
-            uiKw5_1.Text = (_kw5_1val / GetScale(uiKw5_1))
-            SetCurrent(uiKw5_1, _kw5_1val)
-            uiKVar5_1.Text = (_kvar5_1val / GetScale(uiKVar5_1))
-            SetCurrent(uiKVar5_1, _kvar5_1val)
+            uiKw5_1.Text = (_kw5_1val / AppUtils.AppSettingsUtils.GetScale(uiKw5_1))
+            AppUtils.AppSettingsUtils.SetCurrent(uiKw5_1, _kw5_1val)
+            uiKVar5_1.Text = (_kvar5_1val / AppUtils.AppSettingsUtils.GetScale(uiKVar5_1))
+            AppUtils.AppSettingsUtils.SetCurrent(uiKVar5_1, _kvar5_1val)
             UEL.PlotUELData(Limiter.UEL.Group.ONE)
         End If
     End Sub
@@ -347,7 +347,7 @@ Partial Public Class LimiterForm
             Dim table As String = SettingsUtilities.GetTable(uidvdtLevel)
             Dim ndx As String = SettingsUtilities.GetTableNdx(uidvdtLevel)
 
-            uidvdtLevel.Text = Format(GetCurrent(table, ndx) / GetScale(table, ndx), GetFormat(table, ndx))
+            uidvdtLevel.Text = Format(AppUtils.AppSettingsUtils.GetCurrent(table, ndx) / AppUtils.AppSettingsUtils.GetScale(table, ndx), AppUtils.AppSettingsUtils.GetFormat(table, ndx))
         End If
 
     End Sub
@@ -360,7 +360,7 @@ Partial Public Class LimiterForm
     ''' an invalid entry.
     ''' </summary>
     Private Sub tabMain_Selecting(ByVal sender As Object, ByVal e As System.Windows.Forms.TabControlCancelEventArgs) Handles tabMain.Selecting
-        If InvalidData Then e.Cancel = True
+        If AppUtils.Control.InvalidData Then e.Cancel = True
     End Sub
 
     Private Sub chkSCL_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkSCL.CheckedChanged

@@ -92,7 +92,7 @@ Public Class Logic
     ''' <summary>
     ''' Contains methods to perform File I/O functions.
     ''' </summary>
-    Private WithEvents _fileIO As New AppFileIO
+    Private WithEvents _fileIO As New DECSLogic.AppFileIO
 
 #End Region
 
@@ -334,7 +334,7 @@ LEAVE_SUB:
 
                 'Send the command.
                 strLogic = ""
-                If AppObjects.AppUtils.Comm.SendCommandGetResponse("EDIT PLC " & _logicData.GetCommandAsString(i), strLogic, ">", False, 0, -1, False, True) <> Communications.DECS.DecsASCIIProtocol.SendStatus.MESSAGEGOOD Then
+                If AppObjects.AppUtils.Comm.SendCommandGetResponse("EDIT PLC " & _logicData.GetCommandAsString(i), strLogic, ">", False, 0, -1, False, True) <> Global.Communications.DECS.DecsASCIIProtocol.SendStatus.SendOK Then
                     errorOccurred = True
                     Exit For
                 End If
@@ -355,7 +355,7 @@ LEAVE_SUB:
             Else
                 saveResponse = ""
                 ' The logic is saved on the device only when every item was accepted.
-                If AppObjects.AppUtils.Comm.SendCommandGetResponse("Save PLC", saveResponse, ">", False, 0, -1, False, True) = Communications.DECS.DecsASCIIProtocol.SendStatus.MESSAGEGOOD Then
+                If AppObjects.AppUtils.Comm.SendCommandGetResponse("Save PLC", saveResponse, ">", False, 0, -1, False, True) = Global.Communications.DECS.DecsASCIIProtocol.SendStatus.SendOK Then
                     ' No error.
                 Else
                     MessageBox.Show(ml_string(1565, "Logic sent but not saved successfully!"), ml_string(1566, "Logic Save Error"), MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -792,7 +792,7 @@ LEAVE_SUB:
     ''' <param name="fileName"></param>
     ''' <remarks></remarks>
     Private Sub _fileIO_LogicFileOpened(ByRef oldData As PLCCommandClass, ByRef newData As PLCCommandClass, ByVal fileName As String) Handles _fileIO.LogicFileOpened
-        Dim u As New AppUtilities()
+        Dim u As New DECSLogic.AppUtilities()
         u.HandleSettingsFileOpen(oldData, newData, fileName)
         u = Nothing
     End Sub

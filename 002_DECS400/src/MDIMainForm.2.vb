@@ -7,18 +7,12 @@ Imports DevExpress.XtraEditors
 Partial Public Class MDIMainForm
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' There is one AppPrinting instance per main form, created with the form and shared by all
-    ''' print and preview actions.
-    ''' </summary>
-    Private _print As AppPrinting = New AppPrinting()
-
 #Region "Printing Options"
     ''' <summary>
     ''' WithEvents lets handlers declared with Handles attach to the WaitBox events, and rebinds
     ''' them if the field is reassigned.
     ''' </summary>
-    Dim WithEvents WaitBox As New WaitBox()
+    Friend WithEvents WaitBox As New WaitBox()
 
     ''' <summary>
     ''' This starts as an empty string rather than Nothing, so string members can be called on it

@@ -182,7 +182,7 @@ Partial Public Class MDIMainForm
   Private Sub mnuCommConnectModem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuCommConnectModem.Click
 
     ' This uses the port name from the current comm settings at a fixed "9600".
-    AppObjects.AppUtils.Comm.Connect(ICommunicationPort.ConnectionMethod.ecmModem, "", AppObjects.AppUtils.Comm.CommSettings.PortName, "9600")
+    AppObjects.AppUtils.Comm.Connect(ICommunicationPort.ConnectionMethod.Modem, "", AppObjects.AppUtils.Comm.CommSettings.PortName, "9600")
 
   End Sub
 
@@ -696,7 +696,7 @@ Partial Public Class MDIMainForm
         End If
 
         'Set limiters after reading file
-        Dim form As SysConfigForm = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName.Item(1)), SysConfigForm)
+        Dim form As SysConfigForm = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(1)), SysConfigForm)
         ' Both the online and offline paths reach this. It assumes the first registered screen is
         ' a SysConfigForm; any other type fails the cast and is reported as an open error.
         form.LimiterSettings()

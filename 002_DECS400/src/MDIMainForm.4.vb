@@ -14,7 +14,7 @@ Partial Public Class MDIMainForm
         ' The typed loop variable casts every control it reaches to TabControl, so any other
         ' control ahead of tabMain in the form's top-level Controls throws InvalidCastException;
         ' controls after tabMain are never reached because the loop exits there.
-        For Each tc As TabControl In DirectCast(AppScreens.ScnNames(screenName), Form).Controls
+        For Each tc As TabControl In DirectCast(AppScreens.r(screenName), Form).Controls
             If tc.Name = "tabMain" Then
                 tc.SelectedIndex = tab
                 Exit For
@@ -26,7 +26,7 @@ Partial Public Class MDIMainForm
     Public Sub UpdateCornerFreqandVhzSettings()
         ' The cast requires the screen registered under SETTINGS_ADJUST to be a
         ' SettingsAdjustForm; any other type throws InvalidCastException.
-        Dim frm As SettingsAdjustForm = CType(AppScreens.ScnNames(AppScreens.ScnName(frmIndexes.SETTINGS_ADJUST)), SettingsAdjustForm)
+        Dim frm As SettingsAdjustForm = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.SETADJUST)), SettingsAdjustForm)
 
         ' The five V/Hz fields are reloaded from the stored settings, which overwrites anything
         ' typed into them and not yet saved.

@@ -53,7 +53,7 @@ Partial Public Class MDIMainForm
     ''' instance moves those handlers to it. Assigning Nothing detaches them, so no events arrive
     ''' until the field is set again.
     ''' </summary>
-    Private WithEvents _print As AppPrinting
+    Private WithEvents _print As AppPrinting = New AppPrinting()
     Private _ctlType As DECSLibrary.ApplicationUtilities.ObjectType
     ''' <summary>
     ''' Friend lets any code in this assembly reach these controls, not only this form. WithEvents

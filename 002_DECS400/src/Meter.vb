@@ -237,7 +237,7 @@ Public Class Meter
                 response = ""
                 ' The third argument is the text that must appear in the reply. Here it is in hex
                 ' because the reply is hex. ParseData_METER checks for the same string.
-                If AppUtils.Comm.SendCommandGetResponse(pcmt, response, command, False, CInt(timeout), -1, True, True) = Communications.DECS.DecsASCIIProtocol.SendStatus.CommReadSuccess Then
+                If AppUtils.Comm.SendCommandGetResponse(pcmt, response, command, False, CInt(timeout), -1, True, True) = Global.Communications.DECS.DecsASCIIProtocol.SendStatus.SendOK Then
                     ParseData_METER(response, pcmt, command)
                     ' _retries is shared with SendPCSC and counts consecutive failures across both
                     ' commands. Any success resets it.
@@ -692,7 +692,7 @@ Public Class Meter
                 response = ""
                 ' The pcsc reply is plain text, so the prompt character itself is the marker
                 ' looked for.
-                If AppUtils.Comm.SendCommandGetResponse(command, response, ">", False, CInt(timeout), -1, False, True) = Communications.DECS.DecsASCIIProtocol.SendStatus.CommReadSuccess Then
+                If AppUtils.Comm.SendCommandGetResponse(command, response, ">", False, CInt(timeout), -1, False, True) = Global.Communications.DECS.DecsASCIIProtocol.SendStatus.SendOK Then
                     ParseData_METER(response, command, ">")
                     _retries = 0
                 Else
@@ -720,7 +720,7 @@ Public Class Meter
                 waitfor = ">"
 
                 response = ""
-                If AppUtils.Comm.SendCommandGetResponse(command, response, waitfor, False, CInt(timeout), -1, False, True) = Communications.DECS.DecsASCIIProtocol.SendStatus.CommReadSuccess Then
+                If AppUtils.Comm.SendCommandGetResponse(command, response, waitfor, False, CInt(timeout), -1, False, True) = Global.Communications.DECS.DecsASCIIProtocol.SendStatus.SendOK Then
                     ParseData_METER(response, command, waitfor)
                 End If
             Catch ex As Exception

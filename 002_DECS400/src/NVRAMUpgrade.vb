@@ -207,7 +207,7 @@ Public Class NVRAMUpgrade
                         'BestLoad wait for exit
                         If myProcess.HasExited Then
                             exitCode = myProcess.ExitCode
-                            .Connect(Communications.ICommunicationPort.ConnectionMethod.cmSerial, "", .CommSettings.PortName, CInt(.CommSettings.BAUD))
+                            .Connect(Global.Communications.ICommunicationPort.ConnectionMethod.SerialRS232, "", .CommSettings.PortName, CInt(.CommSettings.BAUD))
                             ' On failure the form stays open, and the File menu can retry the
                             ' upload with the backup file.
                             If UploadAllSettings() Then

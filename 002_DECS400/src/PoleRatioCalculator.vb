@@ -16,7 +16,7 @@ Partial Public Class PoleRatioCalculator
     ''' Resolved once, when the calculator is constructed, so the Protection screen must already
     ''' be registered in AppScreens at that time.
     ''' </summary>
-    Private _parentForm As Protection = AppScreens.r(AppScreens.ScnName(ScreenNumber.Protection))
+    Private _parentForm As Protection = AppScreens.r(AppScreens.ScnName(Screens.Index.PRT))
     Private _poleRatioUtils As New EdmPoleRatio
 
 #End Region

@@ -7,8 +7,6 @@ Imports System.Drawing
 Partial Public Class PssForm
     Inherits System.Windows.Forms.Form
 
-    Public Delegate Sub SetCheckboxCallback(ByVal state As Boolean)
-
 
 #Region " ML Stuff"
     ''' <summary>

@@ -643,7 +643,7 @@ Public Class RTMBodePlotForm
         SendUpdatedValueToUnit("61", CStr(uiT7Phase.Text))
         SendUpdatedValueToUnit("62", CStr(uiT8Phase.Text))
 
-        AppUtils.RefreshScreen(DECSForm.Index.PSS)
+        AppUtils.RefreshScreen(Screens.Index.PSS)
 
     End Sub
 

@@ -71,7 +71,7 @@ Public Class RTMComms
         Comm.SendCommandGetResponse(Command, response, ">", False, 0, 5000, False, True)
         If InStr(response, "Password is required") Then
             If Comm.AskUserForPassword(AppScreens.MainMDI) Then
-                If Comm.SendCommandGetResponse(Command, response, ">", False, 0, -1, False, True) = DecsASCIIProtocol.SendStatus.OK Then
+                If Comm.SendCommandGetResponse(Command, response, ">", False, 0, -1, False, True) = DecsASCIIProtocol.SendStatus.SendOK Then
                     Return response
                 Else
                     Return "ERROR"

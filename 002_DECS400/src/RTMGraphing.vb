@@ -42,7 +42,7 @@ Public Class RTMGraphing
     ''' </summary>
     Public Sub UpdateParamList()
         ' Requires the RTM screen instance with both parameter combo boxes.
-        Dim rtmScreen As RTMForm = AppScreens.ScnInstance(AppScreens.ScnName.RTM)
+        Dim rtmScreen As RTMForm = AppScreens.r(AppScreens.ScnName(Screens.Index.RTM))
         AppUtils.RTMGraphing.LoadParamList(rtmScreen.uiGraph1Parameter, Graph.One)
         AppUtils.RTMGraphing.LoadParamList(rtmScreen.uiGraph2Parameter, Graph.Two)
     End Sub
@@ -233,7 +233,7 @@ Public Class RTMGraphing
         paramFormat = GetParamFormat(paramIndex, graph)
         DefaultSetting = GetDefaultValue(paramIndex, graph)
 
-        rtmScreen = AppScreens.ScnInstance(AppScreens.ScnName.RTM)
+        rtmScreen = AppScreens.r(AppScreens.ScnName(Screens.Index.RTM))
         Dim activeControlFormat As String
         With AppUtils.Settings(TABLE).Item(settingIndex)
             ' preValue receives the row's value before anything here changes it.
@@ -266,7 +266,7 @@ Public Class RTMGraphing
     ''' "0.0" display as "150.0".
     ''' </summary>
     Private Sub RefreshMinMaxControls(ByVal graph As Graph)
-        Dim rtmScreen As RTMForm = AppScreens.ScnInstance(AppScreens.ScnName.RTM)
+        Dim rtmScreen As RTMForm = AppScreens.r(AppScreens.ScnName(Screens.Index.RTM))
         Dim maxParameter As String
         Dim minParameter As String
         Dim maxValue As Single

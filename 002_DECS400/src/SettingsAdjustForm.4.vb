@@ -7,10 +7,6 @@ Imports System.Threading
 Partial Public Class SettingsAdjustForm
     Inherits System.Windows.Forms.Form
 
-    Private Const _
-        _THREAD_NAME = "SettingsAdjustForm_THREAD",
-        _STHREAD_NAME = "SettingsForm_THREAD"
-
     Public WithEvents TextBox28 As System.Windows.Forms.TextBox
     Public WithEvents TextBox29 As System.Windows.Forms.TextBox
     Public WithEvents TextBox2 As System.Windows.Forms.TextBox
@@ -105,7 +101,7 @@ Partial Public Class SettingsAdjustForm
         Catch ex As Exception
             ' Any failure during Load is logged and swallowed, and the form still opens. A failure
             ' before the tasks are created leaves them Nothing.
-            FileIO.UpdateLog("   ==> " & ex.Message & vbNewLine & ex.StackTrace, "")
+            AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & vbNewLine & ex.StackTrace, "")
         End Try
     End Sub
 
@@ -155,7 +151,7 @@ Partial Public Class SettingsAdjustForm
     ''' layout.
     ''' </summary>
     Public Sub InitConrolsByCC()
-        If Comm.IsConnected Then
+        If AppUtils.Comm.IsConnected Then
             linklabelActivePower.Enabled = False
             TextBox28.Enabled = False
             Label36.Enabled = False
@@ -256,13 +252,13 @@ Partial Public Class SettingsAdjustForm
         Try
             _refreshThread.StopTask = True
         Catch ex As Exception
-            FileIO.UpdateLog("   ==> " & ex.Message & vbNewLine & ex.StackTrace, "")
+            AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & vbNewLine & ex.StackTrace, "")
         End Try
     End Sub
 
 
     Private Sub UpdateLog_Handler(ByVal message As String) Handles _refreshThread.UpdateLog
-        FileIO.UpdateLog(message, "")
+        AppUtils.FileIO.UpdateLog(message, "")
     End Sub
     Private Sub UpdateTestWindow_Handler(message As String) Handles _refreshThread.UpdateTestWindow
         AppTest.UpdateTestWindow(message, "")
@@ -272,7 +268,7 @@ Partial Public Class SettingsAdjustForm
         With VoltsPerHz
             ' The format is fetched on every refresh, so a changed display format takes effect on
             ' the next event.
-            Dim fmt As String = AppSettingsUtils.GetFormat("STP", CStr(24))
+            Dim fmt As String = AppUtils.AppSettingsUtils.GetFormat("STP", CStr(24))
             ' Only the high limit is redrawn here. The low and time limiter boxes are not touched
             ' by this event.
             uiVoltsHzHighLimiter.Text = Format(.GetHighValue(True), fmt)

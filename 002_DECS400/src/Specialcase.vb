@@ -497,28 +497,28 @@ Public Class SpecialCase
                 Case 49, 50, 52
                     .SetCurrent(table, index, value)
                     AppUtils.Setpoints.UpdateAVR()
-                    AppScreens.RefreshScreen(AppScreens.ScnType.ADJUST)
+                    AppScreens.RefreshScreen(Screens.Index.SETADJUST)
                 Case 77, 81
                     .SetCurrent(table, index, value)
                     AppUtils.Setpoints.UpdateAVR()
-                    AppScreens.RefreshScreen(AppScreens.ScnType.ADJUST)
+                    AppScreens.RefreshScreen(Screens.Index.SETADJUST)
                 Case 51, 76, 80
                     .SetCurrent(table, index, value)
                     AppUtils.Setpoints.UpdateFCR()
-                    AppScreens.RefreshScreen(AppScreens.ScnType.ADJUST)
-                    AppScreens.RefreshScreen(AppScreens.ScnType.LIMITER)
+                    AppScreens.RefreshScreen(Screens.Index.SETADJUST)
+                    AppScreens.RefreshScreen(Screens.Index.LIMITERS)
                 Case 101, 102, 103
                     .SetCurrent(table, index, value)
                     AppUtils.Setpoints.UpdateFVR()
-                    AppScreens.RefreshScreen(AppScreens.ScnType.ADJUST)
+                    AppScreens.RefreshScreen(Screens.Index.SETADJUST)
                 Case 53, 78, 82
                     .SetCurrent(table, index, value)
                     AppUtils.Setpoints.UpdateVar()
-                    AppScreens.RefreshScreen(AppScreens.ScnType.ADJUST)
+                    AppScreens.RefreshScreen(Screens.Index.SETADJUST)
                 Case 54, 79, 83
                     .SetCurrent(table, index, value)
                     AppUtils.Setpoints.UpdatePF()
-                    AppScreens.RefreshScreen(AppScreens.ScnType.ADJUST)
+                    AppScreens.RefreshScreen(Screens.Index.SETADJUST)
                 Case Else
                     .SetCurrent(table, index, value)
             End Select
@@ -597,12 +597,12 @@ Public Class SpecialCase
                     UnitValue = CInt(value + .GetScale(table, index))
                     .SetCurrent(table, index, value)
                     AppUtils.Setpoints.UpdatePrimaryVarLimiter()
-                    AppScreens.RefreshScreen(AppScreens.ScnType.LIMITER)
+                    AppScreens.RefreshScreen(Screens.Index.LIMITERS)
                 Case 297 'Secondary Var/PF Limiter Controls
                     UnitValue = CInt(value + .GetScale(table, index))
                     .SetCurrent(table, index, value)
                     AppUtils.Setpoints.UpdateSecondaryVarLimiter()
-                    AppScreens.RefreshScreen(AppScreens.ScnType.LIMITER)
+                    AppScreens.RefreshScreen(Screens.Index.LIMITERS)
                 Case Else
                     .SetCurrent(table, index, value)
             End Select
@@ -618,7 +618,7 @@ Public Class SpecialCase
     ''' </summary>
     Public Sub LimiterDataChanged(ByVal index As Integer)
         Dim scrn As LimiterForm
-        scrn = CType(AppScreens.r(AppScreens.ScnName(AppScreens.ScnType.LIMITER)), LimiterForm)
+        scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.LIMITERS)), LimiterForm)
 
         Select Case index
             Case 46 To 55    ' Primary UEL points
@@ -646,7 +646,7 @@ Public Class SpecialCase
 
     Public Sub StartUpDataChanged(ByVal index As Integer)
         Dim scrn As SettingsAdjustForm
-        scrn = CType(AppScreens.r(AppScreens.ScnName(AppScreens.ScnType.ADJUST)), SettingsAdjustForm)
+        scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.SETADJUST)), SettingsAdjustForm)
 
         Select Case index
             Case 25    '  Over frequency breakpoint
@@ -698,11 +698,11 @@ Public Class SpecialCase
             Case 8
                 ' Current sensing
                 HandleCurrentSensingSelection(scrn.cboCurrentSensing.SelectedIndex)
-                AppScreens.RefreshScreen(AppScreens.ScnType.PSS)
+                AppScreens.RefreshScreen(Screens.Index.PSS)
             Case 1
                 ' Voltage sensing
                 HandleVoltageSensingSelection(scrn.cboVoltageSensing.SelectedIndex)
-                AppScreens.RefreshScreen(AppScreens.ScnType.PSS)
+                AppScreens.RefreshScreen(Screens.Index.PSS)
         End Select
     End Sub
 
@@ -829,7 +829,7 @@ Public Class SpecialCase
         Dim val As Integer
         Dim combo As CalnoVex.CustomComboBox
 
-        scrn = CType(AppScreens.r(AppScreens.ScnName(AppScreens.ScnType.DLOG)), DataLogForm)
+        scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.DATALOG)), DataLogForm)
         combo = scrn.cboSampleInterval
 
         AppUtils.DataLog.Frequency = frequency
@@ -906,7 +906,7 @@ Public Class SpecialCase
 
         Try
             scrnSystem = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
-            scrnProt = CType(AppScreens.r(AppScreens.ScnName(AppScreens.ScnType.PROTECTION)), Protection)
+            scrnProt = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.PRT)), Protection)
             With scrnSystem
                 Select Case fieldType
                     Case PID.FieldTypeValues.Exciter

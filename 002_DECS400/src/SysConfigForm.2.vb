@@ -546,7 +546,7 @@ Partial Public Class SysConfigForm
 
         ' The cast needs ScnHdl to return a SettingsAdjustForm. With no selection (-1) the
         ' underfrequency settings are disabled.
-        helper = CType(AppObjects.AppScreens.ScnHdl(AppObjects.AppScreens.ScnName.SettingsAdjust), SettingsAdjustForm)
+        helper = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.SETADJUST)), SettingsAdjustForm)
         If CustomComboBox1.SelectedIndex = 0 Then
             helper.UnderfrequencySettingsEnabled(True)
         Else
@@ -561,7 +561,7 @@ Partial Public Class SysConfigForm
     Public Sub LimiterSettings()
         Dim helper As SettingsAdjustForm
 
-        helper = CType(AppObjects.AppScreens.ScnHdl(AppObjects.AppScreens.ScnName.SettingsAdjust), SettingsAdjustForm)
+        helper = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.SETADJUST)), SettingsAdjustForm)
         If CustomComboBox1.SelectedIndex = 0 Then
             helper.UnderfrequencySettingsEnabled(True)
         Else

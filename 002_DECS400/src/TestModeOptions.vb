@@ -22,10 +22,10 @@ Public Class TestModeOptions
     ''' Snapshot of the live Comm settings, taken when the form is created rather than on load. It
     ''' fills the controls and is written back if applying fails.
     ''' </summary>
-    Private _maxTimeOut As Integer = Comm.MAX_TIMEOUT
-    Private _connIsValidFactor As Integer = Comm.ConnectionIsValidWaitTimeFactor
-    Private _baudRateIsValidDelay As Integer = Comm.BaudRateIsValidWaitTime
-    Private _modemHardFlowCtlEnable As Boolean = Comm.ModemHardFlowCtlEnable
+    Private _maxTimeOut As Integer = AppUtils.Comm.MAX_TIMEOUT
+    Private _connIsValidFactor As Integer = AppUtils.Comm.ConnectionIsValidWaitTimeFactor
+    Private _baudRateIsValidDelay As Integer = AppUtils.Comm.BaudRateIsValidWaitTime
+    Private _modemHardFlowCtlEnable As Boolean = AppUtils.Comm.ModemHardFlowCtlEnable
 #End Region
 
 #Region " Constructor "
@@ -77,19 +77,19 @@ Public Class TestModeOptions
             ' earlier ones already changed; the catch puts all four back. CInt throws on empty or
             ' non-numeric text and on values beyond Integer range, and rounds fractions instead of
             ' rejecting them.
-            Comm.MAX_TIMEOUT = CInt(Me.uiMaxTimeOut.Text.Trim)
-            Comm.ConnectionIsValidWaitTimeFactor = CInt(Me.uiConnIsValidFactor.Text.Trim)
-            Comm.BaudRateIsValidWaitTime = CInt(Me.uiBaudRateIsValidTimeDelay.Text.Trim)
-            Comm.ModemHardFlowCtlEnable = Me.uiModemHardFlowCtrlEnable.Checked
+            AppUtils.Comm.MAX_TIMEOUT = CInt(Me.uiMaxTimeOut.Text.Trim)
+            AppUtils.Comm.ConnectionIsValidWaitTimeFactor = CInt(Me.uiConnIsValidFactor.Text.Trim)
+            AppUtils.Comm.BaudRateIsValidWaitTime = CInt(Me.uiBaudRateIsValidTimeDelay.Text.Trim)
+            AppUtils.Comm.ModemHardFlowCtlEnable = Me.uiModemHardFlowCtrlEnable.Checked
         Catch ex As Exception
             MessageBox.Show("Application parameters will be set back to previous settings." + _
                 ex.Message + vbNewLine + vbNewLine + ex.StackTrace, _
                 "TestMode: UpdateApplicationParams() ERROR", _
                 MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Comm.MAX_TIMEOUT = _maxTimeOut
-            Comm.ConnectionIsValidWaitTimeFactor = _connIsValidFactor
-            Comm.BaudRateIsValidWaitTime = _baudRateIsValidDelay
-            Comm.ModemHardFlowCtlEnable = _modemHardFlowCtlEnable
+            AppUtils.Comm.MAX_TIMEOUT = _maxTimeOut
+            AppUtils.Comm.ConnectionIsValidWaitTimeFactor = _connIsValidFactor
+            AppUtils.Comm.BaudRateIsValidWaitTime = _baudRateIsValidDelay
+            AppUtils.Comm.ModemHardFlowCtlEnable = _modemHardFlowCtlEnable
         End Try
     End Sub
 

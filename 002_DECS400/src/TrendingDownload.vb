@@ -35,9 +35,7 @@ Public Class TrendingDownload
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        With MlRuntime.MlRuntime
-            AddHandler .LanguageChanged, AddressOf Me.ml_UpdateControls
-        End With
+        AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
 
     End Sub
 
@@ -188,10 +186,10 @@ Public Class TrendingDownload
         _response = String.Empty
 
         '--> Wait for the rt.log command.
-        If AppUtils.Comm.SendCommandGetResponse(AppUtils.DataLog.Command, _response, AppUtils.DataLog.Responses.DOWNLOAD_START, True, 3000, 5000, False, True) = DecsASCIIProtocol.SendStatus.SUCCESS Then
+        If AppUtils.Comm.SendCommandGetResponse(AppUtils.DataLog.Command, _response, AppUtils.DataLog.Responses.DOWNLOAD_START, True, 3000, 5000, False, True) = DecsASCIIProtocol.SendStatus.SendOK Then
             _commandSent = True
         Else
-            Me.uiTransferState.Text = XModemFileTransfer.TransferStatus.XMODEM_INIT_ERROR.ToString()
+            Me.uiTransferState.Text = XModemFileTransfer.TransferStatus.Failed.ToString()
             Me.ClearTransferStatus(True)
         End If
 
@@ -206,9 +204,9 @@ Public Class TrendingDownload
             _transfer = New XModemFileTransfer(XModemProtocol.Xmodem1k, AppUtils.Comm.GetXModemPort())
 
             '--> Receive file.
-            If _transfer.Download(fileName) = XModemFileTransfer.TransferStatus.TRANSFER_COMPLETE Then
+            If _transfer.Download(fileName) = XModemFileTransfer.TransferStatus.Completed Then
                 '--> Successful file transfer.
-                If AppUtils.Comm.GetResponse(True, _response, AppUtils.DataLog.Responses.TRANSMIT_SUCCESS, 500, 5000, False, "<UNKNOWN>") = DecsASCIIProtocol.SendStatus.SUCCESS Then
+                If AppUtils.Comm.GetResponse(True, _response, AppUtils.DataLog.Responses.TRANSMIT_SUCCESS, 500, 5000, False, "<UNKNOWN>") = DecsASCIIProtocol.SendStatus.SendOK Then
                     ' A complete XModem transfer is not enough on its own; the unit's closing
                     ' confirmation is also required.
                     _downloadSuccess = True

@@ -271,19 +271,19 @@ Public Class UnitStyle
     Public Sub HandlePSSStyleCode()
         ' Handle PSS Forms
         Dim found As Boolean = True
-        Dim pProtForm As SysConfigForm = DirectCast(AppScreens.r.Item(AppScreens.ScnName(PGTYPE.SYS_CONFIG)), SysConfigForm)
+        Dim pProtForm As SysConfigForm = DirectCast(AppScreens.r.Item(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
 
         ' Exit if forms not initialized
         If AppScreens.r.Count < 6 Then Exit Sub
 
         ' Only reached when at least six screens are registered.
-        Dim PssForm As PssForm = AppScreens.r.Item(AppScreens.ScnName(PGTYPE.PSS_SETTINGS))
+        Dim PssForm As PssForm = AppScreens.r.Item(AppScreens.ScnName(Screens.Index.PSS))
         Select Case _PSSEnabled
             Case Is = False
                 ' disable the PSS Button
                 AppScreens.MainMDI.sbtnPSS.Enabled = False
                 ' Handle Controls AND Treeview and Close Form.
-                AppScreens.MainMDI.RemoveTreeNode(AppScreens.ScnName(PGTYPE.PSS_SETTINGS))
+                AppScreens.MainMDI.RemoveTreeNode(AppScreens.ScnName(Screens.Index.PSS))
                 ' The PSS form is hidden rather than closed, so it can be shown again when PSS is
                 ' re-enabled.
                 PssForm.Visible = False
@@ -301,7 +301,7 @@ Public Class UnitStyle
                     AppUtils.Special.HandleVoltageSensingSelection(pProtForm.cboVoltageSensing.SelectedIndex)
                 End If
                 BuildInfo._ignorePSSstyleChange = False
-                AppScreens.RefreshScreen(PGTYPE.PSS_SETTINGS)
+                AppScreens.RefreshScreen(Screens.Index.PSS)
         End Select
 
         ' Runs for both branches, but not after the early exit above.
@@ -319,7 +319,7 @@ Public Class UnitStyle
         ' The code text is converted to a number and scaled; for example, code "5" with a Scale of
         ' 1 stores 5 and code "1" stores 1.
         AppUtils.Settings("CFG").Item("55").Current = (_CTRatingCode * AppUtils.Settings("CFG").Item("55").Scale)
-        AppUtils.RefreshScreen(PGTYPE.CONFIG)
+        AppUtils.RefreshScreen(Screens.Index.CFG)
     End Sub
 
 End Class

@@ -15,9 +15,7 @@ Public Class WaitBox
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
-        With MlRuntime.MlRuntime
-            AddHandler .LanguageChanged, AddressOf Me.ml_UpdateControls
-        End With
+        AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
 
     End Sub
 
