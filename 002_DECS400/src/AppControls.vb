@@ -376,15 +376,15 @@ Partial Public Class AppControls
         ' Failures are only logged, and no message is shown to the user.
         Try
             Select Case customEvent
-                Case CustomEventHandlers.InitSystemModeTrigger
+                Case CustomEventHandlers.SYSTEM_MODE_TRIGGERS
                     InitSystemModeTriggerControl(control)
-                Case CustomEventHandlers.InitLevelTrigger
+                Case CustomEventHandlers.SYSTEM_LEVEL_TRIGGERS
                     InitSystemLevelTriggerControl(control)
-                Case CustomEventHandlers.InitTrendTriggerType
+                Case CustomEventHandlers.SYSTEM_TREND_PARAMS
                     InitSystemTrendControl(control)
-                Case CustomEventHandlers.InitSetpointReference
+                Case CustomEventHandlers.SETPOINT_REF
                     InitSetpointRefControl(control)
-                Case CustomEventHandlers.None
+                Case CustomEventHandlers.DO_NOT_USE
             End Select
         Catch ex As Exception
             AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & vbNewLine & ex.StackTrace, "")

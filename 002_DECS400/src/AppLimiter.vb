@@ -13,10 +13,10 @@ Public Class AppLimiter
 
             ' Both OEL groups and both UEL groups are replotted so every chart on the screen
             ' reflects the current settings.
-            .TakeoverOEL.PlotTakeoverOELData(DECSLibrary.Limiter.TakeoverOEL.Group.G1)
-            .TakeoverOEL.PlotTakeoverOELData(DECSLibrary.Limiter.TakeoverOEL.Group.G2)
-            .UEL.PlotUELData(DECSLibrary.Limiter.UEL.Group.G1)
-            .UEL.PlotUELData(DECSLibrary.Limiter.UEL.Group.G2)
+            .TakeoverOEL.PlotTakeoverOELData(DECSLibrary.Limiter.TakeoverOEL.Group.Primary)
+            .TakeoverOEL.PlotTakeoverOELData(DECSLibrary.Limiter.TakeoverOEL.Group.Secondary)
+            .UEL.PlotUELData(DECSLibrary.Limiter.UEL.Group.Primary)
+            .UEL.PlotUELData(DECSLibrary.Limiter.UEL.Group.Secondary)
 
         End With
 
@@ -176,9 +176,9 @@ Public Class AppLimiter
             Dim Output As Boolean
 
             Select Case group
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                     Output = _DisplayOffline
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                     Output = _DisplayOffline2
             End Select
 
@@ -191,9 +191,9 @@ Public Class AppLimiter
             Dim Output As Boolean
 
             Select Case group
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                     Output = _DisplayOnline
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                     Output = _DisplayOnline2
             End Select
 
@@ -221,17 +221,17 @@ Public Class AppLimiter
             ' zero currents and DoNotDisplay are passed so the chart is emptied.
             If offline And online Then
                 ' Calculate X / Y data points. Online and offline.
-                CalculateCurveParams(GetIMaxOffline(group, True), GetIMinOffline(group, True), offlineTime, DECSLibrary.Limiter.TakeoverOEL.CurveOption.DoDisplayOfflineResponse, group)
-                CalculateCurveParams(GetIMaxOnline(group, True), GetIMinOnline(group, True), onlineTime, DECSLibrary.Limiter.TakeoverOEL.CurveOption.DoDisplayOnlineResponse, group)
+                CalculateCurveParams(GetIMaxOffline(group, True), GetIMinOffline(group, True), offlineTime, DECSLibrary.Limiter.TakeoverOEL.CurveOption.PlotOffline, group)
+                CalculateCurveParams(GetIMaxOnline(group, True), GetIMinOnline(group, True), onlineTime, DECSLibrary.Limiter.TakeoverOEL.CurveOption.PlotOnline, group)
             ElseIf offline Then
                 ' Calculate X / Y data points. Offline.
-                CalculateCurveParams(GetIMaxOffline(group, True), GetIMinOffline(group, True), offlineTime, DECSLibrary.Limiter.TakeoverOEL.CurveOption.DoDisplayOfflineResponse, group)
+                CalculateCurveParams(GetIMaxOffline(group, True), GetIMinOffline(group, True), offlineTime, DECSLibrary.Limiter.TakeoverOEL.CurveOption.PlotOffline, group)
             ElseIf online Then
                 ' Calculate X / Y data points. Online.
-                CalculateCurveParams(GetIMaxOnline(group, True), GetIMinOnline(group, True), onlineTime, DECSLibrary.Limiter.TakeoverOEL.CurveOption.DoDisplayOnlineResponse, group)
+                CalculateCurveParams(GetIMaxOnline(group, True), GetIMinOnline(group, True), onlineTime, DECSLibrary.Limiter.TakeoverOEL.CurveOption.PlotOnline, group)
             Else
                 ' Calculate X / Y data points. Neither online nor offline.
-                CalculateCurveParams(0, 0, 0.1, DECSLibrary.Limiter.TakeoverOEL.CurveOption.DoNotDisplay, group)
+                CalculateCurveParams(0, 0, 0.1, DECSLibrary.Limiter.TakeoverOEL.CurveOption.ClearAll, group)
             End If
 
             ' Clear screen message.
@@ -406,9 +406,9 @@ Public Class AppLimiter
             Dim IMAX_IDX As Integer
 
             Select Case group
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                     IMAX_IDX = Index.IMAX_OFF_1
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                     IMAX_IDX = Index.IMAX_OFF_2
             End Select
 
@@ -437,9 +437,9 @@ Public Class AppLimiter
             Dim IMIN_IDX As Integer
 
             Select Case group
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                     IMIN_IDX = Index.IMIN_OFF_1
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                     IMIN_IDX = Index.IMIN_OFF_2
             End Select
 
@@ -465,9 +465,9 @@ Public Class AppLimiter
             Dim localSettings As AppSettingsUtilities = AppUtils.AppSettingsUtils
 
             Select Case group
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                     Output = CSng(localSettings.GetCurrent(TABLE, Index.ITIME_OFF_1) / localSettings.GetScale(TABLE, Index.ITIME_OFF_1))
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                     Output = CSng(localSettings.GetCurrent(TABLE, Index.ITIME_OFF_2) / localSettings.GetScale(TABLE, Index.ITIME_OFF_2))
             End Select
 
@@ -490,9 +490,9 @@ Public Class AppLimiter
             Dim IMAX_IDX As Integer
 
             Select Case group
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                     IMAX_IDX = Index.IMAX_ON_1
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                     IMAX_IDX = Index.IMAX_ON_2
             End Select
 
@@ -521,9 +521,9 @@ Public Class AppLimiter
             Dim IMIN_IDX As Integer
 
             Select Case group
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                     IMIN_IDX = Index.IMIN_ON_1
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                     IMIN_IDX = Index.IMIN_ON_2
             End Select
 
@@ -546,9 +546,9 @@ Public Class AppLimiter
             Dim localSettings As AppSettingsUtilities = AppUtils.AppSettingsUtils
 
             Select Case group
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                     Output = localSettings.GetCurrent(TABLE, Index.ITIME_ON_1) / localSettings.GetScale(TABLE, Index.ITIME_ON_1)
-                Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                     Output = localSettings.GetCurrent(TABLE, Index.ITIME_ON_2) / localSettings.GetScale(TABLE, Index.ITIME_ON_2)
             End Select
 
@@ -576,9 +576,9 @@ Public Class AppLimiter
                 Dim localSettings As DECSLibrary.Settings_Collection = AppUtils.Settings
 
                 Select Case group
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                         IMAX_OFF_IDX = Index.IMAX_OFF_1
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                         IMAX_OFF_IDX = Index.IMAX_OFF_2
                 End Select
 
@@ -619,9 +619,9 @@ Public Class AppLimiter
                 Dim IMAX_OFF_IDX As Integer
 
                 Select Case group
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                         IMAX_OFF_IDX = Index.IMAX_OFF_1
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                         IMAX_OFF_IDX = Index.IMAX_OFF_2
                 End Select
 
@@ -660,9 +660,9 @@ Public Class AppLimiter
                 Dim IMAX_ON_IDX As Integer
                 Dim localSettings As DECSLibrary.Settings_Collection = AppUtils.Settings
                 Select Case group
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                         IMAX_ON_IDX = Index.IMAX_ON_1
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                         IMAX_ON_IDX = Index.IMAX_ON_2
                 End Select
 
@@ -704,9 +704,9 @@ Public Class AppLimiter
                 Dim IMAX_ON_IDX As Integer
 
                 Select Case group
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                         IMAX_ON_IDX = Index.IMAX_ON_1
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                         IMAX_ON_IDX = Index.IMAX_ON_2
                 End Select
 
@@ -739,9 +739,9 @@ Public Class AppLimiter
                 Dim IMIN_OFF_IDX As Integer
 
                 Select Case group
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                         IMIN_OFF_IDX = Index.IMIN_OFF_1
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                         IMIN_OFF_IDX = Index.IMIN_OFF_2
                 End Select
 
@@ -779,9 +779,9 @@ Public Class AppLimiter
                 Dim IMIN_OFF_IDX As Integer
 
                 Select Case group
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                         IMIN_OFF_IDX = Index.IMIN_OFF_1
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                         IMIN_OFF_IDX = Index.IMIN_OFF_2
                 End Select
 
@@ -814,9 +814,9 @@ Public Class AppLimiter
                 Dim IMIN_ON_IDX As Integer
 
                 Select Case group
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                         IMIN_ON_IDX = Index.IMIN_ON_1
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                         IMIN_ON_IDX = Index.IMIN_ON_2
                 End Select
 
@@ -854,9 +854,9 @@ Public Class AppLimiter
                 Dim IMIN_ON_IDX As Integer
 
                 Select Case group
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G1
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Primary
                         IMIN_ON_IDX = Index.IMIN_ON_1
-                    Case DECSLibrary.Limiter.TakeoverOEL.Group.G2
+                    Case DECSLibrary.Limiter.TakeoverOEL.Group.Secondary
                         IMIN_ON_IDX = Index.IMIN_ON_2
                 End Select
 
@@ -961,15 +961,15 @@ Public Class AppLimiter
         ''' </summary>
         Public Sub UpdateAllLowCurrentValueMaxRanges(ByVal maxValue As Integer)
 
-            SetIMinOfflineMaxValue(DECSLibrary.Limiter.TakeoverOEL.Group.G1, maxValue)
-            SetIMinOfflineMaxValue(DECSLibrary.Limiter.TakeoverOEL.Group.G2, maxValue)
+            SetIMinOfflineMaxValue(DECSLibrary.Limiter.TakeoverOEL.Group.Primary, maxValue)
+            SetIMinOfflineMaxValue(DECSLibrary.Limiter.TakeoverOEL.Group.Secondary, maxValue)
 
-            SetIMinOnlineMaxValue(DECSLibrary.Limiter.TakeoverOEL.Group.G1, maxValue)
-            SetIMinOnlineMaxValue(DECSLibrary.Limiter.TakeoverOEL.Group.G2, maxValue)
+            SetIMinOnlineMaxValue(DECSLibrary.Limiter.TakeoverOEL.Group.Primary, maxValue)
+            SetIMinOnlineMaxValue(DECSLibrary.Limiter.TakeoverOEL.Group.Secondary, maxValue)
 
             ' These run after the ceilings so Imax is clamped against the possibly reduced Imin.
-            UpdateHighCurrentValues(DECSLibrary.Limiter.TakeoverOEL.Group.G1)
-            UpdateHighCurrentValues(DECSLibrary.Limiter.TakeoverOEL.Group.G2)
+            UpdateHighCurrentValues(DECSLibrary.Limiter.TakeoverOEL.Group.Primary)
+            UpdateHighCurrentValues(DECSLibrary.Limiter.TakeoverOEL.Group.Secondary)
 
         End Sub
 
@@ -1065,7 +1065,7 @@ Public Class AppLimiter
         ''' <param name="e"></param>
         ''' <remarks></remarks>
         Public Sub IMax1_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-            UpdateHighCurrentValueRanges(DECSLibrary.Limiter.TakeoverOEL.Group.G1)
+            UpdateHighCurrentValueRanges(DECSLibrary.Limiter.TakeoverOEL.Group.Primary)
         End Sub
 
         ''' <summary>
@@ -1075,7 +1075,7 @@ Public Class AppLimiter
         ''' <param name="e"></param>
         ''' <remarks></remarks>
         Public Sub IMax2_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-            UpdateHighCurrentValueRanges(DECSLibrary.Limiter.TakeoverOEL.Group.G2)
+            UpdateHighCurrentValueRanges(DECSLibrary.Limiter.TakeoverOEL.Group.Secondary)
         End Sub
 
         Public Sub PlotTakeoverOEL(sender As Object, ByVal group As DECSLibrary.Limiter.TakeoverOEL.Group)
@@ -1240,12 +1240,12 @@ Public Class AppLimiter
 
             Dim aYIndices As Integer() = {0}
             Dim aXIndices As Integer() = {0}
-            Dim iMnSeriesIndex As DECSLibrary.Limiter.UEL.Group = DECSLibrary.Limiter.UEL.Group.G1
-            Dim iMnSeries As DECSLibrary.Limiter.UEL.Series = DECSLibrary.Limiter.UEL.Series.Dot
+            Dim iMnSeriesIndex As DECSLibrary.Limiter.UEL.Group = DECSLibrary.Limiter.UEL.Group.Primary
+            Dim iMnSeries As DECSLibrary.Limiter.UEL.Series = DECSLibrary.Limiter.UEL.Series.UEL
 
             chart.CurveList.Clear()
-            Dim iMxSeriesIndex As DECSLibrary.Limiter.UEL.Group = DECSLibrary.Limiter.UEL.Group.G2
-            Dim iMxSeries As DECSLibrary.Limiter.UEL.Series = DECSLibrary.Limiter.UEL.Series.Dot
+            Dim iMxSeriesIndex As DECSLibrary.Limiter.UEL.Group = DECSLibrary.Limiter.UEL.Group.Secondary
+            Dim iMxSeries As DECSLibrary.Limiter.UEL.Series = DECSLibrary.Limiter.UEL.Series.UEL
             chart.CurveList.Clear()
 
         End Sub
@@ -1341,10 +1341,10 @@ Public Class AppLimiter
             Dim i As Integer
 
             Select Case group
-                Case DECSLibrary.Limiter.UEL.Group.G1
+                Case DECSLibrary.Limiter.UEL.Group.Primary
                     theXIndex = Index.X1_1
                     theYIndex = Index.Y1_1
-                Case DECSLibrary.Limiter.UEL.Group.G2
+                Case DECSLibrary.Limiter.UEL.Group.Secondary
                     theXIndex = Index.X1_2
                     theYIndex = Index.Y1_2
             End Select
@@ -1395,10 +1395,10 @@ Public Class AppLimiter
             Dim Output As Single = 0
 
             Select Case group
-                Case DECSLibrary.Limiter.UEL.Group.G1
+                Case DECSLibrary.Limiter.UEL.Group.Primary
                     ' 51 and 261 are the same positions as Index.Y1_1 and Index.Y1_2.
                     Y1IDX = 51
-                Case DECSLibrary.Limiter.UEL.Group.G2
+                Case DECSLibrary.Limiter.UEL.Group.Secondary
                     Y1IDX = 261
             End Select
 
@@ -1436,13 +1436,13 @@ Public Class AppLimiter
             UpdateMaxValuesForGroup(iXIndex, iYIndex)
             ' MaxVal and the per-point maxima are set before plotting because the chart bounds are
             ' taken from MaxVal.
-            PlotUELData(DECSLibrary.Limiter.UEL.Group.G1)
+            PlotUELData(DECSLibrary.Limiter.UEL.Group.Primary)
 
             ' Replot UEL data.
             iXIndex = 256
             iYIndex = 261
             UpdateMaxValuesForGroup(iXIndex, iYIndex)
-            PlotUELData(DECSLibrary.Limiter.UEL.Group.G2)
+            PlotUELData(DECSLibrary.Limiter.UEL.Group.Secondary)
 
         End Sub
 
@@ -1494,9 +1494,9 @@ Public Class AppLimiter
 
             ' Determine which curve we are using currently.
             Select Case group
-                Case DECSLibrary.Limiter.UEL.Group.G1
+                Case DECSLibrary.Limiter.UEL.Group.Primary
                     uelCurve = CurveOption1
-                Case DECSLibrary.Limiter.UEL.Group.G2
+                Case DECSLibrary.Limiter.UEL.Group.Secondary
                     uelCurve = CurveOption2
             End Select
 
@@ -1507,7 +1507,7 @@ Public Class AppLimiter
                 ' obtain the number of valid points so that we can plot
                 ' the curve.
                 Select Case group
-                    Case DECSLibrary.Limiter.UEL.Group.G1
+                    Case DECSLibrary.Limiter.UEL.Group.Primary
                         With limiterScreen
                             If (.ui3PointCurve1.Checked) Then
                                 numOfInvalidPairs = 3
@@ -1515,7 +1515,7 @@ Public Class AppLimiter
                                 numOfInvalidPairs = 5
                             End If
                         End With
-                    Case DECSLibrary.Limiter.UEL.Group.G2
+                    Case DECSLibrary.Limiter.UEL.Group.Secondary
                         With limiterScreen
                             If (.ui3PointCurve2.Checked) Then
                                 numOfInvalidPairs = 3
@@ -1548,7 +1548,7 @@ Public Class AppLimiter
             With limiterScreen
                 Select Case group
 
-                    Case DECSLibrary.Limiter.UEL.Group.G1
+                    Case DECSLibrary.Limiter.UEL.Group.Primary
                         ' With a single pair, which only happens when the curve is not Custom, the
                         ' first kW box is disabled while the first kVAR box stays visible, so only
                         ' that kVAR value can be edited.
@@ -1574,7 +1574,7 @@ Public Class AppLimiter
                         .lblKW5_1.Visible = flagEnableControl(4)
                         .lblKVAR5_1.Visible = flagEnableControl(4)
 
-                    Case DECSLibrary.Limiter.UEL.Group.G2
+                    Case DECSLibrary.Limiter.UEL.Group.Secondary
                         If (numOfInvalidPairs = 1) Then
                             .uiKw1_2.Enabled = Not (flagEnableControl(0))
                         Else
@@ -1603,10 +1603,10 @@ Public Class AppLimiter
 
             ' A group other than G1 or G2 plots nothing.
             Select Case group
-                Case DECSLibrary.Limiter.UEL.Group.G1
-                    PlotUELDataWithOption(DECSLibrary.Limiter.UEL.Group.G1, CurveOption1)
-                Case DECSLibrary.Limiter.UEL.Group.G2
-                    PlotUELDataWithOption(DECSLibrary.Limiter.UEL.Group.G2, CurveOption2)
+                Case DECSLibrary.Limiter.UEL.Group.Primary
+                    PlotUELDataWithOption(DECSLibrary.Limiter.UEL.Group.Primary, CurveOption1)
+                Case DECSLibrary.Limiter.UEL.Group.Secondary
+                    PlotUELDataWithOption(DECSLibrary.Limiter.UEL.Group.Secondary, CurveOption2)
             End Select
 
         End Sub

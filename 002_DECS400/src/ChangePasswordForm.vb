@@ -12,7 +12,7 @@ Public Class ChangePasswordForm
     Private Const _PASSWORD_CHANGED As String = "Password Changed"
     Private Const _PASSWORD_NOT_CHANGED As String = "Password Not Changed"
 
-    Private _accessLevel As PasswordAccessLevel = PasswordAccessLevel.Global
+    Private _accessLevel As Communications.PasswordAccessLevel = Communications.PasswordAccessLevel.Global
 
     Public Sub New()
         ' This call is required by the Windows Form Designer.
@@ -131,9 +131,9 @@ Public Class ChangePasswordForm
     ''' </summary>
     Private Sub uiAccessLevelGlobal_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiAccessLevelGlobal.CheckedChanged
         If uiAccessLevelGlobal.Checked Then
-            Me._accessLevel = PasswordAccessLevel.Global
+            Me._accessLevel = Communications.PasswordAccessLevel.Global
         Else
-            Me._accessLevel = PasswordAccessLevel.Settings
+            Me._accessLevel = Communications.PasswordAccessLevel.Settings
         End If
     End Sub
     Private Sub ml_UpdateControls()

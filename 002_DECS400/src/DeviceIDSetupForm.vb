@@ -127,10 +127,10 @@ Public Class DeviceIDSetupForm
 
     Private Sub SendIDInfoToDevice()
 
-        Dim accessLevel As PasswordAccessLevel = AppUtils.Comm.GetDeviceAccessLevel()
+        Dim accessLevel As Communications.PasswordAccessLevel = AppUtils.Comm.GetDeviceAccessLevel()
         ' The password prompt is skipped only at the Global access level. Otherwise a failed or
         ' cancelled prompt ends the update before any command is sent.
-        If accessLevel <> PasswordAccessLevel.Global Then
+        If accessLevel <> Communications.PasswordAccessLevel.Global Then
             If AppUtils.Comm.AskUserForPassword(AppScreens.MainMDI) = False Then
 
                 Dim msg As String = MLString.ml_string(1358, "You do not have permission to update device information.")

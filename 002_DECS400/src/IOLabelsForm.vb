@@ -10,7 +10,7 @@ Public Class IOLabelsForm
     ' format for thread names should be:  (Form abbreviation)_(Thread description)
     Private Const _THREAD_NAME As String = "IOLabelsForm_THREAD"
     Private Const _THREAD_PRIORITY As ThreadPriority = ThreadPriority.Lowest
-    Private WithEvents _RefreshThread As RefreshTask
+    Private WithEvents _RefreshThread As Refresh.RefreshTask
     Private _pauseRefreshTask As Boolean
 
     Sub New()
@@ -43,7 +43,7 @@ Public Class IOLabelsForm
         Try
             InitControls()
 
-            _RefreshThread = New RefreshTask(Me, Nothing, 250)
+            _RefreshThread = New Refresh.RefreshTask(Me, Nothing, 250)
             _RefreshThread.Thread.Name = _THREAD_NAME
             _RefreshThread.Thread.Priority = _THREAD_PRIORITY
             ' Name and priority are set before Start, while the thread is not yet running.

@@ -391,7 +391,7 @@ Partial Public Class LimiterForm
     ''' no replot. Calling this method again would attach every handler a second time.
     ''' </summary>
     Private Sub InitTakeoverOEL()
-        TakeoverOEL = New AppTakeoverOEL(chkOffline.Checked, chkOnline.Checked, chkOffline2.Checked, chkOnline2.Checked)
+        TakeoverOEL = New AppLimiter.AppTakeoverOEL(chkOffline.Checked, chkOnline.Checked, chkOffline2.Checked, chkOnline2.Checked)
 
         With TakeoverOEL
             ' The panes are styled before any data is plotted into them.
@@ -399,8 +399,8 @@ Partial Public Class LimiterForm
             CreateGraph_OEL1(TakeoverOEL2.GraphPane)
             .CursorInterval(TakeoverOEL1.GraphPane, 0.0)
             .CursorInterval(TakeoverOEL2.GraphPane, 0.0)
-            .PlotTakeoverOELData(Limiter.TakeoverOEL.Group.Group1)
-            .PlotTakeoverOELData(Limiter.TakeoverOEL.Group.Group2)
+            .PlotTakeoverOELData(Limiter.TakeoverOEL.Group.Primary)
+            .PlotTakeoverOELData(Limiter.TakeoverOEL.Group.Secondary)
             AddHandler txtOfflineIMax.Enter, AddressOf .IMax1_Enter
             AddHandler txtOnlineIMax.Enter, AddressOf .IMax1_Enter
             AddHandler chkOffline.CheckedChanged, AddressOf T_OEL_CheckBox1_CheckedChanged
@@ -428,10 +428,10 @@ Partial Public Class LimiterForm
         CreateGraph_UEL1(uiUELChart2.GraphPane)
 
         ' Both groups start on Customized curves.
-        UEL = New AppUEL(Limiter.UEL.CurveOptions.Customized, Limiter.UEL.CurveOptions.Customized)
+        UEL = New AppLimiter.AppUEL(Limiter.UEL.CurveOptions.Custom, Limiter.UEL.CurveOptions.Custom)
         With UEL
-            .PlotUELData(Limiter.UEL.Group.Group1)
-            .PlotUELData(Limiter.UEL.Group.Group2)
+            .PlotUELData(Limiter.UEL.Group.Primary)
+            .PlotUELData(Limiter.UEL.Group.Secondary)
         End With
 
         uiUelStyle.Items.Clear()
@@ -490,11 +490,11 @@ Partial Public Class LimiterForm
         Try
             With TakeoverOEL
                 Select Case p_Group
-                    Case Limiter.TakeoverOEL.Group.Group1
+                    Case Limiter.TakeoverOEL.Group.Primary
                         .RefreshSeries(TakeoverOEL1.GraphPane, p_Group, p_Series, XData, YData)
                         TakeoverOEL1.AxisChange()
                         TakeoverOEL1.Invalidate()
-                    Case Limiter.TakeoverOEL.Group.Group2
+                    Case Limiter.TakeoverOEL.Group.Secondary
                         .RefreshSeries(TakeoverOEL2.GraphPane, p_Group, p_Series, XData, YData)
                         TakeoverOEL2.AxisChange()
                         TakeoverOEL2.Invalidate()
@@ -515,18 +515,18 @@ Partial Public Class LimiterForm
             'Format from settings file and refresh
             Dim logStringFormat As Integer
             Select Case p_Group
-                Case Limiter.TakeoverOEL.Group.Group1
+                Case Limiter.TakeoverOEL.Group.Primary
                     logStringFormat = 19
-                Case Limiter.TakeoverOEL.Group.Group2
+                Case Limiter.TakeoverOEL.Group.Secondary
                     logStringFormat = 229
             End Select
             Dim fmt1 As String = AppUtils.AppSettingsUtils.GetFormat("LMT", logStringFormat)
             Dim OffValue As String = Format(.GetIMaxOffline(p_Group, True), fmt1)
 
             Select Case p_Group
-                Case Limiter.TakeoverOEL.Group.Group1
+                Case Limiter.TakeoverOEL.Group.Primary
                     logStringFormat = 22
-                Case Limiter.TakeoverOEL.Group.Group2
+                Case Limiter.TakeoverOEL.Group.Secondary
                     logStringFormat = 232
             End Select
 
@@ -540,10 +540,10 @@ Partial Public Class LimiterForm
     Private Sub RefreshIMaxControls(ByVal p_Group As Limiter.TakeoverOEL.Group, ByVal p_OffValue As String, ByVal p_OnValue As String)
         'update display controls of the given group
         Select Case p_Group
-            Case Limiter.TakeoverOEL.Group.Group1
+            Case Limiter.TakeoverOEL.Group.Primary
                 txtOfflineIMax.Text = p_OffValue
                 txtOnlineIMax.Text = p_OnValue
-            Case Limiter.TakeoverOEL.Group.Group2
+            Case Limiter.TakeoverOEL.Group.Secondary
                 txtOfflineIMax2.Text = p_OffValue
                 txtOnlineIMax2.Text = p_OnValue
         End Select
@@ -559,7 +559,7 @@ Partial Public Class LimiterForm
         With TakeoverOEL
             .DisplayOffline = chkOffline.Checked
             .DisplayOnline = chkOnline.Checked
-            .PlotTakeoverOELData(Limiter.TakeoverOEL.Group.Group1)
+            .PlotTakeoverOELData(Limiter.TakeoverOEL.Group.Primary)
         End With
     End Sub
 #End Region
@@ -571,7 +571,7 @@ Partial Public Class LimiterForm
         With TakeoverOEL
             .DisplayOffline2 = chkOffline2.Checked
             .DisplayOnline2 = chkOnline2.Checked
-            .PlotTakeoverOELData(Limiter.TakeoverOEL.Group.Group2)
+            .PlotTakeoverOELData(Limiter.TakeoverOEL.Group.Secondary)
         End With
 
     End Sub
@@ -618,11 +618,11 @@ Partial Public Class LimiterForm
 #Region "Tab Control 2"
     Private Sub uiCurveSelection1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiCurveSelection1.SelectedIndexChanged
         UEL.CurveOption1 = uiCurveSelection1.SelectedIndex
-        UEL.PlotUELData(Limiter.UEL.Group.Group1)
+        UEL.PlotUELData(Limiter.UEL.Group.Primary)
     End Sub
     Private Sub uiCurveSelection2_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiCurveSelection2.SelectedIndexChanged
         UEL.CurveOption2 = uiCurveSelection2.SelectedIndex
-        UEL.PlotUELData(Limiter.UEL.Group.Group2)
+        UEL.PlotUELData(Limiter.UEL.Group.Secondary)
     End Sub
 
 #End Region
@@ -631,11 +631,11 @@ Partial Public Class LimiterForm
         Try
             With UEL
                 Select Case group
-                    Case Limiter.UEL.Group.Group1
+                    Case Limiter.UEL.Group.Primary
                         .RefreshSeries(uiUELChart1.GraphPane, group, series, curveOption, xData, yData)
                         uiUELChart1.AxisChange()
                         uiUELChart1.Invalidate()
-                    Case Limiter.UEL.Group.Group2
+                    Case Limiter.UEL.Group.Secondary
                         .RefreshSeries(uiUELChart2.GraphPane, group, series, curveOption, xData, yData)
                         uiUELChart2.AxisChange()
                         uiUELChart2.Invalidate()
@@ -671,7 +671,7 @@ Partial Public Class LimiterForm
     ''' </summary>
     Private Sub OelScalingParamsEnable()
         Select Case uiOelStyle.SelectedIndex
-            Case OelStyle.SummingPoint
+            Case AppLimiter.OelStyle.SummingPoint
                 If uiOelScalingEnable.Checked Then
                     EnableSummingPointParams(True, uiSummingPointOelScaling.Controls)
                     EnableSummingPointParams(False, uiTakeoverOelScaling.Controls)
@@ -679,7 +679,7 @@ Partial Public Class LimiterForm
                     EnableSummingPointParams(False, uiSummingPointOelScaling.Controls)
                     EnableSummingPointParams(False, uiTakeoverOelScaling.Controls)
                 End If
-            Case OelStyle.Takeover
+            Case AppLimiter.OelStyle.Takeover
                 If uiOelScalingEnable.Checked Then
                     EnableSummingPointParams(True, uiTakeoverOelScaling.Controls)
                     EnableSummingPointParams(False, uiSummingPointOelScaling.Controls)

@@ -69,7 +69,7 @@ Partial Public Class LimiterForm
             AppUtils.AppSettingsUtils.SetCurrent(uiKVar5_2, _kvar5_2val)
             ' Replots only after all four points are set, so the curve is drawn from the restored
             ' values.
-            UEL.PlotUELData(Limiter.UEL.Group.TWO)
+            UEL.PlotUELData(Limiter.UEL.Group.Secondary)
 
         End If
     End Sub
@@ -97,7 +97,7 @@ Partial Public Class LimiterForm
             uiKVar5_2.Text = "0"
             AppUtils.AppSettingsUtils.SetCurrent(uiKvar5_2, "0")
             ' Replots after zeroing, so points 4 and 5 are drawn at 0.
-            UEL.PlotUELData(Limiter.UEL.Group.TWO)
+            UEL.PlotUELData(Limiter.UEL.Group.Secondary)
         end if
     End Sub
 
@@ -120,7 +120,7 @@ Partial Public Class LimiterForm
             AppUtils.AppSettingsUtils.SetCurrent(uiKw5_1, "0")
             uiKVar5_1.Text = "0"
             AppUtils.AppSettingsUtils.SetCurrent(uiKvar5_1, "0")
-            UEL.PlotUELData(Limiter.UEL.Group.ONE)
+            UEL.PlotUELData(Limiter.UEL.Group.Primary)
         End If
     End Sub
 
@@ -138,7 +138,7 @@ Partial Public Class LimiterForm
             AppUtils.AppSettingsUtils.SetCurrent(uiKw5_1, _kw5_1val)
             uiKVar5_1.Text = (_kvar5_1val / AppUtils.AppSettingsUtils.GetScale(uiKVar5_1))
             AppUtils.AppSettingsUtils.SetCurrent(uiKVar5_1, _kvar5_1val)
-            UEL.PlotUELData(Limiter.UEL.Group.ONE)
+            UEL.PlotUELData(Limiter.UEL.Group.Primary)
         End If
     End Sub
 

@@ -530,7 +530,7 @@ Public Class RTMFreqResponseForm
 	End Sub
 
 	Public Sub RefreshControls()
-		Dim objRefresh As RefreshMethods = New RefreshMethods
+		Dim objRefresh As Refresh.RefreshMethods = New Refresh.RefreshMethods
 		Dim Ctl2 As Control
 
 		For Each Ctl As Control In Me.Controls

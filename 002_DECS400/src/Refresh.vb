@@ -658,8 +658,8 @@ Public Class Refresh
             Dim table As String
 
             Try
-                table = GetTable(ctl)
-                tableNdx = GetTableNdx(ctl)
+                table = SettingsUtilities.GetTable(ctl)
+                tableNdx = SettingsUtilities.GetTableNdx(ctl)
 
                 ' Controls without a table or index carry no setting binding and are left
                 ' untouched.
@@ -747,7 +747,7 @@ Public Class Refresh
         End Sub
 
         Private Sub HandleRefreshException(ByVal sender As Object, ByVal ex As Exception)
-            Dim sTitle As String = MLString.ml_string(1637, "Shutdown Exception! ==> ") & GetTable(sender) & "." & GetTableNdx(sender)
+            Dim sTitle As String = MLString.ml_string(1637, "Shutdown Exception! ==> ") & SettingsUtilities.GetTable(sender) & "." & SettingsUtilities.GetTableNdx(sender)
             Dim sexMess As String = ex.Message & ControlChars.NewLine & ControlChars.NewLine & ex.StackTrace
             Dim dr As DialogResult
             ' This modal box is shown from the refresh thread, and the walk stays blocked

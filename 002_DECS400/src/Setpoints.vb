@@ -197,7 +197,7 @@ Public Class Setpoints
 		' Reads the FCR setpoint maximum just set by UpdateSetpoints, so it must run after that
 		' call. CInt rounds it.
 		Dim IscR As Integer = CInt(AppObjects.AppUtils.Settings(_SETPOINT)("51").Max)
-		Dim takeOverOEL As New DECSLogic.AppLimiter.AppTakeoverOEL
+		Dim takeOverOEL As New AppLimiter.AppTakeoverOEL
 
 		takeOverOEL.HandleFcrSetpointChange(IscR)
 		takeOverOEL = Nothing

@@ -358,8 +358,8 @@ Partial Public Class SettingsAdjustForm
 			' Only a box with a non-empty Tag is refilled. Without a Tag the box is enabled or
 			' disabled and its text is left alone.
 			If (.Tag <> "") Then
-				Dim tableName As String = GetTable(txtBox)
-				Dim tableNdx As String = GetTableNdx(txtBox)
+				Dim tableName As String = SettingsUtilities.GetTable(txtBox)
+				Dim tableNdx As String = SettingsUtilities.GetTableNdx(txtBox)
 
 				' The shown value is the stored current value divided by its scale, then
 				' formatted. For example, current 250, scale 10 and format "0.0" show "25.0". Both

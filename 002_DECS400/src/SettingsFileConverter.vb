@@ -1059,7 +1059,7 @@ Public Class SettingsFileConverter
     ''' bits. Indexes up to 31 are used, so the binary string must be 32 characters long.
     ''' </summary>
     Private Function RemapContactInputs(ByVal decs300Val As Integer) As Integer
-        Dim cval As String = UInt32ToBinary(decs300Val)
+        Dim cval As String = ApplicationUtilities.UInt32ToBinary(decs300Val)
         Dim DECS300Array As Array = cval.ToCharArray()
         Dim DECS400Array As Array = cval.ToCharArray()
         'Internal Oscillator = Input A
@@ -1084,7 +1084,7 @@ Public Class SettingsFileConverter
         Dim lbox As New Object
         ' The rebuilt bit string is turned back into an integer, then passed through
         ' ConvertPCToUnitVal for LGT setting 2.
-        decs300Val = BinaryToDec(newVal)
+        decs300Val = ApplicationUtilities.BinaryToDec(newVal)
         decs300Val = ct.ConvertPCToUnitVal(lbox, "LGT", "2", decs300Val, _decs400settings.Settings)
 
         Return decs300Val
@@ -1099,7 +1099,7 @@ Public Class SettingsFileConverter
         Dim datain As New PLCData
         Dim dataout As New PLCData
 
-        Dim cval As String = UInt32ToBinary(decs300Val)
+        Dim cval As String = ApplicationUtilities.UInt32ToBinary(decs300Val)
         Dim DECS300Array As Array = cval.ToCharArray()
         Dim DECS400Array As Array = cval.ToCharArray()
         DECS400Array(31) = DECS300Array(26) 'VarSelect1
@@ -1131,7 +1131,7 @@ Public Class SettingsFileConverter
         Dim newVal As String = New String(DECS400Array)
         Dim ct As New CheckedListBoxUtilities
         Dim lbox As New Object
-        decs300Val = BinaryToDec(newVal)
+        decs300Val = ApplicationUtilities.BinaryToDec(newVal)
         ' The result is converted for LGT setting 3 before it is returned.
         decs300Val = ct.ConvertPCToUnitVal(lbox, "LGT", "3", decs300Val, _decs400settings.Settings)
         Return decs300Val
