@@ -127,10 +127,10 @@ Partial Public Class CommEthernet
         End If
     End Sub
     Private Sub InitControls()
-        InitEventHandlers(uiIPAddress1)
-        InitEventHandlers(uiIPAddress2)
-        InitEventHandlers(uiIPAddress3)
-        InitEventHandlers(uiIPAddress4)
+        AppUtils.Control.InitControlEventHandlers(uiIPAddress1)
+        AppUtils.Control.InitControlEventHandlers(uiIPAddress2)
+        AppUtils.Control.InitControlEventHandlers(uiIPAddress3)
+        AppUtils.Control.InitControlEventHandlers(uiIPAddress4)
     End Sub
 
     Private Sub Discovery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiDiscovery.Click

@@ -210,13 +210,13 @@ Public Class NTPSettings
         ' This records the state just read so that Send can tell whether the user changed it.
         _prevalue = uiEnableNTP.CheckState
         ReadAddress()
-        InitEventHandlers(uiNTP1)
-        InitEventHandlers(uiNTP2)
-        InitEventHandlers(uiNTP3)
-        InitEventHandlers(uiNTP4)
-        InitEventHandlers(uiOffsetHours)
-        InitEventHandlers(uiUpdateTime)
-        InitEventHandlers(uiEnableNTP)
+        AppUtils.Control.InitControlEventHandlers(uiNTP1)
+        AppUtils.Control.InitControlEventHandlers(uiNTP2)
+        AppUtils.Control.InitControlEventHandlers(uiNTP3)
+        AppUtils.Control.InitControlEventHandlers(uiNTP4)
+        AppUtils.Control.InitControlEventHandlers(uiOffsetHours)
+        AppUtils.Control.InitControlEventHandlers(uiUpdateTime)
+        AppUtils.Control.InitControlEventHandlers(uiEnableNTP)
         _ipaddr = AppUtils.AppSettingsUtils.GetCurrent(TABLE, IP_ADDR_NDX)
         SetIPValues(_ipaddr)
 

@@ -377,10 +377,10 @@ Public Class PIDCalculator
         InitTags()
 
         ' Initialize EventHandlers
-        InitEventHandlers(uiTd)
+        AppUtils.Control.InitControlEventHandlers(uiTd)
         ' Only Td and Kg are edited by the user. Kp, Ki and Kd are labels filled from the
         ' calculation.
-        InitEventHandlers(uiKg)
+        AppUtils.Control.InitControlEventHandlers(uiKg)
 
         ' Create tooltips.
         AppUtils.Control.CreateToolTips(ToolTip, Nothing, Me.Controls)

@@ -1,6 +1,7 @@
 Option Explicit On
 
 Imports DECS400.AppObjects
+Imports DECS400.UserSettings
 Imports DECSLibrary
 Imports ZedGraph
 
@@ -56,14 +57,14 @@ Public Class RTMBodePlotForm
 
     Private Sub InitControls()
 
-        InitEventHandlers(uiT1Phase)
-        InitEventHandlers(uiT2Phase)
-        InitEventHandlers(uiT3Phase)
-        InitEventHandlers(uiT4Phase)
-        InitEventHandlers(uiT5Phase)
-        InitEventHandlers(uiT6Phase)
-        InitEventHandlers(uiT7Phase)
-        InitEventHandlers(uiT8Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT1Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT2Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT3Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT4Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT5Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT6Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT7Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT8Phase)
     End Sub
 
     Private Sub uiClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiClose.Click

@@ -202,7 +202,7 @@ uiTimePerDiv.Items.Add(Format(33.33, "0.00") & "s")
 
 ' Setting SelectedIndex raises SelectedIndexChanged, which writes the same index back
 ' to the setting.
-uiTimePerDiv.SelectedIndex = AppUtils.AppSettingsUtils.GetCurrent("TST", SettingsGeneric.FieldEnum.FuncKey7)
+uiTimePerDiv.SelectedIndex = AppUtils.AppSettingsUtils.GetCurrent(uiTimePerDiv)
 
 SetupGraphButtons(True)
 SetupVisibleGraphs()
@@ -315,7 +315,7 @@ If (FRForm.RTMPlot) Then
 	' true; nothing inside the loop sets _RTMTimeout.
 	Do
 
-		Result = _Communications.SendCommand(AppChars.ESC)
+		Result = _Communications.SendCommand(Chr(27))
 
 		If (AppTest.TestMode) Then AppUtils.FileIO.UpdateLog("Sent ESC, Response => " & Result, "")
 
@@ -575,7 +575,7 @@ End Sub
 ''' </summary>
 Private Sub uiTimePerDiv_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles uiTimePerDiv.SelectedIndexChanged
 
-AppUtils.AppSettingsUtils.SetCurrent("TST", SettingsGeneric.FieldEnum.FuncKey7, uiTimePerDiv.SelectedIndex)
+AppUtils.AppSettingsUtils.SetCurrent(uiTimePerDiv, uiTimePerDiv.SelectedIndex)
 
 If (RTMFormMode = RTMFormModeEnum.RealTimeMode) Then
 

@@ -2,6 +2,19 @@ Partial Class UserSettings
     Public Class PhaseTimeConstants
         Inherits vbUserSettings.UserSettingsBase
 
+        ''' <summary>
+        ''' Positions in TimeConstants, in the order SavePhaseConstants stores T1 to T8.
+        ''' </summary>
+        Public Enum Index
+            One
+            Two
+            Three
+            Four
+            Five
+            Six
+            Seven
+            Eight
+        End Enum
         Public Sub New()
             MyBase.New()
         End Sub

@@ -257,7 +257,7 @@ Public Class Controls
             InitControlEventHandlers(control)
         End If
     End Sub
-    Private Sub InitControlEventHandlers(ByRef control As Control)
+    Public Sub InitControlEventHandlers(ByRef control As Control)
         If ControlInMasterEvent(control) Then
             Dim ctlType As String = control.GetType.ToString()
             Select Case ctlType
