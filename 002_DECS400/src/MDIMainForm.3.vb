@@ -691,7 +691,7 @@ Partial Public Class MDIMainForm
           SendLogicCmdFlag = False
         Else
           DoStuffAfterOpening()
-          AppObjects.AppUtils.RefreshScreen()
+          AppObjects.AppUtils.RefreshScreen(-1)
 
         End If
 

@@ -246,7 +246,7 @@ Public Class NVRAMUpgrade
         Try
 
             file = New AppSettingsFile(GetPCVersion(Application.ProductVersion))
-            file.Settings = AppUtils.Settings()
+            file.Settings = AppUtils.Settings
             AppUtils.Comm.MeteringDisabled = True
             AppUtils.Comm.MasterStopMetering = True
             btnDownloadAllSettings.Enabled = False
@@ -349,7 +349,7 @@ Public Class NVRAMUpgrade
     ''' </summary>
     Private Sub EditFactorySettings()
         Dim item As DictionaryEntry
-        For Each item In AppUtils.Settings()
+        For Each item In AppUtils.Settings
             If item.Key = "CALIB" Then
                 'Loop through Calib settings and write settings to device
                 For i As Integer = 1 To 12
@@ -387,7 +387,7 @@ Public Class NVRAMUpgrade
     ''' </summary>
     Private Sub NVRAMUpgrade_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
         Dim item As DictionaryEntry
-        For Each item In AppUtils.Settings()
+        For Each item In AppUtils.Settings
             If item.Key = "CALIB" Then
                 FactorySettings.Remove() 'Remove the factory settings.
                 Exit For

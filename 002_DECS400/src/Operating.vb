@@ -1048,7 +1048,7 @@ Public Class Operating
         Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
         Dim cboOperatingMode As ComboBox = frm.cboOperatingMode
 
-        With AppUtils.AppSettingsUtils()
+        With AppUtils.AppSettingsUtils
             Dim scale As Integer = .GetScale(_GROUP, CStr(DataParams.OPERATING_MODE_NDX))
             ' Storing the device state, scaled, keeps the stored selection equal to what the
             ' device reports. The combo's SelectedIndex is then set directly, so this must run on
@@ -1966,7 +1966,7 @@ Public Class Operating
         Dim alarm As Meter.MeterTask.AlarmBits
         Dim status As String = ""
 
-        With AppUtils.AppSettingsUtils()
+        With AppUtils.AppSettingsUtils
             For alarm = 1 To len
                 ' "/" is floating-point division, and the result is rounded when it is assigned to
                 ' an Integer. A value of 100 with a scale of 100 gives 1.

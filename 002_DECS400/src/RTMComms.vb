@@ -68,10 +68,10 @@ Public Class RTMComms
     ''' </summary>
     Public Function SendCommand(ByVal Command As String) As String
         Dim response As String = ""
-        Comm.SendCommandGetResponse(Command, response, ">", False, 0, 5000, False, True)
+        AppUtils.Comm.SendCommandGetResponse(Command, response, ">", False, 0, 5000, False, True)
         If InStr(response, "Password is required") Then
-            If Comm.AskUserForPassword(AppScreens.MainMDI) Then
-                If Comm.SendCommandGetResponse(Command, response, ">", False, 0, -1, False, True) = DecsASCIIProtocol.SendStatus.SendOK Then
+            If AppUtils.Comm.AskUserForPassword(AppScreens.MainMDI) Then
+                If AppUtils.Comm.SendCommandGetResponse(Command, response, ">", False, 0, -1, False, True) = DecsASCIIProtocol.SendStatus.SendOK Then
                     Return response
                 Else
                     Return "ERROR"
@@ -92,13 +92,13 @@ Public Class RTMComms
         Dim justStartedRTMTransaction As Boolean
         While True
             If _CommMode = RTMCommMode.RTMMonitor Then
-                If Comm.Available > 0 Then
+                If AppUtils.Comm.Available > 0 Then
 
                     BytesToRead = 1
-                    numBytesAvailable = Comm.Available
+                    numBytesAvailable = AppUtils.Comm.Available
                     If numBytesAvailable > 0 Then
                         ReDim lBuffer(numBytesAvailable - 1)
-                        Comm.Read(lBuffer, 0, lBuffer.Length)
+                        AppUtils.Comm.Read(lBuffer, 0, lBuffer.Length)
                     Else
                         ReDim lBuffer(0)
                     End If
@@ -175,7 +175,7 @@ Public Class RTMComms
 #End Region
 
     Public Sub New()
-        If Comm.IsConnected Then
+        If AppUtils.Comm.IsConnected Then
 
             ' The reader starts only if the link is connected when the object is built. Otherwise
             ' GraphData is never raised.

@@ -161,7 +161,7 @@ Call AppUtils.Control.CreateToolTips(Me.ToolTip, Nothing, Me.Controls)
 
 ' Lowest priority keeps the refresh work behind the UI; each completed cycle
 ' raises TaskCompleted.
-_RefreshThread = New Refresh.RefreshTask(Me, vbNullString, _THREAD_REFRESH_RATE)
+_RefreshThread = New Refresh.RefreshTask(Me, Nothing, _THREAD_REFRESH_RATE)
 _RefreshThread.Thread.Name = _THREAD_NAME
 _RefreshThread.Thread.Priority = Threading.ThreadPriority.Lowest
 _RefreshThread.Start()

@@ -120,7 +120,7 @@ Partial Public Class RTMForm
             Next l_iX
 
         Catch ex As Exception
-            UpdateLog("   ==> " & ex.Message & vbCrLf & ex.StackTrace, "")
+            AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & vbCrLf & ex.StackTrace, "")
         End Try
 
     End Sub
