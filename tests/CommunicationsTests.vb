@@ -16,7 +16,7 @@ End Class
 <Collection("Device port 2101")>
 Public Class CommunicationsTests
 
-    Private Const SOH As Byte = 1, EOT As Byte = 4, ACK As Byte = 6, NAK As Byte = 21
+    Private Const SOH As Byte = 1, EOT As Byte = 4, ACK As Byte = 6, NAK As Byte = 21, CAN As Byte = 24
 
     ' CRC-16/XMODEM computed here bit by bit, independent of the code under test.
     Private Shared Function Crc(ByVal data() As Byte) As Integer
@@ -41,6 +41,36 @@ Public Class CommunicationsTests
         Return packet.ToArray()
     End Function
 
+    ' Runs an XModem download by XModemFileTransfer over the Telnet class from a loopback peer that
+    ' plays the sender; returns the status and the saved file's bytes (Nothing when none was saved).
+    Private Shared Function DownloadFrom(ByVal sender As Action(Of NetworkStream), ByRef saved() As Byte) As XModemFileTransfer.TransferStatus
+        Dim listener As New TcpListener(IPAddress.Loopback, 0)
+        listener.Start()
+        Dim peer As New Thread(
+            Sub()
+                Using client As TcpClient = listener.AcceptTcpClient()
+                    client.GetStream().ReadTimeout = 20000
+                    sender(client.GetStream())
+                End Using
+            End Sub)
+        peer.IsBackground = True
+        peer.Start()
+        Dim port As New Telnet("127.0.0.1", CType(listener.LocalEndpoint, IPEndPoint).Port)
+        port.Connect()
+        Dim file As String = Path.GetTempFileName()
+        IO.File.Delete(file)
+        Try
+            Dim status As XModemFileTransfer.TransferStatus = New XModemFileTransfer(XModemProtocol.XModemCrc, port).Download(file)
+            Assert.True(peer.Join(20000))
+            saved = If(IO.File.Exists(file), IO.File.ReadAllBytes(file), Nothing)
+            Return status
+        Finally
+            port.Disconnect()
+            listener.Stop()
+            IO.File.Delete(file)
+        End Try
+    End Function
+
     <Fact>
     Public Sub XModemDownloadNaksACorruptedBlockAndSavesTheResentOne()
         Dim blocks As New List(Of Byte())
@@ -51,46 +81,45 @@ Public Class CommunicationsTests
             Next
             blocks.Add(data)
         Next
-        Dim listener As New TcpListener(IPAddress.Loopback, 0)
-        listener.Start()
         Dim replies As New List(Of Byte)
         Dim start As Integer = -1
-        Dim peer As New Thread(
-            Sub()
-                Using client As TcpClient = listener.AcceptTcpClient()
-                    Dim stream As NetworkStream = client.GetStream()
-                    stream.ReadTimeout = 20000
-                    start = stream.ReadByte()
-                    Dim sendAndWait = Sub(bytes() As Byte)
-                                          stream.Write(bytes, 0, bytes.Length)
-                                          replies.Add(CByte(stream.ReadByte()))
-                                      End Sub
-                    sendAndWait(Block(1, blocks(0), False))
-                    sendAndWait(Block(2, blocks(1), True))
-                    sendAndWait(Block(2, blocks(1), False))
-                    sendAndWait(Block(3, blocks(2), False))
-                    sendAndWait(New Byte() {EOT})
-                End Using
-            End Sub)
-        peer.IsBackground = True
-        peer.Start()
+        Dim saved() As Byte = Nothing
+        Dim status = DownloadFrom(
+            Sub(stream)
+                start = stream.ReadByte()
+                Dim sendAndWait = Sub(bytes() As Byte)
+                                      stream.Write(bytes, 0, bytes.Length)
+                                      replies.Add(CByte(stream.ReadByte()))
+                                  End Sub
+                sendAndWait(Block(1, blocks(0), False))
+                sendAndWait(Block(2, blocks(1), True))
+                sendAndWait(Block(2, blocks(1), False))
+                sendAndWait(Block(3, blocks(2), False))
+                sendAndWait(New Byte() {EOT})
+            End Sub, saved)
+        Assert.Equal(AscW("C"c), start)
+        Assert.Equal(New Byte() {ACK, NAK, ACK, ACK, ACK}, replies.ToArray())
+        Assert.Equal(XModemFileTransfer.TransferStatus.Completed, status)
+        Assert.Equal(blocks.SelectMany(Function(b) b).ToArray(), saved)
+    End Sub
 
-        Dim port As New Telnet("127.0.0.1", CType(listener.LocalEndpoint, IPEndPoint).Port)
-        port.Connect()
-        Dim file As String = Path.GetTempFileName()
-        Try
-            Dim transfer As New XModemFileTransfer(XModemProtocol.XModemCrc, port)
-            Dim status As XModemFileTransfer.TransferStatus = transfer.Download(file)
-            Assert.True(peer.Join(20000))
-            Assert.Equal(AscW("C"c), start)
-            Assert.Equal(New Byte() {ACK, NAK, ACK, ACK, ACK}, replies.ToArray())
-            Assert.Equal(XModemFileTransfer.TransferStatus.Completed, status)
-            Assert.Equal(blocks.SelectMany(Function(b) b).ToArray(), IO.File.ReadAllBytes(file))
-        Finally
-            port.Disconnect()
-            listener.Stop()
-            IO.File.Delete(file)
-        End Try
+    <Fact>
+    Public Sub XModemDownloadCancelledByThePeerSavesNothing()
+        Dim saved() As Byte = Nothing
+        Dim reply As Integer = -1
+        Dim status = DownloadFrom(
+            Sub(stream)
+                stream.ReadByte()
+                Dim data(127) As Byte
+                Dim bytes() As Byte = Block(1, data, False)
+                stream.Write(bytes, 0, bytes.Length)
+                stream.ReadByte()
+                stream.Write(New Byte() {CAN, CAN}, 0, 2)
+                reply = stream.ReadByte()
+            End Sub, saved)
+        Assert.Equal(XModemFileTransfer.TransferStatus.CanceledByRemote, status)
+        Assert.Equal(ACK, reply)
+        Assert.Null(saved)
     End Sub
 
     <Fact>
