@@ -23,7 +23,8 @@ Partial Class PrintForm
     Friend WithEvents uiZoomOut As System.Windows.Forms.ToolStripButton
     Friend WithEvents uiZoomIn As System.Windows.Forms.ToolStripButton
     Friend WithEvents uiClose As System.Windows.Forms.ToolStripButton
-    Friend WithEvents uiPreview As System.Windows.Forms.PrintPreviewControl
+    Friend WithEvents uiPreview As System.Windows.Forms.Panel
+    Friend WithEvents uiPageImage As System.Windows.Forms.PictureBox
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
@@ -36,8 +37,11 @@ Partial Class PrintForm
         Me.uiZoomOut = New System.Windows.Forms.ToolStripButton()
         Me.uiZoomIn = New System.Windows.Forms.ToolStripButton()
         Me.uiClose = New System.Windows.Forms.ToolStripButton()
-        Me.uiPreview = New System.Windows.Forms.PrintPreviewControl()
+        Me.uiPreview = New System.Windows.Forms.Panel()
+        Me.uiPageImage = New System.Windows.Forms.PictureBox()
         Me.uiToolStrip.SuspendLayout()
+        Me.uiPreview.SuspendLayout()
+        CType(Me.uiPageImage, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'uiToolStrip
@@ -85,12 +89,22 @@ Partial Class PrintForm
         '
         'uiPreview
         '
-        Me.uiPreview.AutoZoom = True
+        Me.uiPreview.AutoScroll = True
+        Me.uiPreview.BackColor = System.Drawing.Color.Gray
+        Me.uiPreview.Controls.Add(Me.uiPageImage)
         Me.uiPreview.Dock = System.Windows.Forms.DockStyle.Fill
         Me.uiPreview.Location = New System.Drawing.Point(0, 25)
         Me.uiPreview.Name = "uiPreview"
         Me.uiPreview.Size = New System.Drawing.Size(784, 537)
         Me.uiPreview.TabIndex = 1
+        '
+        'uiPageImage
+        '
+        Me.uiPageImage.BackColor = System.Drawing.Color.White
+        Me.uiPageImage.Location = New System.Drawing.Point(10, 10)
+        Me.uiPageImage.Name = "uiPageImage"
+        Me.uiPageImage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.uiPageImage.TabStop = False
         '
         'PrintForm
         '
@@ -104,6 +118,8 @@ Partial Class PrintForm
         Me.Text = "Print Preview"
         Me.uiToolStrip.ResumeLayout(False)
         Me.uiToolStrip.PerformLayout()
+        Me.uiPreview.ResumeLayout(False)
+        CType(Me.uiPageImage, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
