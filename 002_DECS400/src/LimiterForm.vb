@@ -79,10 +79,10 @@ Partial Public Class LimiterForm
     Friend WithEvents LinkLabel14 As LinkLabel
     Friend WithEvents chkVARL As CheckBox
 
-    Friend WithEvents Label39 As Label
-    Friend WithEvents Label38 As Label
-    Friend WithEvents Label34 As Label
-    Friend WithEvents Label15 As Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
 
     Private components As System.ComponentModel.IContainer
 

@@ -476,7 +476,7 @@ Partial Public Class RTMForm
 
     End Sub
 
-    Public Sub SetText(ByRef ctl As Label, ByVal txt As String)
+    Public Sub SetText(ByRef ctl As System.Windows.Forms.Label, ByVal txt As String)
         ' InvokeRequired required compares the thread ID of the
         ' calling thread to the thread ID of the creating thread.
         ' If these threads are different, it returns true.
