@@ -48,7 +48,7 @@ Partial Public Class CommEthernet
                 AppObjects.AppUtils.Comm.CommSettings.Save()
 
                 ' try to connect now
-                AppObjects.AppUtils.Comm.Connect(Communications.ICommunicationPort.ConnectionMethod.Ethernet, IPAddress, "COM1", 9600)
+                AppObjects.AppUtils.Comm.Connect(Global.Communications.ICommunicationPort.ConnectionMethod.Ethernet, IPAddress, "COM1", 9600)
             End If
 
         Catch ex As Exception
@@ -127,10 +127,10 @@ Partial Public Class CommEthernet
         End If
     End Sub
     Private Sub InitControls()
-        InitEventHandlers(uiIPAddress1)
-        InitEventHandlers(uiIPAddress2)
-        InitEventHandlers(uiIPAddress3)
-        InitEventHandlers(uiIPAddress4)
+        AppUtils.Control.InitControlEventHandlers(uiIPAddress1)
+        AppUtils.Control.InitControlEventHandlers(uiIPAddress2)
+        AppUtils.Control.InitControlEventHandlers(uiIPAddress3)
+        AppUtils.Control.InitControlEventHandlers(uiIPAddress4)
     End Sub
 
     Private Sub Discovery_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiDiscovery.Click

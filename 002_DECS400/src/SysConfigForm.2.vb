@@ -181,7 +181,7 @@ Partial Public Class SysConfigForm
 
     Public Sub InitAuxInputControls()
         ' Added for compatibility with older versions of firmware
-        Dim v As String = AppObjects.AppUtils.Settings.Item("FIRMWARE").Item(IDNumber.FirmwareVersion).Current
+        Dim v As String = AppObjects.AppUtils.Settings.Item("FIRMWARE").Item(FirmwareIndex.APP).Current
         Dim val() As String
         val = v.Split(".")
         ' The version string needs at least five dot-separated fields, and the fifth is converted
@@ -546,7 +546,7 @@ Partial Public Class SysConfigForm
 
         ' The cast needs ScnHdl to return a SettingsAdjustForm. With no selection (-1) the
         ' underfrequency settings are disabled.
-        helper = CType(AppObjects.AppScreens.ScnHdl(AppObjects.AppScreens.ScnName.SettingsAdjust), SettingsAdjustForm)
+        helper = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.SETADJUST)), SettingsAdjustForm)
         If CustomComboBox1.SelectedIndex = 0 Then
             helper.UnderfrequencySettingsEnabled(True)
         Else
@@ -561,7 +561,7 @@ Partial Public Class SysConfigForm
     Public Sub LimiterSettings()
         Dim helper As SettingsAdjustForm
 
-        helper = CType(AppObjects.AppScreens.ScnHdl(AppObjects.AppScreens.ScnName.SettingsAdjust), SettingsAdjustForm)
+        helper = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.SETADJUST)), SettingsAdjustForm)
         If CustomComboBox1.SelectedIndex = 0 Then
             helper.UnderfrequencySettingsEnabled(True)
         Else
