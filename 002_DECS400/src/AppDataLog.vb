@@ -450,7 +450,7 @@ Public Class AppDataLog
     End Sub
 
     Public Sub ComboBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim cbo As CustomComboBox = CType(sender, CustomComboBox)
+        Dim cbo As ComboBox = CType(sender, ComboBox)
         'Generic routine to handle comboboxes
 
         AppUtils.Control.SetFocusedControl(cbo)
@@ -493,7 +493,8 @@ Public Class AppDataLog
         If table = "" Or index = "" Then
             Exit Sub
         End If
-        Dim cbo As CustomComboBox = CType(sender, CustomComboBox)
+        ' Mode triggers are plain combo boxes as well as CustomComboBoxes.
+        Dim cbo As ComboBox = CType(sender, ComboBox)
 
         Dim v As Integer = 0
         AppUtils.Control.PreValue = CType(cbo, ComboBox).SelectedIndex
@@ -508,12 +509,12 @@ Public Class AppDataLog
             AppUtils.Special.SetSpecial(table, index, v)
             ' A change caused by a refresh from the settings is stored but not sent. The flag
             ' is cleared below, so the next change by the user is sent.
-            If Not CType(cbo, CustomComboBox).SelectedIndexRefreshed Then
+            If Not (TypeOf cbo Is CustomComboBox AndAlso CType(cbo, CustomComboBox).SelectedIndexRefreshed) Then
                 SendData_Handler(sender, table, index)
             End If
             AppUtils.Control.PreValue = v
         End If
-        CType(cbo, CustomComboBox).SelectedIndexRefreshed = False 'reset newly added property
+        If TypeOf cbo Is CustomComboBox Then CType(cbo, CustomComboBox).SelectedIndexRefreshed = False 'reset newly added property
 
     End Sub
 

@@ -458,14 +458,14 @@ Public Class RTMBodePlotForm
                     phaseConst.TimeConstants(i) = phaseConst.TimeConstants(i).Replace(".", (0.5).ToString("0.0").Substring(1, 1))
                 Next
             End If
-            uiT1Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.One)
-            uiT2Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Two)
-            uiT3Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Three)
-            uiT4Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Four)
-            uiT5Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Five)
-            uiT6Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Six)
-            uiT7Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Seven)
-            uiT8Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Eight)
+            uiT1Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.One)
+            uiT2Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Two)
+            uiT3Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Three)
+            uiT4Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Four)
+            uiT5Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Five)
+            uiT6Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Six)
+            uiT7Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Seven)
+            uiT8Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Eight)
         End If
 
         If readError Then

@@ -2,7 +2,7 @@ Public Class SerialNumberMessage
 
     Private Sub btnSubmit_Click(sender As Object, e As EventArgs) Handles btnSubmit.Click
         ' Any mismatch, empty input included, closes with Cancel; the user gets no retry.
-        If uiSerialNumber.Text = AppObjects.AppUtils.Settings("FIRMWARE")(r_DECS_FIRMWARE.SERIAL_NUMBER).Current Then
+        If uiSerialNumber.Text = AppObjects.AppUtils.Settings("FIRMWARE")(BuildInfo.FirmwareIndex.SERIAL).Current Then
             Me.DialogResult = Windows.Forms.DialogResult.OK
         Else
             Me.DialogResult = Windows.Forms.DialogResult.Cancel

@@ -181,7 +181,7 @@ Partial Public Class SysConfigForm
 
     Public Sub InitAuxInputControls()
         ' Added for compatibility with older versions of firmware
-        Dim v As String = AppObjects.AppUtils.Settings.Item("FIRMWARE").Item(IDNumber.FirmwareVersion).Current
+        Dim v As String = AppObjects.AppUtils.Settings.Item("FIRMWARE").Item(BuildInfo.FirmwareIndex.APP).Current
         Dim val() As String
         val = v.Split(".")
         ' The version string needs at least five dot-separated fields, and the fifth is converted

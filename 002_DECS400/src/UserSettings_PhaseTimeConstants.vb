@@ -11,6 +11,20 @@ Partial Class UserSettings
         End Sub
 
         ''' <summary>
+        ''' Positions in TimeConstants of the phase time constants T1 to T8.
+        ''' </summary>
+        Public Enum Index
+            One = 0
+            Two
+            Three
+            Four
+            Five
+            Six
+            Seven
+            Eight
+        End Enum
+
+        ''' <summary>
         ''' Nothing until it is assigned, and the getter returns the same array, so changes a caller
         ''' makes to it change the stored constants.
         ''' </summary>
