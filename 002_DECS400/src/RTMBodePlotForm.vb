@@ -1,6 +1,7 @@
 Option Explicit On
 
 Imports DECS400.AppObjects
+Imports DECS400.UserSettings
 Imports DECSLibrary
 Imports ZedGraph
 
@@ -56,14 +57,14 @@ Public Class RTMBodePlotForm
 
     Private Sub InitControls()
 
-        InitEventHandlers(uiT1Phase)
-        InitEventHandlers(uiT2Phase)
-        InitEventHandlers(uiT3Phase)
-        InitEventHandlers(uiT4Phase)
-        InitEventHandlers(uiT5Phase)
-        InitEventHandlers(uiT6Phase)
-        InitEventHandlers(uiT7Phase)
-        InitEventHandlers(uiT8Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT1Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT2Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT3Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT4Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT5Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT6Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT7Phase)
+        AppUtils.Control.InitControlEventHandlers(uiT8Phase)
     End Sub
 
     Private Sub uiClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiClose.Click
@@ -458,14 +459,14 @@ Public Class RTMBodePlotForm
                     phaseConst.TimeConstants(i) = phaseConst.TimeConstants(i).Replace(".", (0.5).ToString("0.0").Substring(1, 1))
                 Next
             End If
-            uiT1Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.One)
-            uiT2Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Two)
-            uiT3Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Three)
-            uiT4Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Four)
-            uiT5Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Five)
-            uiT6Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Six)
-            uiT7Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Seven)
-            uiT8Phase.Text = phaseConst.TimeConstants(UserSettings.PhaseTimeConstants.Index.Eight)
+            uiT1Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.One)
+            uiT2Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Two)
+            uiT3Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Three)
+            uiT4Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Four)
+            uiT5Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Five)
+            uiT6Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Six)
+            uiT7Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Seven)
+            uiT8Phase.Text = phaseConst.TimeConstants(PhaseTimeConstants.Index.Eight)
         End If
 
         If readError Then

@@ -161,7 +161,7 @@ Call AppUtils.Control.CreateToolTips(Me.ToolTip, Nothing, Me.Controls)
 
 ' Lowest priority keeps the refresh work behind the UI; each completed cycle
 ' raises TaskCompleted.
-_RefreshThread = New Refresh.RefreshTask(Me, vbNullString, _THREAD_REFRESH_RATE)
+_RefreshThread = New Refresh.RefreshTask(Me, Nothing, _THREAD_REFRESH_RATE)
 _RefreshThread.Thread.Name = _THREAD_NAME
 _RefreshThread.Thread.Priority = Threading.ThreadPriority.Lowest
 _RefreshThread.Start()
@@ -202,7 +202,7 @@ uiTimePerDiv.Items.Add(Format(33.33, "0.00") & "s")
 
 ' Setting SelectedIndex raises SelectedIndexChanged, which writes the same index back
 ' to the setting.
-uiTimePerDiv.SelectedIndex = AppUtils.AppSettingsUtils.GetCurrent("TST", SettingsGeneric.FieldEnum.FuncKey7)
+uiTimePerDiv.SelectedIndex = AppUtils.AppSettingsUtils.GetCurrent(uiTimePerDiv)
 
 SetupGraphButtons(True)
 SetupVisibleGraphs()
@@ -315,7 +315,7 @@ If (FRForm.RTMPlot) Then
 	' true; nothing inside the loop sets _RTMTimeout.
 	Do
 
-		Result = _Communications.SendCommand(AppChars.ESC)
+		Result = _Communications.SendCommand(Chr(27))
 
 		If (AppTest.TestMode) Then AppUtils.FileIO.UpdateLog("Sent ESC, Response => " & Result, "")
 
@@ -575,7 +575,7 @@ End Sub
 ''' </summary>
 Private Sub uiTimePerDiv_SelectedIndexChanged(sender As Object, e As System.EventArgs) Handles uiTimePerDiv.SelectedIndexChanged
 
-AppUtils.AppSettingsUtils.SetCurrent("TST", SettingsGeneric.FieldEnum.FuncKey7, uiTimePerDiv.SelectedIndex)
+AppUtils.AppSettingsUtils.SetCurrent(uiTimePerDiv, uiTimePerDiv.SelectedIndex)
 
 If (RTMFormMode = RTMFormModeEnum.RealTimeMode) Then
 

@@ -2,19 +2,11 @@ Partial Class UserSettings
     Public Class PhaseTimeConstants
         Inherits vbUserSettings.UserSettingsBase
 
-        Public Sub New()
-            MyBase.New()
-        End Sub
-
-        Public Sub New(ByVal storageOption As vbUserSettings.UserStorageOption)
-            MyBase.New(storageOption)
-        End Sub
-
         ''' <summary>
-        ''' Positions in TimeConstants of the phase time constants T1 to T8.
+        ''' Positions in TimeConstants, in the order SavePhaseConstants stores T1 to T8.
         ''' </summary>
         Public Enum Index
-            One = 0
+            One
             Two
             Three
             Four
@@ -23,6 +15,13 @@ Partial Class UserSettings
             Seven
             Eight
         End Enum
+        Public Sub New()
+            MyBase.New()
+        End Sub
+
+        Public Sub New(ByVal storageOption As vbUserSettings.UserStorageOption)
+            MyBase.New(storageOption)
+        End Sub
 
         ''' <summary>
         ''' Nothing until it is assigned, and the getter returns the same array, so changes a caller
