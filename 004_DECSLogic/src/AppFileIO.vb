@@ -18,7 +18,7 @@ Public Class AppFileIO
 
     'The name of the underlying assembly that provides resources for strings.
     Public Const RESOURCE_ASSEMBLY_NAME As String = "DECSLogic"
-    Public Const RESOURCE_FILE_NAME As String = "IONames"
+    Public Const RESOURCE_FILE_NAME As String = "ionames"
     Public Const SAVE_RESULTS_SUCCESSFUL As String = "Successfully Saved"
 
     Public Enum FileCompareResults
@@ -38,7 +38,7 @@ Public Class AppFileIO
     Private Sub InitLogicResources()
         Try
             _myOtherAssembly = [Assembly].Load(RESOURCE_ASSEMBLY_NAME)
-            _myManager = New ResourceManager(String.Format("{0}.IONames", RESOURCE_ASSEMBLY_NAME), _myOtherAssembly)
+            _myManager = New ResourceManager(String.Format("{0}.{1}", RESOURCE_ASSEMBLY_NAME, RESOURCE_FILE_NAME), _myOtherAssembly)
             _cultureInfo = Thread.CurrentThread.CurrentUICulture
         Catch ex As Exception
             MessageBox.Show(ex.Message & vbNewLine & vbNewLine & ex.StackTrace, ml_string(67, "Error Loading ") & _myManager.BaseName, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -460,9 +460,9 @@ Public Class AppPrinting
         Select Case timer_index
 
             Case AppUtilities.Timers.Timer1
-                param_index = data.element - AppUtilities.Timers.Timer1
+                param_index = data.element - AppUtilities.TimerOffsets.Timer1
             Case AppUtilities.Timers.Timer2
-                param_index = data.element - AppUtilities.Timers.Timer2
+                param_index = data.element - AppUtilities.TimerOffsets.Timer2
             Case Else
 
                 Return ""
@@ -494,9 +494,9 @@ Public Class AppPrinting
         Select Case timer_index
 
             Case AppUtilities.Timers.Timer1
-                param_index = paramNumber - AppUtilities.Timers.Timer1
+                param_index = paramNumber - AppUtilities.TimerOffsets.Timer1
             Case AppUtilities.Timers.Timer2
-                param_index = paramNumber - AppUtilities.Timers.Timer2
+                param_index = paramNumber - AppUtilities.TimerOffsets.Timer2
             Case Else
 
                 Return "?"

@@ -17,6 +17,27 @@ Public Class PLCData
         Public Const LAYER_6 As Integer = &H6S
     End Structure
 
+    ''' <summary>
+    ''' Gate types as the editor stores them: layers 0 and 6 carry none (0), a protection gate
+    ''' spreads one input over four outputs like a MUX, and a contact conversion gate joins four
+    ''' inputs into one output like an OR.
+    ''' </summary>
+    Public Enum FUNCTION_TYPE
+        GT_Interlock = 0
+        GT_Protection = 1
+        GT_ContactConversion = 3
+    End Enum
+
+    ''' <summary>
+    ''' References as the editor stores them: 1 for a gate input (destination), 3 for an output
+    ''' (source), 0 for an element of layer 6.
+    ''' </summary>
+    Public Enum ELEMENT_TYPE
+        enumInputAssignment = 0
+        enumFunctionStatus = 1
+        enumOutputAssignment = 3
+    End Enum
+
     Public Property layer() As Integer
         Get
             Return _layer
@@ -218,7 +239,7 @@ Public Class PLCData
 
 End Class
 
-Public Module PLCGlobal
+Friend Module PLCGlobal
     Event UpdateLog(ByVal message As String)
     Public WithEvents AppUtils As AppUtilities
 
