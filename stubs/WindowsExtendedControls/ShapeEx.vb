@@ -23,7 +23,7 @@ Public Class GradiantProperties
         End Get
         Set(ByVal value As Color)
             _startColor = value
-            If Owner IsNot Nothing Then Owner.Invalidate()
+            Repaint()
         End Set
     End Property
 
@@ -33,7 +33,7 @@ Public Class GradiantProperties
         End Get
         Set(ByVal value As Color)
             _endColor = value
-            If Owner IsNot Nothing Then Owner.Invalidate()
+            Repaint()
         End Set
     End Property
 
@@ -43,9 +43,22 @@ Public Class GradiantProperties
         End Get
         Set(ByVal value As LinearGradientMode)
             _mode = value
-            If Owner IsNot Nothing Then Owner.Invalidate()
+            Repaint()
         End Set
     End Property
+
+    ''' <summary>
+    ''' Repaints the owner on its own thread: the LEDs are switched from refresh threads, and under
+    ''' Mono an Invalidate from another thread races with the painting and crashes it.
+    ''' </summary>
+    Private Sub Repaint()
+        If Owner Is Nothing Then Return
+        If Owner.InvokeRequired Then
+            Owner.BeginInvoke(New MethodInvoker(AddressOf Owner.Invalidate))
+        Else
+            Owner.Invalidate()
+        End If
+    End Sub
 End Class
 
 Public Class BorderProperties
