@@ -144,10 +144,10 @@ Public Class CommDataHandler
                        Optional ByVal ipAddress As String = "", _
                        Optional ByVal comPort As String = "COM1", _
                        Optional ByVal baudRate As Integer = 9600)
-        ' Telnet ignores comPort and baudRate and always uses the fixed port number 2101. Modem
-        ' and SerialRS232 build the same RS232 port.
+        ' Telnet and Ethernet (a typed or discovered address) ignore comPort and baudRate and
+        ' always use the fixed port number 2101. Modem and SerialRS232 build the same RS232 port.
         Select Case connMethod
-            Case Communications.ICommunicationPort.ConnectionMethod.Telnet
+            Case Communications.ICommunicationPort.ConnectionMethod.Telnet, Communications.ICommunicationPort.ConnectionMethod.Ethernet
                 ' create a new instance of the telnet client object
                 _port = New Communications.Telnet(ipAddress, 2101)
             Case Communications.ICommunicationPort.ConnectionMethod.SerialRS232

@@ -1,0 +1,139 @@
+' Stand-in for the excitation-control device (no device is here): the device's settings table.
+' Every row of the program's settings database file (Data/Decs400 Settings.xml) becomes one setting
+' of the device, keyed by its table and its protocol Address, holding the row's Default (raw device
+' units) until a write is accepted. Min/Max are the range the device accepts; Access R refuses
+' writes. The sessions share one table, so what one link writes another reads, and each session is
+' told which groups changed under it (the pcsc flags).
+Imports System.Data
+Imports System.Globalization
+
+Public Class DeviceTable
+
+    ''' <summary>One setting of the device.</summary>
+    Public Class Row
+        Public Table As String
+        Public Index As String
+        Public Name As String
+        Public Group As String
+        Public Address As String
+        Public Value As String
+        Public Min As String
+        Public Max As String
+        Public [Step] As String
+        Public Scale As String
+        Public Access As String
+    End Class
+
+    Private ReadOnly _rows As New Dictionary(Of String, Row)(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly _tables As New Dictionary(Of String, List(Of Row))(StringComparer.OrdinalIgnoreCase)
+    Private ReadOnly _sessions As New List(Of DeviceSession)
+
+    ''' <summary>Passwords the device keeps: global access and settings access.</summary>
+    Public GlobalPassword As String = "decs"
+    Public SettingsPassword As String = "settings"
+
+    Public Sub New(ByVal settingsFile As String)
+        Dim ds As New DataSet()
+        ds.ReadXml(settingsFile)
+        For Each dt As DataTable In ds.Tables
+            Dim list As New List(Of Row)
+            For Each dr As DataRow In dt.Rows
+                Dim r As New Row With {
+                    .Table = dt.TableName,
+                    .Index = Col(dr, "Index"), .Name = Col(dr, "Name"), .Group = Col(dr, "Group"),
+                    .Address = Col(dr, "Address"), .Value = Col(dr, "Default"),
+                    .Min = Col(dr, "Min"), .Max = Col(dr, "Max"), .Step = Col(dr, "Step"),
+                    .Scale = Col(dr, "Scale"), .Access = Col(dr, "Access")}
+                list.Add(r)
+                ' A table may list one address twice (the metering tables point at targets); the
+                ' first row answers for it.
+                Dim k As String = Key(r.Table, r.Address)
+                If r.Address <> "" AndAlso Not _rows.ContainsKey(k) Then _rows.Add(k, r)
+            Next
+            list.Sort(Function(a, b) Num(a.Index).CompareTo(Num(b.Index)))
+            _tables(dt.TableName) = list
+        Next
+    End Sub
+
+    Private Shared Function Col(ByVal dr As DataRow, ByVal name As String) As String
+        If Not dr.Table.Columns.Contains(name) OrElse dr.IsNull(name) Then Return ""
+        Return CStr(dr(name)).Trim()
+    End Function
+
+    Private Shared Function Key(ByVal table As String, ByVal address As String) As String
+        Return table.Trim() & "|" & address.Trim()
+    End Function
+
+    Public Shared Function Num(ByVal text As String) As Double
+        Dim d As Double
+        If Double.TryParse(text, NumberStyles.Float, CultureInfo.InvariantCulture, d) Then Return d
+        Return 0
+    End Function
+
+    Public Shared Function IsNum(ByVal text As String) As Boolean
+        Dim d As Double
+        Return Double.TryParse(text, NumberStyles.Float, CultureInfo.InvariantCulture, d)
+    End Function
+
+    ''' <summary>The rows of a table in Index order, Nothing when the device has no such table.</summary>
+    Public Function Rows(ByVal table As String) As List(Of Row)
+        Dim list As List(Of Row) = Nothing
+        If _tables.TryGetValue(table, list) Then Return list
+        Return Nothing
+    End Function
+
+    Public Function Find(ByVal table As String, ByVal address As String) As Row
+        Dim r As Row = Nothing
+        SyncLock _rows
+            _rows.TryGetValue(Key(table, address), r)
+        End SyncLock
+        Return r
+    End Function
+
+    ''' <summary>The value of a setting as text, "" when the device has no such setting.</summary>
+    Public Function Read(ByVal table As String, ByVal address As String) As String
+        Dim r As Row = Find(table, address)
+        If r Is Nothing Then Return ""
+        SyncLock _rows
+            Return r.Value
+        End SyncLock
+    End Function
+
+    Public Function ReadNum(ByVal table As String, ByVal address As String) As Double
+        Return Num(Read(table, address))
+    End Function
+
+    ''' <summary>Stores a value and flags its group as changed for every other session.</summary>
+    Public Sub Store(ByVal r As Row, ByVal value As String, ByVal origin As DeviceSession)
+        SyncLock _rows
+            r.Value = value
+        End SyncLock
+        SyncLock _sessions
+            For Each s As DeviceSession In _sessions
+                If s IsNot origin Then s.MarkChanged(r.Table)
+            Next
+        End SyncLock
+    End Sub
+
+    ''' <summary>True when the value lies inside the row's Min..Max (rows without a range take any value).</summary>
+    Public Shared Function InRange(ByVal r As Row, ByVal value As String) As Boolean
+        If Not IsNum(value) Then Return Not (IsNum(r.Min) AndAlso IsNum(r.Max) AndAlso Num(r.Max) > Num(r.Min))
+        If Not IsNum(r.Min) OrElse Not IsNum(r.Max) Then Return True
+        If Num(r.Min) = 0 AndAlso Num(r.Max) = 0 Then Return True
+        Dim v As Double = Num(value)
+        Return v >= Num(r.Min) AndAlso v <= Num(r.Max)
+    End Function
+
+    Public Sub Register(ByVal s As DeviceSession)
+        SyncLock _sessions
+            _sessions.Add(s)
+        End SyncLock
+    End Sub
+
+    Public Sub Unregister(ByVal s As DeviceSession)
+        SyncLock _sessions
+            _sessions.Remove(s)
+        End SyncLock
+    End Sub
+
+End Class

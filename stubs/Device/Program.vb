@@ -1,0 +1,59 @@
+' Stand-in for the excitation-control device (no device is here): a console program that plays
+' the device on this machine. It loads its settings table from the program's settings database
+' file and answers the device protocol on TCP 127.0.0.1 port 2101 (the port the program fixes for
+' Ethernet), one DeviceSession per connection.
+' Usage: mono Device.exe "<path>/Decs400 Settings.xml" [global password] [settings password]
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Threading
+
+Public Module Program
+
+    Public Const TCP_PORT As Integer = 2101
+
+    Public Function Main(ByVal args() As String) As Integer
+        If args.Length < 1 Then
+            Console.Error.WriteLine("usage: Device.exe <settings database file> [global password] [settings password]")
+            Return 2
+        End If
+        Dim table As New DeviceTable(args(0))
+        If args.Length > 1 Then table.GlobalPassword = args(1)
+        If args.Length > 2 Then table.SettingsPassword = args(2)
+        Dim server As TcpListener = Listen(table)
+        Console.WriteLine("Device listening on {0}", server.LocalEndpoint)
+        Thread.Sleep(Timeout.Infinite)
+        Return 0
+    End Function
+
+    ''' <summary>Starts answering TCP connections on 127.0.0.1:2101; each runs on a thread of its own.</summary>
+    Public Function Listen(ByVal table As DeviceTable) As TcpListener
+        Dim server As New TcpListener(IPAddress.Loopback, TCP_PORT)
+        server.Start()
+        Dim t As New Thread(Sub() AcceptLoop(server, table)) With {.IsBackground = True, .Name = "Device TCP"}
+        t.Start()
+        Return server
+    End Function
+
+    Private Sub AcceptLoop(ByVal server As TcpListener, ByVal table As DeviceTable)
+        Do
+            Dim client As TcpClient
+            Try
+                client = server.AcceptTcpClient()
+            Catch ex As SocketException
+                Return
+            Catch ex As ObjectDisposedException
+                Return
+            End Try
+            Dim t As New Thread(Sub()
+                                    Using client
+                                        Console.WriteLine("Connection from {0}", client.Client.RemoteEndPoint)
+                                        client.NoDelay = True
+                                        Dim s As New DeviceSession(table, client.GetStream())
+                                        s.Run()
+                                    End Using
+                                End Sub) With {.IsBackground = True}
+            t.Start()
+        Loop
+    End Sub
+
+End Module
