@@ -25,6 +25,9 @@ Public Class DeviceSession
     Private _access As AccessLevel = AccessLevel.None
     Private _changed As UInteger = 0
 
+    ''' <summary>Print each command received on the console.</summary>
+    Public Shared Verbose As Boolean = True
+
     ''' <summary>Set once the session is to end (the stream closed).</summary>
     Public Property Closed As Boolean
 
@@ -52,7 +55,10 @@ Public Class DeviceSession
                     OnEscape()
                 ElseIf b = 13 OrElse b = 10 Then
                     ' Empty lines (the CR LF the program doubles) get no answer.
-                    If line.ToString().Trim() <> "" Then Execute(line.ToString().Trim())
+                    If line.ToString().Trim() <> "" Then
+                        If Verbose Then Console.WriteLine("< " & line.ToString().Trim())
+                        Execute(line.ToString().Trim())
+                    End If
                     line.Clear()
                 ElseIf b >= 32 AndAlso b < 127 Then
                     line.Append(ChrW(b))
@@ -129,10 +135,19 @@ Public Class DeviceSession
                 Reply("ACCESS: " & LevelName())
             Case "passwd-g", "passwd-s"
                 ChangePassword(cmd, If(value, ""))
-            Case "rpc", "read"
-                If words.Length >= 3 Then ReadSetting(words(1), words(2)) Else Refuse("Bad Command")
-            Case "epc", "edit"
-                If words.Length >= 3 AndAlso value IsNot Nothing Then EditSetting(words(1), words(2), value) Else Refuse("Bad Command")
+            Case "rpc", "read", "epc", "edit"
+                Dim reading As Boolean = cmd = "rpc" OrElse cmd = "read"
+                If words.Length < 3 Then
+                    Refuse("Bad Command")
+                ElseIf words(1).Equals("PLC", StringComparison.OrdinalIgnoreCase) Then
+                    Logic(reading, words(2), value)
+                ElseIf reading Then
+                    ReadSetting(words(1), words(2))
+                ElseIf value IsNot Nothing Then
+                    EditSetting(words(1), words(2), value)
+                Else
+                    Refuse("Bad Command")
+                End If
             Case "save"
                 Reply("SAVE " & If(words.Length > 1, words(1).ToUpperInvariant(), "") & " COMPLETE")
             Case "pcclear"
@@ -153,11 +168,133 @@ Public Class DeviceSession
 
     ''' <summary>The commands of the other jobs (logic, labels, clock, logs, RTM...).</summary>
     Protected Overridable Sub ExecuteMore(ByVal cmd As String, ByVal words() As String, ByVal value As String, ByVal line As String)
-        Refuse("Bad Command")
+        Select Case cmd
+            Case "s-com0", "s-com2", "sg-modbus2", "sg-clk", "sset", "r-a"
+                ' Port settings, clock display formats and the like: kept as the text last written.
+                Dim name As String = cmd.ToUpperInvariant()
+                If value Is Nothing Then
+                    Reply(name & "=" & _table.Extra(name))
+                ElseIf _access = AccessLevel.None Then
+                    Reply("Password is required")
+                ElseIf cmd = "s-com0" Then
+                    _table.Extra(name) = value
+                    Reply("CHANGE COMM0 BAUD TO " & value)
+                Else
+                    _table.Extra(name) = value
+                    Reply(name & "=" & value)
+                End If
+            Case "sg-id", "sg-id1", "sg-id2", "sg-id3", "sg-id4"
+                DeviceId(cmd, value)
+            Case "rg-date", "rg-time"
+                Clock(cmd, value)
+            Case "swlbl-r", "rlylbl-r", "swlbl-e", "rlylbl-e"
+                Label(cmd, If(words.Length > 1, words(1), ""), value)
+            Case Else
+                Refuse("Bad Command")
+        End Select
     End Sub
 
+    ''' <summary>SG-ID: the four identification lines; SG-IDn=text writes line n.</summary>
+    Private Sub DeviceId(ByVal cmd As String, ByVal value As String)
+        Dim name As String = cmd.ToUpperInvariant()
+        If cmd = "sg-id" Then
+            Reply(_table.Extra("SG-ID1"), _table.Extra("SG-ID2"), _table.Extra("SG-ID3"), _table.Extra("SG-ID4"), "SG-ID")
+        ElseIf value Is Nothing Then
+            Reply(name & "=" & _table.Extra(name))
+        ElseIf _access <> AccessLevel.Global Then
+            Reply("Password is required")
+        Else
+            _table.Extra(name) = value
+            Reply(name & "=" & value)
+        End If
+    End Sub
+
+    ''' <summary>The device clock runs at the host's pace from the last date and time written.</summary>
+    Private Sub Clock(ByVal cmd As String, ByVal value As String)
+        Dim fmt() As String = _table.Extra("SG-CLK").Split(","c)
+        Dim dayFirst As Boolean = fmt(0).Trim().ToUpperInvariant() = "D"
+        Dim hours12 As Boolean = fmt.Length > 1 AndAlso fmt(1).Trim() = "12"
+        Dim now As DateTime = DateTime.Now + _table.ClockOffset
+        If value Is Nothing Then
+            If cmd = "rg-date" Then
+                Reply(now.ToString(If(dayFirst, "dd-MM-yy", "MM-dd-yy"), CultureInfo.InvariantCulture))
+            ElseIf hours12 Then
+                Reply(now.ToString("hh:mm", CultureInfo.InvariantCulture) & If(now.Hour < 12, "A", "P") & now.ToString("ss", CultureInfo.InvariantCulture))
+            Else
+                Reply(now.ToString("HH:mm:ss", CultureInfo.InvariantCulture))
+            End If
+            Return
+        End If
+        If _access = AccessLevel.None Then Reply("Password is required") : Return
+        Dim t As DateTime
+        Dim ok As Boolean
+        If cmd = "rg-date" Then
+            Dim parts() As String = value.Split("/"c, "-"c, "."c)
+            ok = parts.Length = 3
+            If ok Then
+                Dim d As Integer = CInt(DeviceTable.Num(parts(If(dayFirst, 0, 1))))
+                Dim m As Integer = CInt(DeviceTable.Num(parts(If(dayFirst, 1, 0))))
+                Dim y As Integer = 2000 + CInt(DeviceTable.Num(parts(2))) Mod 100
+                ok = m >= 1 AndAlso m <= 12 AndAlso d >= 1 AndAlso d <= DateTime.DaysInMonth(y, m)
+                If ok Then t = New DateTime(y, m, d) + now.TimeOfDay
+            End If
+        Else
+            ' 24-hour "HH:mm:ss" or the 12-hour "hh:mmAss" / "hh:mmPss".
+            Dim text As String = value.ToUpperInvariant()
+            Dim pm As Boolean = text.Length > 5 AndAlso text(5) = "P"c
+            If text.Length > 5 AndAlso (text(5) = "A"c OrElse pm) Then text = text.Remove(5, 1).Insert(5, ":")
+            Dim parts() As String = text.Split(":"c)
+            ok = parts.Length = 3
+            If ok Then
+                Dim h As Integer = CInt(DeviceTable.Num(parts(0)))
+                If hours12 AndAlso h = 12 Then h = 0
+                If hours12 AndAlso pm Then h += 12
+                ok = h < 24 AndAlso DeviceTable.Num(parts(1)) < 60 AndAlso DeviceTable.Num(parts(2)) < 60
+                If ok Then t = now.Date + New TimeSpan(h, CInt(DeviceTable.Num(parts(1))), CInt(DeviceTable.Num(parts(2))))
+            End If
+        End If
+        If Not ok Then Refuse("Out of Range") : Return
+        _table.ClockOffset = t - DateTime.Now
+        Reply(cmd.ToUpperInvariant() & "=" & value)
+    End Sub
+
+    ''' <summary>Contact input (CLB) and relay output (RLB) labels, read as "n=text".</summary>
+    Private Sub Label(ByVal cmd As String, ByVal address As String, ByVal value As String)
+        Dim table As String = If(cmd.StartsWith("sw"), "CLB", "RLB")
+        Dim r As DeviceTable.Row = _table.Find(table, address)
+        If r Is Nothing Then
+            Refuse("Out of Address")
+        ElseIf cmd.EndsWith("-r") Then
+            Reply(address & "=" & _table.Read(table, address))
+        ElseIf _access = AccessLevel.None Then
+            Reply("Password is required")
+        Else
+            _table.Store(r, If(value, ""), Me)
+            Reply(address & "=" & If(value, ""))
+        End If
+    End Sub
+
+    ''' <summary>The programmable logic: RPC PLC source= reads what the source is wired to,
+    ''' EPC/EDIT PLC source=destination wires it (91000 and 92000 are the programming flags).</summary>
+    Private Sub Logic(ByVal reading As Boolean, ByVal source As String, ByVal value As String)
+        If Not IsNumeric(source) Then
+            Refuse("Out of Address")
+        ElseIf reading Then
+            Reply(_table.Logic(source))
+        ElseIf _access = AccessLevel.None Then
+            Reply("Password is required")
+        ElseIf value Is Nothing Then
+            Refuse("Bad Command")
+        Else
+            _table.Logic(source) = value
+            Reply(source & "=" & value)
+        End If
+    End Sub
+
+
+    ''' <summary>A refusal: the bare message (Logic compares "Out of Range", "Bad Command"... whole).</summary>
     Protected Sub Refuse(ByVal message As String)
-        Reply("?" & message)
+        Reply(message)
     End Sub
 
     Private Function LevelName() As String

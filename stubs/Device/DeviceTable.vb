@@ -27,6 +27,13 @@ Public Class DeviceTable
     Private ReadOnly _rows As New Dictionary(Of String, Row)(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _tables As New Dictionary(Of String, List(Of Row))(StringComparer.OrdinalIgnoreCase)
     Private ReadOnly _sessions As New List(Of DeviceSession)
+    Private ReadOnly _extra As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase) From {
+        {"S-COM0", "9600"}, {"S-COM2", "9600,N,1"}, {"SG-MODBUS2", "247,10"}, {"SG-CLK", "M,24,0"},
+        {"SG-ID1", "DECS-400"}, {"SG-ID2", "STATION 1"}, {"SG-ID3", "USER 1"}, {"SG-ID4", "USER 2"}}
+    Private ReadOnly _logic As New Dictionary(Of String, String)
+
+    ''' <summary>Device clock minus host clock.</summary>
+    Public ClockOffset As TimeSpan = TimeSpan.Zero
 
     ''' <summary>Passwords the device keeps: global access and settings access.</summary>
     Public GlobalPassword As String = "decs"
@@ -123,6 +130,36 @@ Public Class DeviceTable
         Dim v As Double = Num(value)
         Return v >= Num(r.Min) AndAlso v <= Num(r.Max)
     End Function
+
+    ''' <summary>Text settings kept outside the database rows (port settings, IDs, clock formats).</summary>
+    Public Property Extra(ByVal name As String) As String
+        Get
+            SyncLock _extra
+                Dim v As String = Nothing
+                Return If(_extra.TryGetValue(name, v), v, "")
+            End SyncLock
+        End Get
+        Set(ByVal value As String)
+            SyncLock _extra
+                _extra(name) = value
+            End SyncLock
+        End Set
+    End Property
+
+    ''' <summary>The logic: what each source is wired to ("0" for nothing).</summary>
+    Public Property Logic(ByVal source As String) As String
+        Get
+            SyncLock _logic
+                Dim v As String = Nothing
+                Return If(_logic.TryGetValue(source, v), v, "0")
+            End SyncLock
+        End Get
+        Set(ByVal value As String)
+            SyncLock _logic
+                _logic(source) = value
+            End SyncLock
+        End Set
+    End Property
 
     Public Sub Register(ByVal s As DeviceSession)
         SyncLock _sessions
