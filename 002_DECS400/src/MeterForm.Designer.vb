@@ -150,7 +150,7 @@ Partial Class MeterForm
         Me.tabMain.Location = New System.Drawing.Point(0, 0)
         Me.tabMain.Name = "tabMain"
         Me.tabMain.SelectedIndex = 0
-        Me.tabMain.Size = New System.Drawing.Size(816, 384)
+        Me.tabMain.Size = New System.Drawing.Size(616, 568)
         Me.tabMain.TabIndex = 0
         '
         'tabMetering
@@ -161,7 +161,7 @@ Partial Class MeterForm
         Me.tabMetering.Controls.Add(Me.grpSetpoints)
         Me.tabMetering.Location = New System.Drawing.Point(4, 22)
         Me.tabMetering.Name = "tabMetering"
-        Me.tabMetering.Size = New System.Drawing.Size(808, 358)
+        Me.tabMetering.Size = New System.Drawing.Size(608, 542)
         Me.tabMetering.TabIndex = 0
         Me.tabMetering.Text = "Metering"
         Me.tabMetering.UseVisualStyleBackColor = True
@@ -191,7 +191,7 @@ Partial Class MeterForm
         '
         Me.grpField.Location = New System.Drawing.Point(306, 6)
         Me.grpField.Name = "grpField"
-        Me.grpField.Size = New System.Drawing.Size(290, 72)
+        Me.grpField.Size = New System.Drawing.Size(290, 68)
         Me.grpField.TabStop = False
         Me.grpField.Text = "Field"
         InitMeterRow(Me.grpField, Me.lblVfd, "lblVfd", "Vfd {V}", Me.uiVfdMeter, "uiVfdMeter", "METER,60", 0)
@@ -199,9 +199,9 @@ Partial Class MeterForm
         '
         'grpBusAux
         '
-        Me.grpBusAux.Location = New System.Drawing.Point(306, 82)
+        Me.grpBusAux.Location = New System.Drawing.Point(306, 78)
         Me.grpBusAux.Name = "grpBusAux"
-        Me.grpBusAux.Size = New System.Drawing.Size(290, 116)
+        Me.grpBusAux.Size = New System.Drawing.Size(290, 112)
         Me.grpBusAux.TabStop = False
         Me.grpBusAux.Text = "Bus / Auxiliary"
         InitMeterRow(Me.grpBusAux, Me.lblVbus, "lblVbus", "Vbus {V}", Me.uiVbusMeter, "uiVbusMeter", "METER,57", 0)
@@ -211,9 +211,9 @@ Partial Class MeterForm
         '
         'grpSetpoints: the active mode's setpoint is drawn yellow by Operating, the others gray
         '
-        Me.grpSetpoints.Location = New System.Drawing.Point(306, 202)
+        Me.grpSetpoints.Location = New System.Drawing.Point(306, 194)
         Me.grpSetpoints.Name = "grpSetpoints"
-        Me.grpSetpoints.Size = New System.Drawing.Size(290, 138)
+        Me.grpSetpoints.Size = New System.Drawing.Size(290, 132)
         Me.grpSetpoints.TabStop = False
         Me.grpSetpoints.Text = "Setpoints"
         InitMeterRow(Me.grpSetpoints, Me.lblAVRSetpoint, "lblAVRSetpoint", "AVR {V}", Me.uiAVRSetpoint, "uiAVRSetpoint", "SPT,52", 0)
@@ -227,7 +227,7 @@ Partial Class MeterForm
         Me.uiVARSetpoint.ForeColor = System.Drawing.Color.Gray
         Me.uiPFSetpoint.ForeColor = System.Drawing.Color.Gray
         '
-        'pnlStatus1, pnlStatus2, pnlStatus3: the system status panel shown on every tab
+        'pnlStatus1, pnlStatus2, pnlStatus3: the system status panel at the foot of every tab
         '
         InitStatusPanel(Me.tabMetering, Me.pnlStatus1, "pnlStatus1", Me.txtSystemStatusLabels1, "txtSystemStatusLabels1", Me.txtSystemStatusValues1, "txtSystemStatusValues1")
         InitStatusPanel(Me.tabOperation, Me.pnlStatus2, "pnlStatus2", Me.txtSystemStatusLabels2, "txtSystemStatusLabels2", Me.txtSystemStatusValues2, "txtSystemStatusValues2")
@@ -244,7 +244,7 @@ Partial Class MeterForm
         Me.tabOperation.Controls.Add(Me.grpOperStatus)
         Me.tabOperation.Location = New System.Drawing.Point(4, 22)
         Me.tabOperation.Name = "tabOperation"
-        Me.tabOperation.Size = New System.Drawing.Size(808, 358)
+        Me.tabOperation.Size = New System.Drawing.Size(608, 542)
         Me.tabOperation.TabIndex = 1
         Me.tabOperation.Text = "Operation"
         Me.tabOperation.UseVisualStyleBackColor = True
@@ -389,23 +389,23 @@ Partial Class MeterForm
         Me.tabAlarmsIO.Controls.Add(Me.grpActiveGroup)
         Me.tabAlarmsIO.Location = New System.Drawing.Point(4, 22)
         Me.tabAlarmsIO.Name = "tabAlarmsIO"
-        Me.tabAlarmsIO.Size = New System.Drawing.Size(808, 358)
+        Me.tabAlarmsIO.Size = New System.Drawing.Size(608, 542)
         Me.tabAlarmsIO.TabIndex = 2
         Me.tabAlarmsIO.Text = "Alarms"
         Me.tabAlarmsIO.UseVisualStyleBackColor = True
         Me.grpAlarms.Location = New System.Drawing.Point(8, 6)
         Me.grpAlarms.Name = "grpAlarms"
-        Me.grpAlarms.Size = New System.Drawing.Size(380, 334)
+        Me.grpAlarms.Size = New System.Drawing.Size(380, 314)
         Me.grpAlarms.TabStop = False
         Me.grpAlarms.Text = "Alarms"
         Me.grpContactInputs.Location = New System.Drawing.Point(396, 6)
         Me.grpContactInputs.Name = "grpContactInputs"
-        Me.grpContactInputs.Size = New System.Drawing.Size(200, 104)
+        Me.grpContactInputs.Size = New System.Drawing.Size(200, 96)
         Me.grpContactInputs.TabStop = False
         Me.grpContactInputs.Text = "Contact Inputs"
         Me.grpRelayOutputs.Location = New System.Drawing.Point(396, 114)
         Me.grpRelayOutputs.Name = "grpRelayOutputs"
-        Me.grpRelayOutputs.Size = New System.Drawing.Size(200, 104)
+        Me.grpRelayOutputs.Size = New System.Drawing.Size(200, 96)
         Me.grpRelayOutputs.TabStop = False
         Me.grpRelayOutputs.Text = "Relay Outputs"
         '
@@ -415,7 +415,7 @@ Partial Class MeterForm
         Me.grpActiveGroup.Controls.Add(Me.txtActiveGroupValues)
         Me.grpActiveGroup.Location = New System.Drawing.Point(396, 222)
         Me.grpActiveGroup.Name = "grpActiveGroup"
-        Me.grpActiveGroup.Size = New System.Drawing.Size(200, 118)
+        Me.grpActiveGroup.Size = New System.Drawing.Size(200, 98)
         Me.grpActiveGroup.TabStop = False
         Me.grpActiveGroup.Text = "Active Group"
         Me.txtActiveGroupLabels.BackColor = System.Drawing.SystemColors.Control
@@ -424,7 +424,7 @@ Partial Class MeterForm
         Me.txtActiveGroupLabels.Multiline = True
         Me.txtActiveGroupLabels.Name = "txtActiveGroupLabels"
         Me.txtActiveGroupLabels.ReadOnly = True
-        Me.txtActiveGroupLabels.Size = New System.Drawing.Size(110, 92)
+        Me.txtActiveGroupLabels.Size = New System.Drawing.Size(110, 74)
         Me.txtActiveGroupLabels.TabStop = False
         Me.txtActiveGroupValues.BackColor = System.Drawing.Color.Black
         Me.txtActiveGroupValues.BorderStyle = System.Windows.Forms.BorderStyle.None
@@ -433,14 +433,14 @@ Partial Class MeterForm
         Me.txtActiveGroupValues.Multiline = True
         Me.txtActiveGroupValues.Name = "txtActiveGroupValues"
         Me.txtActiveGroupValues.ReadOnly = True
-        Me.txtActiveGroupValues.Size = New System.Drawing.Size(72, 92)
+        Me.txtActiveGroupValues.Size = New System.Drawing.Size(72, 74)
         Me.txtActiveGroupValues.TabStop = False
         '
         'MeterForm
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(816, 384)
+        Me.ClientSize = New System.Drawing.Size(616, 568)
         Me.Controls.Add(Me.tabMain)
         Me.Name = "MeterForm"
         Me.Text = "Meter"
@@ -509,25 +509,25 @@ Partial Class MeterForm
     ''' </summary>
     Private Sub InitStatusPanel(ByVal tab As System.Windows.Forms.TabPage, ByVal panel As System.Windows.Forms.Panel, ByVal panelName As String, ByVal labels As System.Windows.Forms.TextBox, ByVal labelsName As String, ByVal values As System.Windows.Forms.TextBox, ByVal valuesName As String)
         panel.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        panel.Location = New System.Drawing.Point(604, 6)
+        panel.Location = New System.Drawing.Point(8, 328)
         panel.Name = panelName
-        panel.Size = New System.Drawing.Size(196, 334)
+        panel.Size = New System.Drawing.Size(290, 214)
         labels.BackColor = System.Drawing.SystemColors.Control
         labels.BorderStyle = System.Windows.Forms.BorderStyle.None
         labels.Location = New System.Drawing.Point(2, 4)
         labels.Multiline = True
         labels.Name = labelsName
         labels.ReadOnly = True
-        labels.Size = New System.Drawing.Size(104, 322)
+        labels.Size = New System.Drawing.Size(150, 204)
         labels.TabStop = False
         values.BackColor = System.Drawing.Color.Black
         values.BorderStyle = System.Windows.Forms.BorderStyle.None
         values.ForeColor = System.Drawing.Color.SkyBlue
-        values.Location = New System.Drawing.Point(108, 4)
+        values.Location = New System.Drawing.Point(154, 4)
         values.Multiline = True
         values.Name = valuesName
         values.ReadOnly = True
-        values.Size = New System.Drawing.Size(82, 322)
+        values.Size = New System.Drawing.Size(130, 204)
         values.TabStop = False
         panel.Controls.Add(labels)
         panel.Controls.Add(values)

@@ -112,7 +112,7 @@ Public Class MeterForm
     ''' their numbers where describe is False.
     ''' </summary>
     Private Sub AddLedGrid(ByVal container As GroupBox, ByVal table As String, ByVal columns As Integer, ByVal describe As Boolean)
-        Const ROW_HEIGHT As Integer = 19
+        Const ROW_HEIGHT As Integer = 18
         Dim count As Integer = 0
         Dim columnWidth As Integer = (container.Width - 12) \ columns
 
