@@ -54,6 +54,7 @@ Namespace DevExpress.Utils
     Public Class AppearanceObject
         Private _backColor As Color = Color.Empty
         Private _backColor2 As Color = Color.Empty
+        Private _borderColor As Color = Color.Empty
         Private _foreColor As Color = Color.Empty
         Private _font As Font
         Private ReadOnly _options As AppearanceOptions
@@ -81,6 +82,17 @@ Namespace DevExpress.Utils
             End Get
             Set(ByVal value As Color)
                 _backColor2 = value
+                OnChanged()
+            End Set
+        End Property
+
+        ''' <summary>The colour of a flat border; Empty or Transparent keeps the border style's own.</summary>
+        Public Property BorderColor() As Color
+            Get
+                Return _borderColor
+            End Get
+            Set(ByVal value As Color)
+                _borderColor = value
                 OnChanged()
             End Set
         End Property

@@ -147,7 +147,8 @@ Namespace DevExpress.XtraEditors
                 Case DevExpress.XtraEditors.Controls.BorderStyles.NoBorder
                 Case DevExpress.XtraEditors.Controls.BorderStyles.Simple, DevExpress.XtraEditors.Controls.BorderStyles.Flat,
                      DevExpress.XtraEditors.Controls.BorderStyles.UltraFlat
-                    ControlPaint.DrawBorder(g, r, If(_hot, SystemColors.Highlight, SystemColors.ControlDark), ButtonBorderStyle.Solid)
+                    Dim own As Color = If(_hot, SystemColors.Highlight, SystemColors.ControlDark)
+                    ControlPaint.DrawBorder(g, r, If(_appearance.BorderColor.A = 0, own, _appearance.BorderColor), ButtonBorderStyle.Solid)
                 Case DevExpress.XtraEditors.Controls.BorderStyles.HotFlat
                     If _hot Then ControlPaint.DrawBorder(g, r, SystemColors.Highlight, ButtonBorderStyle.Solid)
                 Case Else
