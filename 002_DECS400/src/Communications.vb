@@ -659,8 +659,8 @@ Public Class Communications
                     Dim parts() As String
 
                     parts = response.Split(equalssplit)
-                    parts(1).Replace(">", "")
-                    parts(1).Trim()
+                    parts(1) = parts(1).Replace(">", "")
+                    parts(1) = parts(1).Trim()
 
                     parts = parts(1).Split(bracketsplit)
                     Dim tmp As String
@@ -686,8 +686,8 @@ Public Class Communications
                     ' The value is taken as the text between the first and second line feed of the
                     ' reply.
                     parts = response.Split(newlinesplit)
-                    parts(1).Replace(vbLf, "")
-                    parts(1).Trim()
+                    parts(1) = parts(1).Replace(vbLf, "")
+                    parts(1) = parts(1).Trim()
                     Dim tmpstring As String
                     tmpstring = parts(1)
 

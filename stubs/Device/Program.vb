@@ -28,8 +28,6 @@ Public Module Program
     ''' <summary>Starts answering TCP connections on 127.0.0.1:2101; each runs on a thread of its own.</summary>
     Public Function Listen(ByVal table As DeviceTable) As TcpListener
         Dim server As New TcpListener(IPAddress.Loopback, TCP_PORT)
-        ' A restart may bind while the last run's connections still linger in TIME_WAIT.
-        server.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
         server.Start()
         Dim t As New Thread(Sub() AcceptLoop(server, table)) With {.IsBackground = True, .Name = "Device TCP"}
         t.Start()

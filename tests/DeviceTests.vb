@@ -1,0 +1,93 @@
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Threading
+Imports Communications
+Imports DECS400
+
+' The program's link to the device through its own objects (AppObjects.AppUtils.Comm) against the
+' device stand-in, started here on 127.0.0.1:2101 with a settings database of one PRT row.
+<Collection("Device port 2101")>
+Public Class DeviceTests
+
+    ' PRT 1: raw 0 .. 1000 in tenths; the device starts at its Default 500, the program at Current 0.
+    Private Shared Function WriteDatabase() As String
+        Dim file As String = Path.Combine(Path.GetTempPath(), "DeviceTests Settings.xml")
+        IO.File.WriteAllText(file, "<Settings><PRT><Index>1</Index><Name>Prt1.Pickup</Name><Group>PRT</Group>" &
+            "<Address>1</Address><Default>500</Default><Min>0</Min><Max>1000</Max><Default_Min>0</Default_Min>" &
+            "<Default_Max>1000</Default_Max><Step>1</Step><Scale>10</Scale><Unit></Unit><BESTComs_Unit></BESTComs_Unit>" &
+            "<CC_Field></CC_Field><Modbus_ID>0</Modbus_ID><Modbus_Register>0</Modbus_Register><Modbus_Description>" &
+            "</Modbus_Description><Modbus_DataType></Modbus_DataType><Modbus_Range_Check></Modbus_Range_Check>" &
+            "<Access>RW</Access><Format>0.0</Format><Current>0</Current><Description>Prt1.Pickup</Description>" &
+            "<Print_Description>Prt1.Pickup</Print_Description></PRT></Settings>")
+        Return file
+    End Function
+
+    ' The port may still be held for a moment by another test's listener.
+    Private Shared Function StartDevice(ByVal file As String) As TcpListener
+        For attempt As Integer = 1 To 50
+            Try
+                Return Global.Device.Program.Listen(New Global.Device.DeviceTable(file))
+            Catch ex As SocketException When attempt < 50
+                Thread.Sleep(100)
+            End Try
+        Next
+        Return Nothing
+    End Function
+
+    ' BuildInfo is a Friend module of the program: its version table is set up through it.
+    Private Shared Sub CallBuildInfo(ByVal name As String, ByVal argument As Object)
+        GetType(AppObjects).Assembly.GetType("DECS400.BuildInfo").GetMethod(name).Invoke(Nothing, New Object() {argument})
+    End Sub
+
+    <Fact>
+    Public Sub ConnectsOverTcpLogsInReadsAndEditsAndARefusedEditRestoresTheOldValue()
+        Dim file As String = WriteDatabase()
+        Dim device As TcpListener = StartDevice(file)
+        Dim comm As Global.DECS400.Communications = AppObjects.AppUtils.Comm
+        Dim link As DECS.DecsASCIIProtocol = comm
+        Try
+            AppObjects.AppUtils.SettingsUtils.InitSettings(file, AppObjects.AppUtils.Settings)
+            CallBuildInfo("InitFirmwareVersion", Nothing)
+
+            ' Ethernet with a typed address: the handshake ("access") must pass.
+            Dim valid As Boolean = False
+            AddHandler link.IsConnectionValid, Sub(ByRef ok As Boolean) valid = ok
+            link.Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
+            Assert.True(comm.IsConnected)
+            Assert.True(valid)
+
+            ' The version text names the model the program expects.
+            Dim version As String = ""
+            comm.SendCommandGetResponse("gf-ver", version)
+            Assert.Equal("DECS-400", DECS.DecsASCIIProtocol.ParseModelNumber(version))
+
+            comm.LoginToUnit(Nothing, "wrong")
+            Assert.False(comm.PasswordOK)
+            comm.LoginToUnit(Nothing, "decs")
+            Assert.True(comm.PasswordOK)
+            Assert.Equal(Global.DECS400.Communications.PasswordAccessLevel.Global, comm.GetDeviceAccessLevel())
+
+            Dim prt As DECSLibrary.Setting = AppObjects.AppUtils.Settings("PRT")("1")
+            comm.ReadSetting(Nothing, "PRT", "1")
+            Assert.Equal("500", prt.Current)
+
+            prt.Current = "700"
+            Assert.True(comm.EditSetting("PRT", "1", "50"))
+            prt.Current = "0"
+            comm.ReadSetting(Nothing, "PRT", "1")
+            Assert.Equal("700", prt.Current)
+
+            ' Outside the device's range: refused twice, then the value shown before (70.0) is put back.
+            prt.Current = "5000"
+            Assert.False(comm.EditSetting("PRT", "1", "70"))
+            Assert.Equal("700", prt.Current)
+            comm.ReadSetting(Nothing, "PRT", "1")
+            Assert.Equal("700", prt.Current)
+        Finally
+            If link.IsConnected Then link.Disconnect()
+            device.Stop()
+        End Try
+        Assert.False(comm.IsConnected)
+    End Sub
+
+End Class
