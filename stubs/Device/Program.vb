@@ -3,6 +3,7 @@
 ' file and answers the device protocol on TCP 127.0.0.1 port 2101 (the port the program fixes for
 ' Ethernet), one DeviceSession per connection.
 ' Usage: mono Device.exe "<path>/Decs400 Settings.xml" [global password] [settings password]
+'        [--serial PORT] [--modem PORT] [--discovery] (SerialLine.vb, ModemLine.vb, DiscoveryResponder.vb)
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
@@ -12,8 +13,22 @@ Public Module Program
     Public Const TCP_PORT As Integer = 2101
 
     Public Function Main(ByVal args() As String) As Integer
+        Dim lines As New List(Of SerialLine)
+        Dim discovery As Boolean = False
+        Dim rest As New List(Of String)
+        For i As Integer = 0 To args.Length - 1
+            If (args(i) = "--serial" OrElse args(i) = "--modem") AndAlso i + 1 < args.Length Then
+                lines.Add(New SerialLine(args(i + 1), args(i) = "--modem"))
+                i += 1
+            ElseIf args(i) = "--discovery" Then
+                discovery = True
+            Else
+                rest.Add(args(i))
+            End If
+        Next
+        args = rest.ToArray()
         If args.Length < 1 Then
-            Console.Error.WriteLine("usage: Device.exe <settings database file> [global password] [settings password]")
+            Console.Error.WriteLine("usage: Device.exe <settings database file> [global password] [settings password] [--serial PORT] [--modem PORT] [--discovery]")
             Return 2
         End If
         Dim table As New DeviceTable(args(0))
@@ -21,6 +36,13 @@ Public Module Program
         If args.Length > 2 Then table.SettingsPassword = args(2)
         Dim server As TcpListener = Listen(table)
         Console.WriteLine("Device listening on {0}", server.LocalEndpoint)
+        For Each line As SerialLine In lines
+            line.Start(table)
+        Next
+        If discovery Then
+            Call New DiscoveryResponder(table, IPAddress.Loopback, TCP_PORT).Start()
+            Console.WriteLine("Device answering discovery on {0}:{1}", DiscoveryResponder.GROUP, DiscoveryResponder.PORT)
+        End If
         Thread.Sleep(Timeout.Infinite)
         Return 0
     End Function
