@@ -42,7 +42,10 @@ Public Class SerialLine
     End Sub
 
     Private Sub OpenLine()
-        If File.Exists(_link) OrElse Directory.Exists(_link) Then Throw New IOException(_link & " exists already")
+        ' socat replaces a link left from an earlier run, but nothing else may stand under that name.
+        If Directory.Exists(_link) OrElse (File.Exists(_link) AndAlso (File.GetAttributes(_link) And FileAttributes.ReparsePoint) = 0) Then
+            Throw New IOException(_link & " exists already")
+        End If
         Dim psi As New ProcessStartInfo("socat", String.Format("PTY,link=""{0}"",raw,echo=0 STDIO", _link)) With {
             .UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True}
         _socat = Process.Start(psi)
