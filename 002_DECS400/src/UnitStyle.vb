@@ -271,10 +271,9 @@ Public Class UnitStyle
     Public Sub HandlePSSStyleCode()
         ' Handle PSS Forms
         Dim found As Boolean = True
-        Dim pProtForm As SysConfigForm = DirectCast(AppScreens.r.Item(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
-
         ' Exit if forms not initialized
         If AppScreens.r.Count < 6 Then Exit Sub
+        Dim pProtForm As SysConfigForm = DirectCast(AppScreens.r.Item(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
 
         ' Only reached when at least six screens are registered.
         Dim PssForm As PssForm = AppScreens.r.Item(AppScreens.ScnName(Screens.Index.PSS))
