@@ -8,7 +8,7 @@ Imports System.IO
 Imports System.Text
 Imports System.Globalization
 
-Public Class DeviceSession
+Partial Public Class DeviceSession
 
     Public Const PROMPT As String = "> "
     Public Const CRLF As String = ChrW(13) & ChrW(10)
@@ -84,9 +84,11 @@ Public Class DeviceSession
     End Function
 
     Protected Overridable Sub OnEscape()
+        StopMonitor()
     End Sub
 
     Protected Overridable Sub OnClosed()
+        _monitorOn = False
     End Sub
 
 #Region " Writing "
@@ -137,7 +139,9 @@ Public Class DeviceSession
                 ChangePassword(cmd, If(value, ""))
             Case "rpc", "read", "epc", "edit"
                 Dim reading As Boolean = cmd = "rpc" OrElse cmd = "read"
-                If words.Length < 3 Then
+                If words.Length >= 2 AndAlso words(1).Equals("systest", StringComparison.OrdinalIgnoreCase) Then
+                    ExecuteLogs(cmd, value, line)
+                ElseIf words.Length < 3 Then
                     Refuse("Bad Command")
                 ElseIf words(1).Equals("PLC", StringComparison.OrdinalIgnoreCase) Then
                     Logic(reading, words(2), value)
@@ -169,7 +173,7 @@ Public Class DeviceSession
     ''' <summary>The commands of the other jobs (logic, labels, clock, logs, RTM...).</summary>
     Protected Overridable Sub ExecuteMore(ByVal cmd As String, ByVal words() As String, ByVal value As String, ByVal line As String)
         Select Case cmd
-            Case "s-com0", "s-com2", "sg-modbus2", "sg-clk", "sset", "r-a"
+            Case "s-com0", "s-com2", "sg-modbus2", "sg-clk", "sset"
                 ' Port settings, clock display formats and the like: kept as the text last written.
                 Dim name As String = cmd.ToUpperInvariant()
                 If value Is Nothing Then
@@ -190,7 +194,7 @@ Public Class DeviceSession
             Case "swlbl-r", "rlylbl-r", "swlbl-e", "rlylbl-e"
                 Label(cmd, If(words.Length > 1, words(1), ""), value)
             Case Else
-                Refuse("Bad Command")
+                If Not ExecuteLogs(cmd, value, line) Then Refuse("Bad Command")
         End Select
     End Sub
 

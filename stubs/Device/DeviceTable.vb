@@ -32,6 +32,9 @@ Public Class DeviceTable
         {"SG-ID1", "DECS-400"}, {"SG-ID2", "STATION 1"}, {"SG-ID3", "USER 1"}, {"SG-ID4", "USER 2"}}
     Private ReadOnly _logic As New Dictionary(Of String, String)
 
+    ''' <summary>Events and data-log records.</summary>
+    Public ReadOnly History As DeviceHistory
+
     ''' <summary>Device clock minus host clock.</summary>
     Public ClockOffset As TimeSpan = TimeSpan.Zero
 
@@ -40,6 +43,7 @@ Public Class DeviceTable
     Public SettingsPassword As String = "settings"
 
     Public Sub New(ByVal settingsFile As String)
+        History = New DeviceHistory(Me)
         Dim ds As New DataSet()
         ds.ReadXml(settingsFile)
         For Each dt As DataTable In ds.Tables
@@ -60,6 +64,8 @@ Public Class DeviceTable
             list.Sort(Function(a, b) Num(a.Index).CompareTo(Num(b.Index)))
             _tables(dt.TableName) = list
         Next
+        History.AddEvent("MODE", "DEVICE POWER UP", "ON")
+        History.Trigger("POWER UP")
     End Sub
 
     Private Shared Function Col(ByVal dr As DataRow, ByVal name As String) As String
@@ -112,9 +118,14 @@ Public Class DeviceTable
 
     ''' <summary>Stores a value and flags its group as changed for every other session.</summary>
     Public Sub Store(ByVal r As Row, ByVal value As String, ByVal origin As DeviceSession)
+        Dim old As String
         SyncLock _rows
+            old = r.Value
             r.Value = value
         End SyncLock
+        ' Mode, alarm and contact/relay changes are events of the sequence-of-events log.
+        Dim kind As String = If(r.Table = "OPG", "MODE", If(r.Table = "ALARM", "ALARM", If(r.Table = "ContactInput" OrElse r.Table = "RelayOutput", "IO", Nothing)))
+        If kind IsNot Nothing AndAlso old <> value Then History.AddEvent(kind, r.Name.ToUpperInvariant(), value)
         SyncLock _sessions
             For Each s As DeviceSession In _sessions
                 If s IsNot origin Then s.MarkChanged(r.Table)

@@ -9,6 +9,22 @@ Imports System.Text
 
 Public Module Metering
 
+    ' The quantities the device measures follow its settings: generator voltage the AVR setpoint,
+    ' var and power factor their setpoints, field voltage and current half their rated values.
+    Private ReadOnly _plant As New Dictionary(Of String, String()) From {
+        {"58", {"SPT", "52", "1"}}, {"77", {"SPT", "53", "1"}}, {"79", {"SPT", "54", "1"}},
+        {"60", {"CFG", "64", "0.5"}}, {"61", {"CFG", "65", "0.5"}}}
+
+    ''' <summary>A setting's value; a METER value the plant model derives is measured now, with a
+    ''' ripple of half a per cent.</summary>
+    Public Function Measured(ByVal table As DeviceTable, ByVal group As String, ByVal address As String) As String
+        Dim source() As String = Nothing
+        If group <> "METER" OrElse Not _plant.TryGetValue(address, source) Then Return table.Read(group, address)
+        Dim t As Double = DateTime.Now.TimeOfDay.TotalSeconds
+        Dim v As Double = table.ReadNum(source(0), source(1)) * DeviceTable.Num(source(2)) * (1 + 0.005 * Math.Sin(t))
+        Return Math.Round(v, 1).ToString(Globalization.CultureInfo.InvariantCulture)
+    End Function
+
     Private ReadOnly _bitGroups() As String = {"ALARM", "FrontPanelLED", "ContactInput", "RelayOutput", "ActiveGroup2"}
 
     Public Function Frame(ByVal table As DeviceTable, ByVal cmd As String) As Byte()
@@ -32,7 +48,7 @@ Public Module Metering
     Private Function Field(ByVal table As DeviceTable, ByVal block As String, ByVal r As DeviceTable.Row, ByVal width As Integer) As Byte()
         If Array.IndexOf(_bitGroups, r.Group) >= 0 Then Return BigEndian(Bits(table, r.Group, width * 8), width)
         Dim target As DeviceTable.Row = table.Find(r.Group, r.Address)
-        Dim value As Double = If(target Is Nothing, 0, DeviceTable.Num(table.Read(r.Group, r.Address)))
+        Dim value As Double = If(target Is Nothing, 0, DeviceTable.Num(Measured(table, r.Group, r.Address)))
         Select Case r.Group
             Case "METER"
                 ' LoAData decodes METER 1..10 as integers, every other meter value as a single.
@@ -83,9 +99,9 @@ Public Module Metering
     Public Function ValueOf(ByVal table As DeviceTable, ByVal r As DeviceTable.Row) As String
         Select Case r.Table
             Case "HiData", "LoAData", "LoBData"
-                Return table.Read(r.Group, r.Address)
+                Return Measured(table, r.Group, r.Address)
             Case Else
-                Return table.Read(r.Table, r.Address)
+                Return Measured(table, r.Table, r.Address)
         End Select
     End Function
 
