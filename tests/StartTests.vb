@@ -54,6 +54,13 @@ Public Class StartTests
                 Next
             End With
         Finally
+            ' The program ends by killing its process; here its threads are stopped the way the
+            ' screens stop theirs when closed, and the main window's refresh is paused.
+            For Each screen As Form In AppObjects.AppScreens.r
+                screen.Close()
+            Next
+            main.RefreshThreadPauseTask = True
+            Threading.Thread.Sleep(1000)
             main.Dispose()
             AppObjects.AppUtils.Settings = before
             For Each folder As String In shipped
