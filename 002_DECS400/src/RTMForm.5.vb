@@ -70,9 +70,9 @@ Partial Public Class RTMForm
         Dim l_sngYScaleMax, l_sngYScaleMin As Double
 
         Try
-            ' An empty maximum for chart 1 means the ranges have not been filled in yet, so every
-            ' chart keeps its current scale.
-            If uiGraph1YMax.Text = "" Then
+            ' An empty maximum for chart 1 or 2 means the ranges have not been filled in yet (the
+            ' start fills chart 1 before chart 2), so every chart keeps its current scale.
+            If uiGraph1YMax.Text = "" Or uiGraph2YMax.Text = "" Then
                 Exit Sub
             End If
             'Reset the Axis Min and Max ranges for all of the chart afters
