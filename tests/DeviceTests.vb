@@ -5,20 +5,21 @@ Imports Communications
 Imports DECS400
 
 ' The program's link to the device through its own objects (AppObjects.AppUtils.Comm) against the
-' device stand-in, started here on 127.0.0.1:2101 with a settings database of one PRT row.
+' device stand-in, started here on 127.0.0.1:2101 with a settings database of one row in a table
+' (DEV) that the program's own database does not have, so other tests may load that one as well.
 <Collection("Device port 2101")>
 Public Class DeviceTests
 
-    ' PRT 1: raw 0 .. 1000 in tenths; the device starts at its Default 500, the program at Current 0.
+    ' DEV 1: raw 0 .. 1000 in tenths; the device starts at its Default 500, the program at Current 0.
     Private Shared Function WriteDatabase() As String
         Dim file As String = Path.Combine(Path.GetTempPath(), "DeviceTests Settings.xml")
-        IO.File.WriteAllText(file, "<Settings><PRT><Index>1</Index><Name>Prt1.Pickup</Name><Group>PRT</Group>" &
+        IO.File.WriteAllText(file, "<Settings><DEV><Index>1</Index><Name>Dev1.Pickup</Name><Group>DEV</Group>" &
             "<Address>1</Address><Default>500</Default><Min>0</Min><Max>1000</Max><Default_Min>0</Default_Min>" &
             "<Default_Max>1000</Default_Max><Step>1</Step><Scale>10</Scale><Unit></Unit><BESTComs_Unit></BESTComs_Unit>" &
             "<CC_Field></CC_Field><Modbus_ID>0</Modbus_ID><Modbus_Register>0</Modbus_Register><Modbus_Description>" &
             "</Modbus_Description><Modbus_DataType></Modbus_DataType><Modbus_Range_Check></Modbus_Range_Check>" &
-            "<Access>RW</Access><Format>0.0</Format><Current>0</Current><Description>Prt1.Pickup</Description>" &
-            "<Print_Description>Prt1.Pickup</Print_Description></PRT></Settings>")
+            "<Access>RW</Access><Format>0.0</Format><Current>0</Current><Description>Dev1.Pickup</Description>" &
+            "<Print_Description>Dev1.Pickup</Print_Description></DEV></Settings>")
         Return file
     End Function
 
@@ -67,22 +68,22 @@ Public Class DeviceTests
             Assert.True(comm.PasswordOK)
             Assert.Equal(Global.DECS400.Communications.PasswordAccessLevel.Global, comm.GetDeviceAccessLevel())
 
-            Dim prt As DECSLibrary.Setting = AppObjects.AppUtils.Settings("PRT")("1")
-            comm.ReadSetting(Nothing, "PRT", "1")
-            Assert.Equal("500", prt.Current)
+            Dim dev As DECSLibrary.Setting = AppObjects.AppUtils.Settings("DEV")("1")
+            comm.ReadSetting(Nothing, "DEV", "1")
+            Assert.Equal("500", dev.Current)
 
-            prt.Current = "700"
-            Assert.True(comm.EditSetting("PRT", "1", "50"))
-            prt.Current = "0"
-            comm.ReadSetting(Nothing, "PRT", "1")
-            Assert.Equal("700", prt.Current)
+            dev.Current = "700"
+            Assert.True(comm.EditSetting("DEV", "1", "50"))
+            dev.Current = "0"
+            comm.ReadSetting(Nothing, "DEV", "1")
+            Assert.Equal("700", dev.Current)
 
             ' Outside the device's range: refused twice, then the value shown before (70.0) is put back.
-            prt.Current = "5000"
-            Assert.False(comm.EditSetting("PRT", "1", "70"))
-            Assert.Equal("700", prt.Current)
-            comm.ReadSetting(Nothing, "PRT", "1")
-            Assert.Equal("700", prt.Current)
+            dev.Current = "5000"
+            Assert.False(comm.EditSetting("DEV", "1", "70"))
+            Assert.Equal("700", dev.Current)
+            comm.ReadSetting(Nothing, "DEV", "1")
+            Assert.Equal("700", dev.Current)
         Finally
             If link.IsConnected Then link.Disconnect()
             device.Stop()
