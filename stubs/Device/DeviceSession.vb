@@ -298,6 +298,7 @@ Partial Public Class DeviceSession
 
     ''' <summary>A refusal: the bare message (Logic compares "Out of Range", "Bad Command"... whole).</summary>
     Protected Sub Refuse(ByVal message As String)
+        If Verbose Then Console.WriteLine("> " & message)
         Reply(message)
     End Sub
 
