@@ -70,11 +70,13 @@ Namespace vbUserSettings
 
         ''' <summary>
         ''' A new object of this class read from what Save wrote last, with this object's storage
-        ''' option; Nothing when nothing was saved.
+        ''' option; Nothing when the store holds nothing. A store that was never written can't be
+        ''' read: ComtradeDownload and PIDCalculator fall back to their defaults on that exception.
         ''' </summary>
         Public Function Restore() As UserSettingsBase
             Dim file As String = StorePath()
-            If Not System.IO.File.Exists(file) Then Return Nothing
+            If Not System.IO.File.Exists(file) Then Throw New UserSettingsException("No settings " & Me.GetType().Name & " were saved to " & file & ".")
+            If New FileInfo(file).Length = 0 Then Return Nothing
             Try
                 Dim serializer As New XmlSerializer(Me.GetType())
                 Dim restored As UserSettingsBase
