@@ -665,6 +665,11 @@ Public Class Refresh
                 ' untouched.
                 If (table = "") Or (tableNdx = "") Then Exit Sub
 
+                ' Under Mono a modal dialog disables the other windows, and then every control
+                ' on them reads as disabled: nothing is refreshed until the dialog is closed, or
+                ' the Else branch below would disable the control for good.
+                If ctl.FindForm() IsNot Nothing AndAlso Not ctl.FindForm().Enabled Then Exit Sub
+
                 ' Refreshes only when the firmware setting passes CCCheckOk for this setting's
                 ' CCField and the control is already enabled. A control disabled by the Else
                 ' branch is never re-enabled by this path.
