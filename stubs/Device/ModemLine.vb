@@ -57,6 +57,10 @@ Public Class ModemLine
                     If online.LineEnded Then Return
                     Console.WriteLine("Modem: call ended")
                     FactorySettings()
+                    If online.Redial Then
+                        If _echo Then Send(Encoding.ASCII.GetBytes("AT&F" & vbCr))
+                        Execute("AT&F")
+                    End If
                 End If
             ElseIf b = 8 Then
                 If cmd.Length > 0 Then cmd.Length -= 1
@@ -157,17 +161,26 @@ Public Class ModemLine
 
     ''' <summary>
     ''' The line while the call is up: passes everything through, and ends (reads nothing more) after
-    ''' the line that hangs up, so the session it feeds returns.
+    ''' the line that hangs up, so the session it feeds returns. A pseudo-terminal carries no DTR, so
+    ''' the modem cannot see the program close the port; it takes a line AT&F (which the program sends
+    ''' first on every dial) as the sign that the program dropped the line and opened it again: that
+    ''' line goes to the modem, not to the device.
     ''' </summary>
     Private Class OnlineStream
         Inherits SerialLine.PipeLine
 
+        Private Const REDIAL_COMMAND As String = "AT&F"
+
         Private ReadOnly _inner As Stream
         Private ReadOnly _current As New StringBuilder()
+        Private ReadOnly _out As New Queue(Of Byte)
+        Private ReadOnly _held As New List(Of Byte)
+        Private _lineStart As Boolean = True
         Private _escapes As Integer
         Private _hangUp As Boolean
 
         Public LineEnded As Boolean
+        Public Redial As Boolean
 
         Public Sub New(ByVal inner As Stream)
             MyBase.New(inner, inner)
@@ -175,28 +188,51 @@ Public Class ModemLine
         End Sub
 
         Public Overrides Function Read(ByVal buffer() As Byte, ByVal offset As Integer, ByVal count As Integer) As Integer
-            If _hangUp OrElse LineEnded OrElse count = 0 Then Return 0
-            Dim b As Integer = _inner.ReadByte()
-            If b < 0 Then
-                LineEnded = True
-                Return 0
-            End If
-            If b = 13 OrElse b = 10 Then
-                Dim text As String = _current.ToString().Trim()
-                _current.Clear()
-                If text <> "" AndAlso text.Trim("+"c) = "" Then
-                    _escapes += text.Length
-                ElseIf _escapes >= 3 AndAlso (text.StartsWith("ATZ", StringComparison.OrdinalIgnoreCase) OrElse text.StartsWith("ATH", StringComparison.OrdinalIgnoreCase)) Then
-                    _hangUp = True
-                ElseIf text <> "" Then
-                    _escapes = 0
+            If count = 0 Then Return 0
+            Do While _out.Count = 0
+                If _hangUp OrElse Redial OrElse LineEnded Then Return 0
+                Dim b As Integer = _inner.ReadByte()
+                If b < 0 Then
+                    LineEnded = True
+                    Return 0
                 End If
-            Else
-                _current.Append(ChrW(b))
-            End If
-            buffer(offset) = CByte(b)
+                ' Bytes that begin a line like AT&F are held back until the line shows what it is.
+                If _held.Count < REDIAL_COMMAND.Length AndAlso (_lineStart OrElse _held.Count > 0) AndAlso
+                   Char.ToUpperInvariant(ChrW(b)) = REDIAL_COMMAND(_held.Count) Then
+                    _held.Add(CByte(b))
+                    _lineStart = False
+                ElseIf _held.Count = REDIAL_COMMAND.Length AndAlso (b = 13 OrElse b = 10) Then
+                    Redial = True
+                Else
+                    For Each h As Byte In _held
+                        Pass(h)
+                    Next
+                    _held.Clear()
+                    Pass(CByte(b))
+                End If
+            Loop
+            buffer(offset) = _out.Dequeue()
             Return 1
         End Function
+
+        ''' <summary>Hands a byte to the device, watching for the hang-up (three "+" lines, then ATZ or ATH).</summary>
+        Private Sub Pass(ByVal b As Byte)
+            _out.Enqueue(b)
+            _lineStart = (b = 13 OrElse b = 10)
+            If Not _lineStart Then
+                _current.Append(ChrW(b))
+                Return
+            End If
+            Dim text As String = _current.ToString().Trim()
+            _current.Clear()
+            If text <> "" AndAlso text.Trim("+"c) = "" Then
+                _escapes += text.Length
+            ElseIf _escapes >= 3 AndAlso (text.StartsWith("ATZ", StringComparison.OrdinalIgnoreCase) OrElse text.StartsWith("ATH", StringComparison.OrdinalIgnoreCase)) Then
+                _hangUp = True
+            ElseIf text <> "" Then
+                _escapes = 0
+            End If
+        End Sub
 
     End Class
 
