@@ -1812,6 +1812,9 @@ Public Class Communications
         Dim dlgDiscover As New CommEthernet()
         Discovery(dlgDiscover)
         If MyBase.IsConnected Then
+            ' A discovered device is reached over Ethernet, so an earlier modem call's rules (read
+            ' only, no password) must not carry over.
+            _modemConnection = False
             ' The IP address found by discovery is saved before the firmware is read and the login
             ' is asked for.
             Dim ipAddress As String = ActiveIP
