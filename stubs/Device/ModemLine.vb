@@ -3,8 +3,9 @@
 ' sends before it dials (Communications.vb DoModemConnection: AT&F, an optional init string, ATE0,
 ' ATV0M1L3Q0X4, ATD<number>), with echo, verbose or numeric result codes as set. A dial is answered
 ' by the device's modem: CONNECT, and the line is handed to the device's protocol (DeviceSession).
-' The call ends when the program hangs up (three "+" lines, the escape, then ATZ or ATH); the modem
-' is then back in command mode with its factory settings.
+' The call ends when the program hangs up (three "+" lines, the escape, then ATZ or ATH) or dials
+' again (AT&F; a pseudo-terminal carries no DTR to show the port was closed); the modem is then back
+' in command mode with its factory settings.
 Imports System.IO
 Imports System.Text
 Imports System.Threading
