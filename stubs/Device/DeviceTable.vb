@@ -133,12 +133,14 @@ Public Class DeviceTable
         End SyncLock
     End Sub
 
-    ''' <summary>True when the value lies inside the row's Min..Max (rows without a range take any value).</summary>
+    ''' <summary>True when the value lies inside the row's Min..Max (rows without a range take any value;
+    ''' a Min above Max, as for power factor, is the two bands Min..+1 and -1..Max).</summary>
     Public Shared Function InRange(ByVal r As Row, ByVal value As String) As Boolean
         If Not IsNum(value) Then Return Not (IsNum(r.Min) AndAlso IsNum(r.Max) AndAlso Num(r.Max) > Num(r.Min))
         If Not IsNum(r.Min) OrElse Not IsNum(r.Max) Then Return True
         If Num(r.Min) = 0 AndAlso Num(r.Max) = 0 Then Return True
         Dim v As Double = Num(value)
+        If Num(r.Min) > Num(r.Max) Then Return v >= Num(r.Min) OrElse v <= Num(r.Max)
         Return v >= Num(r.Min) AndAlso v <= Num(r.Max)
     End Function
 
