@@ -1778,8 +1778,6 @@ Public Class Communications
                     Do
                         Application.DoEvents()
 
-                        _commMutex.ReleaseMutex()
-
                     Loop Until ((.ThreadState = System.Threading.ThreadState.WaitSleepJoin Or .ThreadState = (System.Threading.ThreadState.WaitSleepJoin Or System.Threading.ThreadState.Suspended)) And Not MeterThread.ReadingMeterData) Or _TimerStopped
 
                     AppTest.UpdateTestWindow("Meter finally paused", "")

@@ -864,7 +864,7 @@ Public Class frmPLC
         SaveFile(True)
     End Sub
 
-    Private Sub bPrintPreview_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs)
+    Private Sub bPrintPreview_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles bPrint.ItemClick
         AppUtils.PLCPrinting.PrintPreviewLogic(Me)
     End Sub
 
