@@ -1778,8 +1778,6 @@ Public Class Communications
                     Do
                         Application.DoEvents()
 
-                        _commMutex.ReleaseMutex()
-
                     Loop Until ((.ThreadState = System.Threading.ThreadState.WaitSleepJoin Or .ThreadState = (System.Threading.ThreadState.WaitSleepJoin Or System.Threading.ThreadState.Suspended)) And Not MeterThread.ReadingMeterData) Or _TimerStopped
 
                     AppTest.UpdateTestWindow("Meter finally paused", "")
@@ -1812,6 +1810,9 @@ Public Class Communications
         Dim dlgDiscover As New CommEthernet()
         Discovery(dlgDiscover)
         If MyBase.IsConnected Then
+            ' A discovered device is reached over Ethernet, so an earlier modem call's rules (read
+            ' only, no password) must not carry over.
+            _modemConnection = False
             ' The IP address found by discovery is saved before the firmware is read and the login
             ' is asked for.
             Dim ipAddress As String = ActiveIP
