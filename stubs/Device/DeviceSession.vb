@@ -177,7 +177,8 @@ Partial Public Class DeviceSession
                 ' Port settings, clock display formats and the like: kept as the text last written.
                 Dim name As String = cmd.ToUpperInvariant()
                 If value Is Nothing Then
-                    Reply(name & "=" & _table.Extra(name))
+                    ' The clock display formats are read back bare ("M,24,0"); the others echo the name.
+                    Reply(If(cmd = "sg-clk", "", name & "=") & _table.Extra(name))
                 ElseIf _access = AccessLevel.None Then
                     Reply("Password is required")
                 ElseIf cmd = "s-com0" Then
