@@ -91,4 +91,37 @@ Public Class DeviceTests
         Assert.False(comm.IsConnected)
     End Sub
 
+    ' Job 20 on the program's own settings database: the Start/Stop toggle reaches the device, and
+    ' the unit mode read back from it is the new one, then the old one after a second toggle.
+    <Fact>
+    Public Sub StartStopToggleIsReadBackAsTheNewUnitMode()
+        Dim file As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Decs400 Settings.xml")
+        Dim device As TcpListener = StartDevice(file)
+        Dim comm As Global.DECS400.Communications = AppObjects.AppUtils.Comm
+        Dim link As DECS.DecsASCIIProtocol = comm
+        Dim before As DECSLibrary.Settings_Collection = AppObjects.AppUtils.Settings
+        AppObjects.AppUtils.Settings = New DECSLibrary.Settings_Collection()
+        Try
+            AppObjects.AppUtils.SettingsUtils.InitSettings(file, AppObjects.AppUtils.Settings)
+            CallBuildInfo("InitFirmwareVersion", Nothing)
+            link.Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
+            ' The application version ("VER 1.03.02.00.09 <date>") opens the settings its level gates
+            ' (CCCheckOk), as the firmware read does on connect.
+            Dim version As String = ""
+            comm.SendCommandGetResponse("gf-ver", version)
+            AppObjects.AppUtils.Settings("FIRMWARE")("2").Current = DECS.DecsASCIIProtocol.ParseAppVersionLine(version).Split(" "c)(1)
+            comm.LoginToUnit(Nothing, "decs")
+            Dim unitMode As DECSLibrary.Setting = AppObjects.AppUtils.Settings("OPG")(CStr(Operating.DataParams.UNIT_MODE_STATUS_NDX))
+            For Each expected As String In {"1", "0"}
+                AppObjects.AppUtils.Operating.DoToggle(Operating.DataParams.UNIT_MODE_NDX)
+                comm.ReadSetting(Nothing, "OPG", unitMode.Index)
+                Assert.Equal(expected, unitMode.Current)
+            Next
+        Finally
+            If link.IsConnected Then link.Disconnect()
+            device.Stop()
+            AppObjects.AppUtils.Settings = before
+        End Try
+    End Sub
+
 End Class

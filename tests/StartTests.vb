@@ -54,11 +54,10 @@ Public Class StartTests
                 Next
             End With
         Finally
-            ' The program ends by killing its process; here its threads are stopped the way the
-            ' screens stop theirs when closed, and the main window's refresh is paused.
-            For Each screen As Form In AppObjects.AppScreens.r
-                screen.Close()
-            Next
+            ' The program ends by killing its process, and its screens only hide when closed, so
+            ' their refresh threads live on: the meter screen's, which runs without pause, and the
+            ' main window's are paused, so that nothing reads the settings put back below.
+            CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(8)), MeterForm).PauseRefreshTask = True
             main.RefreshThreadPauseTask = True
             Threading.Thread.Sleep(1000)
             main.Dispose()

@@ -370,6 +370,7 @@ Partial Public Class DeviceSession
             Refuse("Out of Range")
         Else
             _table.Store(r, value, Me)
+            If r.Table = "OPG" Then _table.Operate(address, value)
             Reply(address & "=" & value)
         End If
     End Sub

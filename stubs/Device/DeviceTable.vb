@@ -64,6 +64,9 @@ Public Class DeviceTable
             list.Sort(Function(a, b) Num(a.Index).CompareTo(Num(b.Index)))
             _tables(dt.TableName) = list
         Next
+        For Each command As String In _follows.Keys
+            Follow(command)
+        Next
         History.AddEvent("MODE", "DEVICE POWER UP", "ON")
         History.Trigger("POWER UP")
     End Sub
@@ -132,6 +135,69 @@ Public Class DeviceTable
             Next
         End SyncLock
     End Sub
+
+    ' The operating commands (OPG) and the status rows the metering frames carry back: a status
+    ' follows the value written to its command; a toggle flips its status between 0 and 1.
+    Private Shared ReadOnly _follows As New Dictionary(Of String, String()) From {
+        {"2", {"13"}}, {"4", {"11", "25", "49"}}, {"31", {"27", "17"}}, {"32", {"28", "17"}}, {"33", {"29", "17"}},
+        {"36", {"34"}}, {"41", {"38"}}, {"42", {"48"}}, {"43", {"9"}}, {"44", {"9"}}, {"45", {"9"}}, {"76", {"9"}}}
+    Private Shared ReadOnly _toggles As New Dictionary(Of String, String) From {{"1", "12"}, {"5", "46"}, {"21", "47"}, {"51", "53"}}
+
+    ''' <summary>Carries out an operating command just written (OPG address).</summary>
+    Public Sub Operate(ByVal address As String, ByVal value As String)
+        Dim status As String = Nothing
+        If _toggles.TryGetValue(address, status) Then
+            SetStatus(status, If(ReadNum("OPG", status) = 0, 1, 0))
+        ElseIf address = "2" AndAlso value <> "1" AndAlso value <> "2" Then
+            ' A toggle (100) switches between Manual (1) and AVR (2).
+            SetStatus("13", If(ReadNum("OPG", "13") = 1, 2, 1))
+        ElseIf address = "6" OrElse address = "26" Then
+            SetStatus("40", If(address = "6", 1, 2))
+        ElseIf address = "7" OrElse address = "8" Then
+            Dim r As Row = Find("SPT", ActiveSetpoint())
+            Dim v As String = (Num(r.Value) + If(address = "7", 1, -1) * Num(r.Step)).ToString(CultureInfo.InvariantCulture)
+            If InRange(r, v) Then Store(r, v, Nothing)
+        ElseIf address = "18" Then
+            For Each r As Row In Rows("ALARM")
+                Store(r, "0", Nothing)
+            Next
+        ElseIf _follows.ContainsKey(address) Then
+            Follow(address)
+        End If
+    End Sub
+
+    Private Sub Follow(ByVal command As String)
+        For Each status As String In _follows(command)
+            Select Case status
+                Case "9" ' limiter bits: UEL 1, OEL 2, SCL 4, VARL 8
+                    SetStatus(status, Bit("44", 1) + Bit("43", 2) + Bit("45", 4) + Bit("76", 8))
+                Case "17" ' parallel compensation: on while droop, line drop or cross current is
+                    SetStatus(status, Math.Min(1, Bit("31", 1) + Bit("32", 1) + Bit("33", 1)))
+                Case Else
+                    SetStatus(status, ReadNum("OPG", command))
+            End Select
+        Next
+    End Sub
+
+    Private Function Bit(ByVal address As String, ByVal weight As Integer) As Integer
+        Return If(ReadNum("OPG", address) <> 0, weight, 0)
+    End Function
+
+    Private Sub SetStatus(ByVal address As String, ByVal value As Integer)
+        Dim r As Row = Find("OPG", address)
+        If r IsNot Nothing Then Store(r, value.ToString(CultureInfo.InvariantCulture), Nothing)
+    End Sub
+
+    ''' <summary>The setpoint Raise and Lower move (its address): FCR (101) or FVR (151) in Manual,
+    ''' else PF (104), var (103) or AVR (102) by the operating mode.</summary>
+    Private Function ActiveSetpoint() As String
+        If ReadNum("OPG", "13") = 1 Then Return If(ReadNum("OPG", "53") = 1, "101", "151")
+        Select Case ReadNum("OPG", "11")
+            Case 1 : Return "104"
+            Case 2 : Return "103"
+            Case Else : Return "102"
+        End Select
+    End Function
 
     ''' <summary>True when the value lies inside the row's Min..Max (rows without a range take any value;
     ''' a Min above Max, as for power factor, is the two bands Min..+1 and -1..Max).</summary>

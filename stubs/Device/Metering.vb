@@ -12,7 +12,7 @@ Public Module Metering
     ' The quantities the device measures follow its settings: generator voltage the AVR setpoint,
     ' var and power factor their setpoints, field voltage and current half their rated values.
     Private ReadOnly _plant As New Dictionary(Of String, String()) From {
-        {"58", {"SPT", "52", "1"}}, {"77", {"SPT", "53", "1"}}, {"79", {"SPT", "54", "1"}},
+        {"58", {"SPT", "102", "1"}}, {"77", {"SPT", "103", "1"}}, {"79", {"SPT", "104", "1"}},
         {"60", {"CFG", "64", "0.5"}}, {"61", {"CFG", "65", "0.5"}}}
 
     ''' <summary>A setting's value; a METER value the plant model derives is measured now, with a
