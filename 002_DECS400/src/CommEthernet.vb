@@ -16,11 +16,11 @@ Partial Public Class CommEthernet
         End Set
     End Property
 
-    Public Property EthernetFlag() As String
+    Public Property EthernetFlag() As Boolean
         Get
             Return Me._ethernet_flag
         End Get
-        Set(ByVal value As String)
+        Set(ByVal value As Boolean)
             Me._ethernet_flag = value
         End Set
     End Property
