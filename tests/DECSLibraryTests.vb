@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Threading
 Imports DECSLibrary
 
 Public Class DECSLibraryTests
@@ -157,4 +158,23 @@ Public Class DECSLibraryTests
         Assert.Equal((1 - 0.49 * 0.02 ^ 2) * 100, ys(150), 3)
         Assert.Equal(ys(150), ys(151))
     End Sub
+    ' The program's meter and refresh threads write to the event log while the window does.
+    <Fact>
+    Public Sub EventLogKeepsEveryEntryWrittenFromTwoThreadsAtOnce()
+        Dim log As New FileIO()
+        Dim writer As ThreadStart = Sub()
+                                        For i As Integer = 1 To 300
+                                            log.UpdateLog("entry " & i)
+                                        Next
+                                    End Sub
+        Dim threads() As Thread = {New Thread(writer), New Thread(writer)}
+        For Each t As Thread In threads
+            t.Start()
+        Next
+        For Each t As Thread In threads
+            t.Join()
+        Next
+        Assert.Equal(600, log.EventLog.Count)
+    End Sub
+
 End Class

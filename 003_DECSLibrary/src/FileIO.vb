@@ -166,9 +166,12 @@ Public Class FileIO
             RaiseEvent UpdateTestWindow(entry.TestWinMessage)
         End If
         ' The key is the count before adding, so with three entries the next key is "3"; after
-        ' ClearLog numbering restarts at "0".
-        Dim key As String = _logCue.Count.ToString
-        _logCue.Add(key, entry)
+        ' ClearLog numbering restarts at "0". The meter and refresh threads log too: one entry
+        ' at a time takes its key.
+        SyncLock _logCue
+            Dim key As String = _logCue.Count.ToString
+            _logCue.Add(key, entry)
+        End SyncLock
         WriteLogEntryToLogFile(entry)
     End Sub
 
