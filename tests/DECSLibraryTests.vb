@@ -158,6 +158,7 @@ Public Class DECSLibraryTests
         Assert.Equal((1 - 0.49 * 0.02 ^ 2) * 100, ys(150), 3)
         Assert.Equal(ys(150), ys(151))
     End Sub
+
     ' The program's meter and refresh threads write to the event log while the window does.
     <Fact>
     Public Sub EventLogKeepsEveryEntryWrittenFromTwoThreadsAtOnce()
@@ -176,5 +177,4 @@ Public Class DECSLibraryTests
         Next
         Assert.Equal(600, log.EventLog.Count)
     End Sub
-
 End Class
