@@ -401,18 +401,19 @@ Partial Public Class PssForm
                 defaultPALsize.Width = 1646
                 defaultPALsize.Height = 1934
                 ' Image.FromFile throws if the file is missing. Nothing here catches it, and
-                ' _pssModelHelp has already been assigned.
-                _pssModelHelp.uiImageHolder.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\Data\PssModelRu.png")
+                ' _pssModelHelp has already been assigned. The path is built with the system's
+                ' separator: the image is opened by the drawing library, which MONO_IOMAP does not reach.
+                _pssModelHelp.uiImageHolder.Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "Data", "PssModelRu.png"))
             ElseIf InStr(System.Threading.Thread.CurrentThread.CurrentUICulture.Name, "fr") Then
                 'FRENCH IMAGE
                 defaultPALsize.Width = 1646
                 defaultPALsize.Height = 1934
-                _pssModelHelp.uiImageHolder.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\Data\PssModelFr.png")
+                _pssModelHelp.uiImageHolder.Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "Data", "PssModelFr.png"))
             Else
                 'ENGLISH IMAGE
                 defaultPALsize.Width = 812
                 defaultPALsize.Height = 1020
-                _pssModelHelp.uiImageHolder.Image = System.Drawing.Image.FromFile(Application.StartupPath & "\Data\PssModel.wmf")
+                _pssModelHelp.uiImageHolder.Image = System.Drawing.Image.FromFile(IO.Path.Combine(Application.StartupPath, "Data", "PssModel.wmf"))
             End If
             ' StretchImage scales the picture to exactly this box size, so each language's image
             ' is paired with its own dimensions.
