@@ -24,7 +24,7 @@ Public Class DeviceTests
     End Function
 
     ' The port may still be held for a moment by another test's listener.
-    Private Shared Function StartDevice(ByVal file As String) As TcpListener
+    Friend Shared Function StartDevice(ByVal file As String) As TcpListener
         For attempt As Integer = 1 To 50
             Try
                 Return Global.Device.Program.Listen(New Global.Device.DeviceTable(file))
@@ -36,7 +36,7 @@ Public Class DeviceTests
     End Function
 
     ' BuildInfo is a Friend module of the program: its version table is set up through it.
-    Private Shared Sub CallBuildInfo(ByVal name As String, ByVal argument As Object)
+    Friend Shared Sub CallBuildInfo(ByVal name As String, ByVal argument As Object)
         GetType(AppObjects).Assembly.GetType("DECS400.BuildInfo").GetMethod(name).Invoke(Nothing, New Object() {argument})
     End Sub
 
