@@ -139,8 +139,8 @@ Public Class SettingsDatabaseTests
             AppObjects.AppUtils.Settings("FIRMWARE")("2").Current = DECS.DecsASCIIProtocol.ParseAppVersionLine(version).Split(" "c)(1)
             comm.LoginToUnit(Nothing, "decs")
 
+            ' Reads the ratings and limits from the device, then applies the range rules.
             AppObjects.AppUtils.Setpoints.ReadAllSetpointRanges()
-            AppObjects.AppUtils.Setpoints.UpdateAllSetpointRanges()
 
             For Each index As String In {"19", "20", "22", "23", "229", "230", "232", "233"}
                 Dim row As DECSLibrary.Setting = AppObjects.AppUtils.Settings("LMT")(index)
