@@ -258,7 +258,7 @@ Partial Public Class DeviceComConfig
 
             'send command first
             command = COM2_COMMAND & "=" & Me.cboCom2Baud.SelectedItem.ToString & "," & _
-            Me.cboCom2Parity.SelectedItem.ToString & "," & Me.cboCom2StopBits.SelectedItem.ToString
+            Microsoft.VisualBasic.Mid$(Me.cboCom2Parity.SelectedItem.ToString, 1, 1) & "," & Me.cboCom2StopBits.SelectedItem.ToString
             AppUtils.Comm.SendCommandGetResponse(command, response, "> ", False, 0, -1, False, True)
             'On the DECS-400 the response came back as S-COM2=19200,N,1, which caused an error to be displayed.
             If InStr(UCase(response), UCase(command)) = 0 Then
