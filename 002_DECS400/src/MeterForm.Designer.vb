@@ -415,7 +415,7 @@ Partial Class MeterForm
         Me.grpActiveGroup.Controls.Add(Me.txtActiveGroupValues)
         Me.grpActiveGroup.Location = New System.Drawing.Point(396, 222)
         Me.grpActiveGroup.Name = "grpActiveGroup"
-        Me.grpActiveGroup.Size = New System.Drawing.Size(200, 98)
+        Me.grpActiveGroup.Size = New System.Drawing.Size(200, 132)
         Me.grpActiveGroup.TabStop = False
         Me.grpActiveGroup.Text = "Active Group"
         Me.txtActiveGroupLabels.BackColor = System.Drawing.SystemColors.Control
@@ -424,16 +424,16 @@ Partial Class MeterForm
         Me.txtActiveGroupLabels.Multiline = True
         Me.txtActiveGroupLabels.Name = "txtActiveGroupLabels"
         Me.txtActiveGroupLabels.ReadOnly = True
-        Me.txtActiveGroupLabels.Size = New System.Drawing.Size(110, 74)
+        Me.txtActiveGroupLabels.Size = New System.Drawing.Size(128, 108)
         Me.txtActiveGroupLabels.TabStop = False
         Me.txtActiveGroupValues.BackColor = System.Drawing.Color.Black
         Me.txtActiveGroupValues.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.txtActiveGroupValues.ForeColor = System.Drawing.Color.SkyBlue
-        Me.txtActiveGroupValues.Location = New System.Drawing.Point(120, 18)
+        Me.txtActiveGroupValues.Location = New System.Drawing.Point(138, 18)
         Me.txtActiveGroupValues.Multiline = True
         Me.txtActiveGroupValues.Name = "txtActiveGroupValues"
         Me.txtActiveGroupValues.ReadOnly = True
-        Me.txtActiveGroupValues.Size = New System.Drawing.Size(72, 74)
+        Me.txtActiveGroupValues.Size = New System.Drawing.Size(56, 108)
         Me.txtActiveGroupValues.TabStop = False
         '
         'MeterForm
