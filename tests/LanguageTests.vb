@@ -20,12 +20,29 @@ Public Class LanguageTests
         Return Application.OpenForms.OfType(Of T)().Single()
     End Function
 
+    ' Main windows that other tests made and disposed stay subscribed to LanguageChanged (the
+    ' program disposes none while it runs): they are dropped before the language is changed.
+    Private Shared Sub DropDisposedForms()
+        Dim field As FieldInfo = GetType(MlRuntime.MlRuntime).GetField("LanguageChangedEvent", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim handlers As [Delegate] = CType(field.GetValue(Nothing), [Delegate])
+        If handlers Is Nothing Then Return
+        For Each handler As [Delegate] In handlers.GetInvocationList()
+            If TypeOf handler.Target Is Control AndAlso CType(handler.Target, Control).IsDisposed Then handlers = [Delegate].Remove(handlers, handler)
+        Next
+        field.SetValue(Nothing, handlers)
+    End Sub
+
     <Fact>
     Public Sub HelpDialogsShowTheirFileInEachLanguage()
         For Each name As String In {"UnitStyleInfo.rtf", "UnitStyleInfoFr.rtf", "UnitStyleInfoRu.rtf", "PssModel.wmf", "PssModelFr.png", "PssModelRu.png"}
             Assert.True(File.Exists(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", name)), name & " is not in the output")
         Next
         Dim shipped As List(Of String) = StartTests.ShipDataFiles()
+        ' The screens read their settings as they are made: the program's database, as at the start.
+        Dim settings As DECSLibrary.Settings_Collection = AppObjects.AppUtils.Settings
+        AppObjects.AppUtils.Settings = New DECSLibrary.Settings_Collection()
+        AppObjects.AppUtils.SettingsUtils.InitSettings(SettingsDatabaseTests.Database, AppObjects.AppUtils.Settings)
+        DropDisposedForms()
         Dim before As CultureInfo = SelectedLanguage.SelectedCulture
         Dim texts As New List(Of String)
         Try
@@ -45,6 +62,7 @@ Public Class LanguageTests
             End Using
         Finally
             SelectedLanguage.SelectedCulture = before
+            AppObjects.AppUtils.Settings = settings
             For Each folder As String In shipped
                 Directory.Delete(folder, True)
             Next
@@ -61,6 +79,7 @@ Public Class LanguageTests
         Dim samples As New Dictionary(Of MethodInfo, Integer()) From {
             {GetType(MDIMainForm).Assembly.GetType("DECS400.MLString").GetMethod("ml_string"), {246, 315, 317, 1737}},
             {GetType(DECSLogic.frmPLC).Assembly.GetType("DECSLogic.MLString").GetMethod("ml_string"), {30, 26, 15}}}
+        DropDisposedForms()
         Dim before As CultureInfo = SelectedLanguage.SelectedCulture
         Dim texts As New Dictionary(Of String, List(Of String))
         Try

@@ -12,7 +12,7 @@ Imports DECS400
 <Collection("Device port 2101")>
 Public Class SettingsDatabaseTests
 
-    Private Shared ReadOnly Database As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Decs400 Settings.xml")
+    Friend Shared ReadOnly Database As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Decs400 Settings.xml")
 
     ' Answers the message boxes and file dialogs open while the test waits in one: the text of each
     ' message box whose title starts with the given one is kept; boxes close with OK, file dialogs
