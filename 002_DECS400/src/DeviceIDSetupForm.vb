@@ -107,10 +107,12 @@ Public Class DeviceIDSetupForm
             Dim title As String = MLString.ml_string(1357, "Error Reading Device ID Info")
             MessageBox.Show(msg, title, MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Else
-            ' Trim drops leading and trailing whitespace, the CRs are removed, and the text is
-            ' split on LF, so "A" & vbCrLf & "B" & vbCrLf & "C" & vbCrLf & "D" gives {"A", "B",
-            ' "C", "D"} for device, station, user 1 and user 2, in that order.
-            Dim sitestrings() As String = response.Trim.Replace(vbCr, "").Split(CType(vbLf, Char()))
+            ' The line break that opens the reply is dropped, the CRs are removed, and the text is
+            ' split on LF, so vbCrLf & "A" & vbCrLf & "B" & vbCrLf & "C" & vbCrLf & "D" gives {"A",
+            ' "B", "C", "D"} for device, station, user 1 and user 2, in that order; an empty name
+            ' stays an empty field in its place.
+            If response.StartsWith(vbCrLf) Then response = response.Substring(2)
+            Dim sitestrings() As String = response.Replace(vbCr, "").Split(CType(vbLf, Char()))
 
             ' With fewer than four lines the fields are left as they were, and RefreshControls
             ' below still copies them back to the boxes.

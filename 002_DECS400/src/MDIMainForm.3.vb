@@ -689,11 +689,10 @@ Partial Public Class MDIMainForm
             AppObjects.AppUtils.Comm.SendCommandGetResponse("EDIT PLC 92000=0", message)
           End If
           SendLogicCmdFlag = False
-        Else
-          DoStuffAfterOpening()
-          AppObjects.AppUtils.RefreshScreen(-1)
-
         End If
+        ' Online as offline: the recent files, the V/Hz fields and the screens show the opened file.
+        DoStuffAfterOpening()
+        AppObjects.AppUtils.RefreshScreen(-1)
 
         'Set limiters after reading file
         Dim form As SysConfigForm = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(1)), SysConfigForm)

@@ -169,8 +169,8 @@ Public Class RealTimeClockSetupForm
         ' All three reads run before any result is checked, so one bad exchange can raise up to
         ' three message boxes. On any failure, _values and the controls stay as they were.
         deviceDisplayFormat = GetDeviceDisplayFormats()
-        deviceDate = GetDeviceDate()
-        deviceTime = GetDeviceTime()
+        deviceDate = GetDeviceDate(deviceDisplayFormat.StartsWith(DateFormats.DEVICE_SETUP_DAY))
+        deviceTime = GetDeviceTime(deviceDisplayFormat.Contains("," & TimeFormats.DEVICE_SETUP_12 & ","))
 
         'Something went wrong, so don't continue. Error Message was already been displayed to User
         If deviceDisplayFormat = GENERAL_ERROR Then Exit Sub
@@ -261,39 +261,36 @@ Public Class RealTimeClockSetupForm
 
     End Function
 
-    Private Function GetDeviceDate() As String
+    Private Function GetDeviceDate(ByVal dayFirst As Boolean) As String
         Dim response As String = ""
-        Dim dateConverter As System.ComponentModel.DateTimeConverter = New System.ComponentModel.DateTimeConverter
 
         AppUtils.Comm.SendCommandGetResponse(Commands.DEVICE_DATE, response, "> ", False, 0, -1, False, True)
         response = response.Replace(">", "").Trim()
 
-        ' DateTimeConverter validates against the current culture, so a reply that does not parse
-        ' as a date counts as a read failure.
-        If Not dateConverter.IsValid(response) Then
+        ' The reply is checked in the order the device was told to use (day or month first), so a
+        ' reply that does not parse as such a date counts as a read failure.
+        If Not Date.TryParseExact(response, If(dayFirst, DateFormats.dd_MM_yy, "MM-dd-yy"), Nothing, Globalization.DateTimeStyles.None, Nothing) Then
             MessageBox.Show(ml_string(1598, "There was an error reading Date from the device."), ml_string(1621, "Error Reading Date Info"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             AppUtils.FileIO.UpdateLog("ERROR Reading Device Real-Time Clock Date ==>  " & response, "")
             response = GENERAL_ERROR
         End If
 
-        dateConverter = Nothing
         Return response
     End Function
 
-    Private Function GetDeviceTime() As String
+    Private Function GetDeviceTime(ByVal hours12 As Boolean) As String
         Dim response As String = ""
-        Dim timeConverter As System.ComponentModel.DateTimeConverter = New System.ComponentModel.DateTimeConverter
 
         AppUtils.Comm.SendCommandGetResponse(Commands.DEVICE_TIME, response, "> ", False, 0, -1, False, True)
         response = response.Replace(">", "").Trim
 
-        If Not timeConverter.IsValid(response) Then
+        ' A 12-hour reply carries the A/P letter form that this dialog sends (HOUR_12_DEVICE).
+        If Not Date.TryParseExact(response, If(hours12, TimeFormats.HOUR_12_DEVICE, TimeFormats.HOUR_24), Nothing, Globalization.DateTimeStyles.None, Nothing) Then
             MessageBox.Show(ml_string(1624, "There was an error reading Time from the device."), ml_string(1623, "Error Reading Time Info"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             AppUtils.FileIO.UpdateLog("ERROR Reading Device Real-Time Clock Time ==>  " & response, "")
             response = GENERAL_ERROR
         End If
 
-        timeConverter = Nothing
         Return response
     End Function
 

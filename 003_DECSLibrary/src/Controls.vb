@@ -799,8 +799,9 @@ Public Class Controls
         Catch ex As Exception
             MessageBox.Show(ex.StackTrace, ex.Message)
             RaiseEvent UpdateLog("   ==> " & ex.Message & vbCrLf & ex.StackTrace)
+        Finally
+            _validatingTextBox = False
         End Try
-        _validatingTextBox = False
     End Sub
 
     ''' <summary>
