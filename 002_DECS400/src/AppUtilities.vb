@@ -236,8 +236,12 @@ Public Class AppUtilities
             CType(AppObjects.AppScreens.r(formIndex), Form).Show()
         Next
 
-        ' PCTestForm is parented here but not shown.
+        ' PCTestForm is parented here but not shown. Its output box gets its handle now, on this
+        ' thread, so that text other threads write before the window is first opened goes through
+        ' Invoke: under Mono, opening a box written into from another thread before it had a
+        ' handle can hang.
         AppObjects.AppScreens.PCTestForm.MdiParent = AppObjects.AppScreens.MainMDI
+        Dim outputHandle As IntPtr = AppObjects.AppScreens.PCTestForm.txtOutput.Handle
 
         ' Screen buttons are set up only after every screen is open.
         AppObjects.AppScreens.MainMDI.InitScreenButtons()

@@ -102,7 +102,6 @@ Partial Class PCTest
         '
         'PCTest
         '
-        Me.AcceptButton = Me.btnClose
         resources.ApplyResources(Me, "$this")
         Me.Controls.Add(Me.txtOutput)
         Me.Controls.Add(Me.Panel2)

@@ -48,6 +48,7 @@ Public Class PCTest
 
             ReceiveData = ""
             AppObjects.AppUtils.Comm.SendCommandGetResponse(p_Command, ReceiveData, ">", False, 0, -1, False, True)
+            UpdateTestWindow(ReceiveData.Replace(">", "").Trim, "")
         Catch ex As Exception
             ' Send errors are only written to the log file; the console shows nothing.
             AppObjects.AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & vbNewLine & ex.StackTrace, "")
@@ -62,6 +63,8 @@ Public Class PCTest
     Private Sub txtOutput_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtOutput.KeyDown
         Try
             If e.KeyCode <> Keys.Enter Then Exit Sub
+            ' No newline goes into the box: KeyUp reads the typed line as the last one.
+            e.SuppressKeyPress = True
         Catch ex As Exception
             UpdateTestWindow(ex.Message, "")
         End Try
@@ -125,7 +128,11 @@ Public Class PCTest
 
         ' With no connection the button does nothing and gives no message.
         If AppObjects.AppUtils.Comm.IsConnected Then
+            ' Metering is off for the read, as for the logic editor's: each read would otherwise wait
+            ' behind a whole meter cycle. With the Metering box cleared it stays off after.
+            AppObjects.AppUtils.Comm.MeteringDisabled = True
             AppObjects.AppUtils.Comm.ReadAllSettings(AppObjects.AppScreens.MainMDI)
+            AppObjects.AppUtils.Comm.MeteringDisabled = False
         End If
 
     End Sub
