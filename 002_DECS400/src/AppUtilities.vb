@@ -704,6 +704,8 @@ Public Class AppUtilities
             .btnViewLog.Visible = False
             .btnTEST.Visible = False
             .btnClose.Visible = True
+            ' A text view sends nothing: Enter closes it, as the test window's did.
+            .AcceptButton = .btnClose
             .chkMetering.Visible = False
             .txtOutput.BackColor = Color.White
             .txtOutput.ForeColor = Color.Black
