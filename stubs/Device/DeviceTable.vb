@@ -38,6 +38,9 @@ Public Class DeviceTable
     ''' <summary>Device clock minus host clock.</summary>
     Public ClockOffset As TimeSpan = TimeSpan.Zero
 
+    ''' <summary>The serial number the version text reports; empty in the state that asks for an NVRAM upgrade.</summary>
+    Public SerialNumber As String = "H4000001"
+
     ''' <summary>Passwords the device keeps: global access and settings access.</summary>
     Public GlobalPassword As String = "decs"
     Public SettingsPassword As String = "settings"
@@ -225,17 +228,18 @@ Public Class DeviceTable
         End Set
     End Property
 
-    ''' <summary>The logic: what each source is wired to ("0" for nothing).</summary>
+    ''' <summary>The logic: what each source is wired to ("0" for nothing), keyed by the source's number
+    ''' (an input written as 03001 is read as 3001).</summary>
     Public Property Logic(ByVal source As String) As String
         Get
             SyncLock _logic
                 Dim v As String = Nothing
-                Return If(_logic.TryGetValue(source, v), v, "0")
+                Return If(_logic.TryGetValue(CLng(Num(source)).ToString(), v), v, "0")
             End SyncLock
         End Get
         Set(ByVal value As String)
             SyncLock _logic
-                _logic(source) = value
+                _logic(CLng(Num(source)).ToString()) = value
             End SyncLock
         End Set
     End Property
