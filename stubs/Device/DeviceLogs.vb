@@ -473,7 +473,8 @@ Partial Public Class DeviceSession
         Reply(lines.ToArray())
     End Sub
 
-    ''' <summary>R-A=EN: frames of 0x5A 0xA5, twelve big-endian singles, 0xA5 0x5A every 50 ms.</summary>
+    ''' <summary>R-A=EN: frames of 0x5A 0xA5, twelve big-endian singles, 0xA5 0x5A: six samples, 1/60 s
+    ''' apart, of the two parameters the graphs show (TST 13 and 14, rows of RTMParams), one frame every 100 ms.</summary>
     Private Sub StartMonitor()
         _monitorOn = True
         _monitor = New Thread(AddressOf MonitorLoop) With {.IsBackground = True, .Name = "Device RTM"}
@@ -482,31 +483,49 @@ Partial Public Class DeviceSession
 
     Private Sub MonitorLoop()
         Dim t0 As DateTime = DateTime.Now
+        Dim n As Integer = 0
         Try
             While _monitorOn AndAlso Not Closed
-                Dim t As Double = (DateTime.Now - t0).TotalSeconds
-                Dim stepSize As Double = If(DeviceTable.Num(_table.Extra("SYSTEST 1")) <> 0, DeviceTable.Num(_table.Extra("SYSTEST 2")) / 100, 0)
                 Dim frame As New List(Of Byte) From {&H5A, &HA5}
-                Dim params As List(Of DeviceTable.Row) = _table.Rows("RTMParams")
-                For i As Integer = 0 To 11
-                    Dim v As Double = 0
-                    If params IsNot Nothing AndAlso i < params.Count Then
-                        Dim scale As Double = Math.Max(1, DeviceTable.Num(params(i).Scale))
-                        v = DeviceTable.Num(_table.Read("RTMParams", params(i).Address)) / scale
-                        v = v * (1 + stepSize * (1 - Math.Exp(-t))) + 0.01 * v * Math.Sin(2 * Math.PI * t)
-                    End If
-                    Dim b() As Byte = BitConverter.GetBytes(CSng(v))
-                    If BitConverter.IsLittleEndian Then Array.Reverse(b)
-                    frame.AddRange(b)
+                For i As Integer = 1 To 6
+                    For Each graph As String In {"13", "14"}
+                        Dim b() As Byte = BitConverter.GetBytes(CSng(Monitored(_table.Read("TST", graph), n / 60.0)))
+                        If BitConverter.IsLittleEndian Then Array.Reverse(b)
+                        frame.AddRange(b)
+                    Next
+                    n += 1
                 Next
                 frame.Add(&HA5) : frame.Add(&H5A)
                 WriteBytes(frame.ToArray())
-                Thread.Sleep(50)
+                Thread.Sleep(CInt(Math.Max(0, (t0.AddSeconds(n / 60.0) - DateTime.Now).TotalMilliseconds)))
             End While
         Catch ex As IOException
         Catch ex As ObjectDisposedException
         End Try
     End Sub
+
+    ' The monitored parameters the plant model measures (RTMParams name, METER address).
+    Private Shared ReadOnly _metered As New Dictionary(Of String, String) From {
+        {"Vab", "58"}, {"Vbc", "58"}, {"Vca", "58"}, {"Vavg", "58"}, {"Vfd", "60"}, {"Ifd", "61"}, {"Kvar", "77"}, {"PF", "79"}}
+
+    ''' <summary>A monitored parameter t seconds into the stream, in its units: the METER value it names, else
+    ''' its RTMParams row, with a 1 % ripple. While a time-response test runs (systest 1 on, systest 2 = 100)
+    ''' the TST 7 signal moves it by TST 50 per cent: a step (1) or a sine at TST 52 Hz (2).</summary>
+    Private Function Monitored(ByVal param As String, ByVal t As Double) As Double
+        Dim r As DeviceTable.Row = _table.Find("RTMParams", param)
+        If r Is Nothing Then Return 0
+        Dim address As String = Nothing
+        If _metered.TryGetValue(r.Name, address) Then r = _table.Find("METER", address)
+        Dim v As Double = DeviceTable.Num(Metering.ValueOf(_table, r)) / Math.Max(1, DeviceTable.Num(r.Scale))
+        v *= 1 + 0.01 * Math.Sin(2 * Math.PI * t)
+        If DeviceTable.Num(_table.Extra("SYSTEST 1")) = 0 OrElse DeviceTable.Num(_table.Extra("SYSTEST 2")) <> 100 Then Return v
+        Dim size As Double = _table.ReadNum("TST", "50") / 1000
+        Select Case _table.ReadNum("TST", "7")
+            Case 1 : Return v * (1 + size * (1 - Math.Exp(-t)))
+            Case 2 : Return v * (1 + size * Math.Sin(2 * Math.PI * _table.ReadNum("TST", "52") / 10 * t))
+            Case Else : Return v
+        End Select
+    End Function
 
     ''' <summary>ESC ends the monitor stream and gives the prompt back.</summary>
     Protected Overridable Sub StopMonitor()
