@@ -343,7 +343,7 @@ Partial Public Class DeviceSession
             "App   Program : VER 1.03.02.00.09 06/15/2020",
             "DSP   Program : VER 1.03.01.00.09 06/15/2020",
             "Boot  Program : VER 1.01.00.00.09 01/10/2019",
-            "Serial Number : H4000001",
+            "Serial Number : " & _table.SerialNumber,
             "App   Part #  : 9360100990"}
     End Function
 
