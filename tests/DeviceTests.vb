@@ -124,4 +124,99 @@ Public Class DeviceTests
         End Try
     End Sub
 
+    ' Job 27: an input mapping and a timer made by the logic editor's data (PLCCommandClass) are sent as
+    ' the program sends them (EDIT PLC, inputs with their layer digit: 03005=...) and read back item by item
+    ' through the program's own read (RPC PLC 3005=, 35401= ...), which gives the same commands.
+    <Fact>
+    Public Sub LogicSentToTheDeviceIsReadBackTheSame()
+        Dim device As TcpListener = StartDevice(WriteDatabase())
+        Dim comm As Global.DECS400.Communications = AppObjects.AppUtils.Comm
+        Dim link As DECS.DecsASCIIProtocol = comm
+        Dim logic As Logic = AppObjects.AppUtils.Logic
+        Dim before As DECSLogic.PLCCommandClass = logic.LogicData
+        Try
+            link.Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
+            comm.LoginToUnit(Nothing, "decs")
+            Dim sent As New DECSLogic.PLCCommandClass
+            sent.SaveCommand(New DECSLogic.PLCData With {.layer = 0, .gate_type = 0, .reference = 3, .element = 5},
+                             New DECSLogic.PLCData With {.layer = 1, .gate_type = 2, .reference = 1, .element = 2})
+            sent.SaveCommand(New DECSLogic.PLCData With {.layer = 3, .gate_type = 5, .reference = 4, .element = 1,
+                             .timer_mode = 1, .timer_1 = 100, .timer_2 = 200}, New DECSLogic.PLCData)
+            Dim expected As String() = Enumerable.Range(0, sent.Count).Select(Function(i) sent.GetCommandAsString(i)).ToArray()
+            For Each command As String In expected
+                Dim reply As String = ""
+                comm.SendCommandGetResponse("EDIT PLC " & command, reply)
+                Assert.Equal(command.TrimStart("0"c), reply.Replace(vbCrLf, "").Replace(">", "").Trim().TrimStart("0"c))
+            Next
+
+            logic.LogicData = New DECSLogic.PLCCommandClass
+            Dim layer0 As Reflection.MethodInfo = GetType(Logic).GetMethod("ProcessLayer0Item", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim layerX As Reflection.MethodInfo = GetType(Logic).GetMethod("ProcessLayerXItem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Assert.True(CBool(layer0.Invoke(logic, New Object() {5, True, "RPC PLC ", "="})))
+            For element As Integer = 1 To 3
+                Assert.True(CBool(layerX.Invoke(logic, New Object() {4, 3, 5, element, True, "RPC PLC ", "="})))
+            Next
+            Assert.Equal(expected, Enumerable.Range(0, logic.LogicData.Count).Select(Function(i) logic.LogicData.GetCommandAsString(i)).ToArray())
+        Finally
+            If link.IsConnected Then link.Disconnect()
+            device.Stop()
+            logic.LogicData = before
+        End Try
+    End Sub
+
+    ' Job 28: the graphs' parameters (TST 13: Ifd, TST 14: PF) written to the device, then the
+    ' real-time monitor's frames, read by the program's RTMComms, carry six samples of each:
+    ' field current about 5.0 A (half the rated 10.0 A) and power factor about 1.
+    <Fact>
+    Public Sub MonitorFramesCarryTheTwoParametersTheProgramChose()
+        Dim file As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Decs400 Settings.xml")
+        Dim device As TcpListener = StartDevice(file)
+        Dim comm As Global.DECS400.Communications = AppObjects.AppUtils.Comm
+        Dim link As DECS.DecsASCIIProtocol = comm
+        Dim before As DECSLibrary.Settings_Collection = AppObjects.AppUtils.Settings
+        AppObjects.AppUtils.Settings = New DECSLibrary.Settings_Collection()
+        Dim monitor As RTMComms = Nothing
+        Try
+            AppObjects.AppUtils.SettingsUtils.InitSettings(file, AppObjects.AppUtils.Settings)
+            CallBuildInfo("InitFirmwareVersion", Nothing)
+            link.Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
+            Dim version As String = ""
+            comm.SendCommandGetResponse("gf-ver", version)
+            AppObjects.AppUtils.Settings("FIRMWARE")("2").Current = DECS.DecsASCIIProtocol.ParseAppVersionLine(version).Split(" "c)(1)
+            comm.LoginToUnit(Nothing, "decs")
+            AppObjects.AppUtils.Settings("TST")("13").Current = "12"
+            AppObjects.AppUtils.Settings("TST")("14").Current = "23"
+            Assert.True(comm.EditSetting("TST", "13", "1"))
+            Assert.True(comm.EditSetting("TST", "14", "1"))
+
+            Dim frame() As Byte = Nothing
+            Dim received As New ManualResetEvent(False)
+            monitor = New RTMComms()
+            AddHandler monitor.GraphData, Sub(buffer() As Byte)
+                                              frame = CType(buffer.Clone(), Byte())
+                                              received.Set()
+                                          End Sub
+            monitor.CommMode = RTMComms.RTMCommMode.RTMMonitor
+            comm.SendCommandGetResponse("R-A=EN", "", ">", False, 0, -1, False, True)
+            Assert.True(received.WaitOne(5000))
+            monitor.CommMode = RTMComms.RTMCommMode.Standard
+            comm.SendCommandGetResponse(Chr(27), "")
+
+            For sample As Integer = 0 To 5
+                Dim values(1) As Single
+                For graph As Integer = 0 To 1
+                    Dim b() As Byte = frame.Skip(8 * sample + 4 * graph).Take(4).Reverse().ToArray()
+                    values(graph) = BitConverter.ToSingle(b, 0)
+                Next
+                Assert.InRange(values(0), 4.8F, 5.2F)
+                Assert.InRange(values(1), 0.96F, 1.04F)
+            Next
+        Finally
+            If monitor IsNot Nothing Then monitor.Dispose()
+            If link.IsConnected Then link.Disconnect()
+            device.Stop()
+            AppObjects.AppUtils.Settings = before
+        End Try
+    End Sub
+
 End Class
