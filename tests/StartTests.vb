@@ -17,7 +17,7 @@ Public Class StartTests
     ''' test host's folder, so the files shipped next to DECS400.exe are put there for the test. Returns
     ''' the folders it made, for removal after.
     ''' </summary>
-    Private Shared Function ShipDataFiles() As List(Of String)
+    Friend Shared Function ShipDataFiles() As List(Of String)
         Dim made As New List(Of String)
         For Each folder As String In {"Data", "LogicDefaults"}
             Dim target As String = Path.Combine(Application.StartupPath, folder)

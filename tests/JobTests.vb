@@ -1,0 +1,380 @@
+Imports System.IO
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+Imports Communications
+Imports DECS400
+
+''' <summary>
+''' The program's main window, started once for the job tests as the program starts it (offline),
+''' with the settings database and logic defaults shipped next to it.
+''' </summary>
+Public Class MainWindow
+    Implements IDisposable
+
+    Public Main As MDIMainForm
+    Private _shipped As List(Of String)
+    Private ReadOnly _before As DECSLibrary.Settings_Collection = AppObjects.AppUtils.Settings
+
+    ' Windows Forms keeps a window to the thread that made it, and xunit runs tests on various
+    ' threads: the window gets a thread of its own, and the tests run their jobs on it (Run).
+    Public Sub New()
+        Dim started As New ManualResetEvent(False)
+        Dim ui As New Thread(Sub()
+                                 _shipped = StartTests.ShipDataFiles()
+                                 AppObjects.AppUtils.Settings = New DECSLibrary.Settings_Collection()
+                                 Main = New MDIMainForm()
+                                 Main.Show()
+                                 started.Set()
+                                 Application.Run()
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        started.WaitOne()
+    End Sub
+
+    Public Sub Run(ByVal job As Action)
+        Main.Invoke(job)
+    End Sub
+
+    ' As in StartTests: the refresh threads are paused before the window goes.
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(8)), MeterForm).PauseRefreshTask = True
+        Main.RefreshThreadPauseTask = True
+        Thread.Sleep(1000)
+        Run(Sub()
+                Main.Dispose()
+                Application.ExitThread()
+            End Sub)
+        AppObjects.AppUtils.Settings = _before
+        For Each folder As String In _shipped
+            Directory.Delete(folder, True)
+        Next
+    End Sub
+
+End Class
+
+''' <summary>
+''' One test a job of the program (shared/JOBS.md), each through the code the job runs from its menu
+''' item, button or dialog, with the device stand-in where the job talks to the device.
+''' </summary>
+<Collection("Device port 2101")>
+Public Class JobTests
+    Implements IClassFixture(Of MainWindow)
+
+    Private ReadOnly _window As MainWindow
+    Private ReadOnly _main As MDIMainForm
+    Private ReadOnly _folder As String = Path.Combine(Path.GetTempPath(), "JobTests")
+
+    Public Sub New(ByVal window As MainWindow)
+        _window = window
+        _main = window.Main
+        Directory.CreateDirectory(_folder)
+    End Sub
+
+    ' A control, menu item or field of a form that the form keeps to itself (Friend or Private).
+    Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
+        Const all As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim p As PropertyInfo = owner.GetType().GetProperty(name, all)
+        If p IsNot Nothing Then Return p.GetValue(owner)
+        Return owner.GetType().GetField(name, all).GetValue(owner)
+    End Function
+
+    Private Sub ClickMenu(ByVal name As String)
+        CType(Member(_main, name), MenuItem).PerformClick()
+    End Sub
+
+    Private Shared Function Setting(ByVal table As String, ByVal index As String) As DECSLibrary.Setting
+        Return AppObjects.AppUtils.Settings(table)(index)
+    End Function
+
+    ' Presses a button as a click does (also one that cannot take focus).
+    Private Shared Sub Press(ByVal button As Object)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A user's answer to a dialog: the form it is for (type name or Name), and what is done there.</summary>
+    Private Class Answer
+        Public Form As String
+        Public Act As Action(Of Form)
+    End Class
+
+    Private Shared Function OnForm(ByVal name As String, ByVal act As Action(Of Form)) As Answer
+        Return New Answer With {.Form = name, .Act = act}
+    End Function
+
+    ' Mono's file dialog: the path typed into its File name box, then Open or Save pressed.
+    Private Shared Function FileName(ByVal path As String) As Answer
+        Return OnForm("DialogForm",
+            Sub(dialog)
+                Dim owner As Object = Member(dialog, "owner")
+                Dim t As Type = owner.GetType()
+                While t.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance) Is Nothing
+                    t = t.BaseType
+                End While
+                CType(t.GetField("fileNameComboBox", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner), ComboBox).Text = path
+                Press(t.GetField("openSaveButton", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(owner))
+            End Sub)
+    End Function
+
+    ''' <summary>
+    ''' Runs a job and answers the modal dialogs it opens, in turn, as a user does: a message box by
+    ''' the text of a button ("Yes"), another dialog by an Answer. A dialog that comes unasked is
+    ''' closed. Returns the captions and texts of the message boxes shown.
+    ''' </summary>
+    Private Shared Function Answering(ByVal job As Action, ByVal ParamArray answers() As Object) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim pending As New Queue(Of Answer)(answers.Select(
+            Function(a) If(TypeOf a Is Answer, CType(a, Answer), OnForm("MessageBoxForm",
+                Sub(box) box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = CStr(a)).PerformClick()))))
+        Dim last As Form = Nothing
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick,
+            Sub()
+                Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
+                If dialog Is Nothing OrElse dialog Is last Then Return
+                last = dialog
+                Dim kind As String = dialog.GetType().Name
+                If kind = "MessageBoxForm" Then shown.Add(dialog.Text & ": " & CStr(Member(dialog, "msgbox_text")))
+                If pending.Count > 0 AndAlso (pending.Peek().Form = kind OrElse pending.Peek().Form = dialog.Name) Then
+                    Dim answer As Answer = pending.Dequeue()
+                    dialog.BeginInvoke(Sub() answer.Act(dialog))
+                Else
+                    shown.Add("unasked " & kind)
+                    dialog.BeginInvoke(Sub() dialog.Close())
+                End If
+            End Sub
+        timer.Start()
+        Try
+            job()
+            Application.DoEvents()
+        Finally
+            timer.Dispose()
+        End Try
+        Assert.Empty(pending)
+        Return shown
+    End Function
+
+    ' Job 2: the screen buttons, the explorer tree and the View and Window menus.
+    <Fact>
+    Public Sub NavigateShowsScreensByButtonAndTreeAndHidesThemByTheMenus()
+        _window.Run(AddressOf Navigate)
+    End Sub
+
+    Private Sub Navigate()
+        Dim gain As Form = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.GNS)), Form)
+        Dim protection As Form = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.PRT)), Form)
+        Dim gainButton As Control = CType(Member(_main, "sbtnGain"), Control)
+        gain.Visible = False
+        Press(gainButton)
+        Assert.True(gain.Visible, "gain")
+        Assert.Same(gain, _main.ActiveMdiChild)
+
+        ' A tab node of the tree: the screen it belongs to, on that tab.
+        Dim tree As TreeView = CType(Member(_main, "trvExplorer"), TreeView)
+        Dim screenNode As TreeNode = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = AppObjects.AppScreens.ScnName(Screens.Index.PRT))
+        Dim tabs As TabControl = CType(Member(protection, "tabMain"), TabControl)
+        tree.SelectedNode = screenNode.Nodes(2)
+        Assert.True(protection.Visible, "protection")
+        Assert.Equal(2, tabs.SelectedIndex)
+        Assert.Equal(tabs.TabPages.Count, screenNode.Nodes.Count)
+
+        ClickMenu("mnuExpandAll")
+        Assert.Equal("", String.Join(",", tree.Nodes.Cast(Of TreeNode)().Where(Function(n) Not n.IsExpanded AndAlso n.Nodes.Count > 0).Select(Function(n) n.Text)))
+        ClickMenu("mnuCollapseAll")
+        Assert.False(tree.Nodes.Cast(Of TreeNode)().Any(Function(n) n.IsExpanded AndAlso n.Nodes.Count > 0))
+
+        Dim statusBar As Control = CType(Member(_main, "staStatus"), Control)
+        Dim shownBefore As Boolean = statusBar.Visible
+        ClickMenu("mnuViewStatusBar")
+        Assert.NotEqual(shownBefore, statusBar.Visible)
+        ClickMenu("mnuViewStatusBar")
+        Assert.Equal(shownBefore, statusBar.Visible)
+
+        ' Window > Close hides the active screen.
+        Dim active As Form = _main.ActiveMdiChild
+        ClickMenu("mnuWin_Close")
+        Assert.False(active.Visible)
+    End Sub
+
+    ' Job 30: Help > About shows the program's version.
+    <Fact>
+    Public Sub AboutShowsTheProgramVersion()
+        _window.Run(AddressOf About)
+    End Sub
+
+    Private Sub About()
+        Dim parts() As String = Application.ProductVersion.Split("."c)
+        Dim version As String = ""
+        Answering(Sub() ClickMenu("mnuHelpAbout"),
+                  OnForm("AboutForm", Sub(about)
+                                          version = CType(Member(about, "lblVersion"), Label).Text
+                                          about.Close()
+                                      End Sub))
+        Assert.EndsWith(CInt(parts(0)) & "." & CInt(parts(1)).ToString("00") & "." & CInt(parts(2)).ToString("00"), version)
+    End Sub
+
+    ' Job 3: File > Save to the current file, the value changed, then File > Open of that file: the
+    ' saved value is back, and the file heads Recent Files.
+    <Fact>
+    Public Sub OpenSettingsFileBringsBackTheSavedValue()
+        _window.Run(AddressOf OpenSettingsFile)
+    End Sub
+
+    Private Sub OpenSettingsFile()
+        Dim file As String = Path.Combine(_folder, "open" & AppFileIO.FILE_EXT)
+        IO.File.WriteAllText(file, "")
+        Dim bus As DECSLibrary.Setting = Setting("CFG", "58")
+        bus.Current = bus.Max
+        _main.CurrentFileName = file
+        Answering(Sub() ClickMenu("mnuFileSave"), "Yes")
+        bus.Current = bus.Min
+        Answering(Sub() ClickMenu("mnuFileOpenSettings"), "Yes", FileName(file), "OK")
+        Assert.Equal(bus.Max, Setting("CFG", "58").Current)
+        Assert.Equal(file, CType(Member(_main, "mnuRecentFiles"), MenuItem).MenuItems(0).Text)
+    End Sub
+
+    ' Job 4: File > Save As with a name typed without extension: the settings go to <name>.de4,
+    ' which the program reads back with the value edited before.
+    <Fact>
+    Public Sub SaveAsWritesTheEditedSettingsToADe4File()
+        _window.Run(AddressOf SaveAs)
+    End Sub
+
+    Private Sub SaveAs()
+        Dim bus As DECSLibrary.Setting = Setting("CFG", "58")
+        bus.Current = bus.Max
+        Dim file As String = Path.Combine(_folder, "saved")
+        IO.File.Delete(file & AppFileIO.FILE_EXT)
+        Answering(Sub() ClickMenu("mnuFileSaveAs"), FileName(file), "OK")
+        Assert.Equal(file & AppFileIO.FILE_EXT, _main.CurrentFileName)
+        Dim saved As AppSettingsFile = Nothing
+        AppObjects.AppUtils.FileIO.DeserializeAllSettings(_main.CurrentFileName, saved, False, True)
+        Assert.Equal(bus.Max, saved.Settings("CFG")("58").Current)
+    End Sub
+
+    ' Job 5: File > Open Default Scheme, Single with PSS: the settings are those of its file.
+    <Fact>
+    Public Sub DefaultSchemeOpensItsFile()
+        _window.Run(AddressOf DefaultScheme)
+    End Sub
+
+    Private Sub DefaultScheme()
+        Dim scheme As AppSettingsFile = Nothing
+        AppObjects.AppUtils.FileIO.DeserializeAllSettings(Path.Combine(Application.StartupPath, "LogicDefaults", "Single DECS-400 with PSS.de4"), scheme, False, True)
+        Dim expected As String = scheme.Settings("CFG")("58").Current
+        Dim bus As DECSLibrary.Setting = Setting("CFG", "58")
+        bus.Current = If(expected = bus.Max, bus.Min, bus.Max)
+        Answering(Sub() ClickMenu("mnuFileOpenDefaultScheme"),
+                  OnForm("LogicDefaults", Sub(dialog) Press(Member(dialog, "uiOpenSingleWithPss"))), "Yes", "OK")
+        Assert.Equal(expected, Setting("CFG", "58").Current)
+        Assert.Equal(scheme.Settings("PSS")("1").Current, Setting("PSS", "1").Current)
+    End Sub
+
+    ' Job 6: File > Open as text shows the file in a text window named after it.
+    <Fact>
+    Public Sub OpenAsTextShowsTheFileInATextWindow()
+        _window.Run(AddressOf OpenAsText)
+    End Sub
+
+    Private Sub OpenAsText()
+        Dim file As String = Path.Combine(_folder, "notes.txt")
+        IO.File.WriteAllText(file, "first line" & vbCrLf & "second line")
+        Answering(Sub() ClickMenu("mnuFileOpenViewing"), FileName(file))
+        Dim window As Form = Application.OpenForms.Cast(Of Form)().Last(Function(f) f.Text = file)
+        Assert.Equal("first line" & vbLf & "second line", CType(Member(window, "txtOutput"), TextBox).Text.Replace(vbCr, ""))
+        window.Close()
+    End Sub
+
+    ' Job 7: Printing > Print to file: the header typed in frmPrintHeader and every screen's heading.
+    <Fact>
+    Public Sub PrintToFileWritesTheHeaderAndTheScreens()
+        _window.Run(AddressOf PrintToFile)
+    End Sub
+
+    Private Sub PrintToFile()
+        Dim file As String = Path.Combine(_folder, "printed.txt")
+        IO.File.Delete(file)
+        Answering(Sub() ClickMenu("mnuPrintToFile"),
+                  OnForm("frmPrintHeader", Sub(header)
+                                               CType(Member(header, "uiTitle"), TextBox).Text = "Unit 7"
+                                               CType(Member(header, "uiSerialNumber"), TextBox).Text = "SN-4711"
+                                               Press(Member(header, "uiSave"))
+                                           End Sub), FileName(file))
+        Dim lines() As String = IO.File.ReadAllLines(file)
+        Assert.Contains("TITLE:  Unit 7", lines)
+        Assert.Contains("SERIAL NUMBER:  SN-4711", lines)
+        For Each screen As Form In _main.MdiChildren.Where(Function(f) CStr(f.Tag) <> "NO_PRINT")
+            Assert.Contains("===============> " & screen.Text.ToUpper(), lines)
+        Next
+    End Sub
+
+    ' Job 16: Protection > Calculator: the ratio of exciter to generator poles, more generator poles
+    ' refused with a message, OK stores the ratio.
+    <Fact>
+    Public Sub PoleRatioCalculatorDividesThePolesAndRefusesMoreGeneratorPoles()
+        _window.Run(AddressOf PoleRatio)
+    End Sub
+
+    Private Sub PoleRatio()
+        Dim protection As Form = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.PRT)), Form)
+        _main.DisplayScreenByName(protection.Name)
+        AppObjects.AppScreens.RefreshScreen(Screens.Index.PRT)
+        Dim shownRatio As Control = CType(Member(protection, "uiPoleRatioEdit"), Control)
+        Dim until As Date = Now.AddSeconds(10)
+        While shownRatio.Text = "" AndAlso Now < until
+            Application.DoEvents()
+            Thread.Sleep(50)
+        End While
+        Press(Member(protection, "uiCalculator"))
+        Dim calculator As PoleRatioCalculator = AppObjects.AppUtils.PoleRatioCalc
+        Assert.True(calculator.Visible)
+        Dim generator As Control = CType(Member(calculator, "uiGeneratorPoles"), Control)
+        Dim exciter As Control = CType(Member(calculator, "uiExciterPoles"), Control)
+        Dim ratio As Control = CType(Member(calculator, "uiPoleRatio"), Control)
+        ' The ratio is kept scaled as the generator poles are, and shown as the ratio's row says.
+        Dim scale As Integer = CInt(Setting("EDM", "1").Scale)
+        Dim shown As Func(Of Double, String) = Function(r) Format(CInt(r * scale) / CInt(Setting("EDM", "31").Scale), Setting("EDM", "31").Format)
+        generator.Text = "4"
+        exciter.Text = "12"
+        Press(Member(calculator, "uiCalculate"))
+        Assert.Equal(shown(3), ratio.Text)
+
+        generator.Text = "8"
+        exciter.Text = "4"
+        Dim messages As List(Of String) = Answering(Sub() Press(Member(calculator, "uiCalculate")), "OK")
+        Assert.Contains("GENERATOR Poles is greater", Assert.Single(messages))
+        Assert.Equal(shown(3), ratio.Text)
+
+        generator.Text = "4"
+        exciter.Text = "14"
+        Press(Member(calculator, "uiOK"))
+        Assert.False(calculator.Visible)
+        Assert.Equal(CStr(CInt(3.5 * scale)), Setting("EDM", "31").Current)
+    End Sub
+
+    ' Job 25: Tools > Event Log > Clear All Events: No keeps the log, Yes clears it; the event log
+    ' window shows what is left.
+    <Fact>
+    Public Sub EventLogClearAsksAndTheLogWindowShowsTheClearedLog()
+        _window.Run(AddressOf ClearEventLog)
+    End Sub
+
+    Private Sub ClearEventLog()
+        AppObjects.AppUtils.FileIO.UpdateLog("before the clear")
+        Dim logText As Func(Of String) = Function()
+                                             Using view As New EventLog()
+                                                 view.Show()
+                                                 Return CType(Member(view, "txtEvents"), TextBox).Text
+                                             End Using
+                                         End Function
+        Answering(Sub() ClickMenu("mnuToolsEventLogClear"), "No")
+        Assert.Contains("before the clear", logText())
+        Answering(Sub() ClickMenu("mnuToolsEventLogClear"), "Yes")
+        Dim cleared As String = logText()
+        Assert.Contains("Log Cleared!", cleared)
+        Assert.DoesNotContain("before the clear", cleared)
+    End Sub
+
+End Class
