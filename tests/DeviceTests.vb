@@ -24,7 +24,7 @@ Public Class DeviceTests
     End Function
 
     ' The port may still be held for a moment by another test's listener.
-    Private Shared Function StartDevice(ByVal file As String) As TcpListener
+    Friend Shared Function StartDevice(ByVal file As String) As TcpListener
         For attempt As Integer = 1 To 50
             Try
                 Return Global.Device.Program.Listen(New Global.Device.DeviceTable(file))

@@ -19,10 +19,14 @@ Public Class MainWindow
     ' Windows Forms keeps a window to the thread that made it, and xunit runs tests on various
     ' threads: the window gets a thread of its own, and the tests run their jobs on it (Run).
     Public Sub New()
+        If Environment.GetEnvironmentVariable("JOB_TESTS") <> "1" Then Return
         Dim started As New ManualResetEvent(False)
         Dim ui As New Thread(Sub()
                                  _shipped = StartTests.ShipDataFiles()
                                  AppObjects.AppUtils.Settings = New DECSLibrary.Settings_Collection()
+                                 ' The screens register under their names once a start: this start's own
+                                 ' register, and a new one after it (StartTests starts the program too).
+                                 AppObjects.AppScreens = New Screens()
                                  Main = New MDIMainForm()
                                  Main.Show()
                                  started.Set()
@@ -31,15 +35,26 @@ Public Class MainWindow
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
-        started.WaitOne()
+        Pump(Function() started.WaitOne(5))
+    End Sub
+
+    ' The calling thread lets its own messages run while it waits: the program's objects made on it
+    ' (by an earlier test) may be called on.
+    Private Shared Sub Pump(ByVal done As Func(Of Boolean))
+        While Not done()
+            Application.DoEvents()
+        End While
     End Sub
 
     Public Sub Run(ByVal job As Action)
-        Main.Invoke(job)
+        Dim result As IAsyncResult = Main.BeginInvoke(job)
+        Pump(Function() result.AsyncWaitHandle.WaitOne(5))
+        Main.EndInvoke(result)
     End Sub
 
     ' As in StartTests: the refresh threads are paused before the window goes.
     Public Sub Dispose() Implements IDisposable.Dispose
+        If Main Is Nothing Then Return
         CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(8)), MeterForm).PauseRefreshTask = True
         Main.RefreshThreadPauseTask = True
         Thread.Sleep(1000)
@@ -47,12 +62,25 @@ Public Class MainWindow
                 Main.Dispose()
                 Application.ExitThread()
             End Sub)
+        AppObjects.AppScreens = New Screens()
         AppObjects.AppUtils.Settings = _before
         For Each folder As String In _shipped
             Directory.Delete(folder, True)
         Next
     End Sub
 
+End Class
+
+' The job tests start the program's main window on a thread of their own. In one test process with
+' the other tests' windows (StartTests starts the program too) the Mono test host now and then
+' crashes or hangs on the screens' refresh threads, so they run on their own, with JOB_TESTS=1 set
+' (README, Build and test).
+Public Class JobFactAttribute
+    Inherits FactAttribute
+
+    Public Sub New()
+        If Environment.GetEnvironmentVariable("JOB_TESTS") <> "1" Then Skip = "Set JOB_TESTS=1 and run them on their own: --filter FullyQualifiedName~JobTests"
+    End Sub
 End Class
 
 ''' <summary>
@@ -118,6 +146,18 @@ Public Class JobTests
             End Sub)
     End Function
 
+    ' True while the program waits for the device in the newest dialog (it lets messages run by
+    ' Application.DoEvents): the user's answer comes after the wait, as a click would.
+    Private Shared Function Waiting() As Boolean
+        For Each frame As Diagnostics.StackFrame In New Diagnostics.StackTrace().GetFrames()
+            Select Case frame.GetMethod().Name
+                Case "DoEvents" : Return True
+                Case "ShowDialog", "RunDialog" : Return False
+            End Select
+        Next
+        Return False
+    End Function
+
     ''' <summary>
     ''' Runs a job and answers the modal dialogs it opens, in turn, as a user does: a message box by
     ''' the text of a button ("Yes"), another dialog by an Answer. A dialog that comes unasked is
@@ -135,15 +175,21 @@ Public Class JobTests
                 Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
                 If dialog Is Nothing OrElse dialog Is last Then Return
                 last = dialog
-                Dim kind As String = dialog.GetType().Name
-                If kind = "MessageBoxForm" Then shown.Add(dialog.Text & ": " & CStr(Member(dialog, "msgbox_text")))
-                If pending.Count > 0 AndAlso (pending.Peek().Form = kind OrElse pending.Peek().Form = dialog.Name) Then
-                    Dim answer As Answer = pending.Dequeue()
-                    dialog.BeginInvoke(Sub() answer.Act(dialog))
-                Else
-                    shown.Add("unasked " & kind)
-                    dialog.BeginInvoke(Sub() dialog.Close())
-                End If
+                dialog.BeginInvoke(
+                    Sub()
+                        If Waiting() Then
+                            last = Nothing
+                            Return
+                        End If
+                        Dim kind As String = dialog.GetType().Name
+                        If kind = "MessageBoxForm" Then shown.Add(dialog.Text & ": " & CStr(Member(dialog, "msgbox_text")))
+                        If pending.Count > 0 AndAlso (pending.Peek().Form = kind OrElse pending.Peek().Form = dialog.Name) Then
+                            pending.Dequeue().Act(dialog)
+                        Else
+                            shown.Add("unasked " & kind)
+                            dialog.Close()
+                        End If
+                    End Sub)
             End Sub
         timer.Start()
         Try
@@ -157,7 +203,7 @@ Public Class JobTests
     End Function
 
     ' Job 2: the screen buttons, the explorer tree and the View and Window menus.
-    <Fact>
+    <JobFact>
     Public Sub NavigateShowsScreensByButtonAndTreeAndHidesThemByTheMenus()
         _window.Run(AddressOf Navigate)
     End Sub
@@ -199,7 +245,7 @@ Public Class JobTests
     End Sub
 
     ' Job 30: Help > About shows the program's version.
-    <Fact>
+    <JobFact>
     Public Sub AboutShowsTheProgramVersion()
         _window.Run(AddressOf About)
     End Sub
@@ -217,7 +263,7 @@ Public Class JobTests
 
     ' Job 3: File > Save to the current file, the value changed, then File > Open of that file: the
     ' saved value is back, and the file heads Recent Files.
-    <Fact>
+    <JobFact>
     Public Sub OpenSettingsFileBringsBackTheSavedValue()
         _window.Run(AddressOf OpenSettingsFile)
     End Sub
@@ -237,7 +283,7 @@ Public Class JobTests
 
     ' Job 4: File > Save As with a name typed without extension: the settings go to <name>.de4,
     ' which the program reads back with the value edited before.
-    <Fact>
+    <JobFact>
     Public Sub SaveAsWritesTheEditedSettingsToADe4File()
         _window.Run(AddressOf SaveAs)
     End Sub
@@ -255,7 +301,7 @@ Public Class JobTests
     End Sub
 
     ' Job 5: File > Open Default Scheme, Single with PSS: the settings are those of its file.
-    <Fact>
+    <JobFact>
     Public Sub DefaultSchemeOpensItsFile()
         _window.Run(AddressOf DefaultScheme)
     End Sub
@@ -273,7 +319,7 @@ Public Class JobTests
     End Sub
 
     ' Job 6: File > Open as text shows the file in a text window named after it.
-    <Fact>
+    <JobFact>
     Public Sub OpenAsTextShowsTheFileInATextWindow()
         _window.Run(AddressOf OpenAsText)
     End Sub
@@ -288,7 +334,7 @@ Public Class JobTests
     End Sub
 
     ' Job 7: Printing > Print to file: the header typed in frmPrintHeader and every screen's heading.
-    <Fact>
+    <JobFact>
     Public Sub PrintToFileWritesTheHeaderAndTheScreens()
         _window.Run(AddressOf PrintToFile)
     End Sub
@@ -312,7 +358,7 @@ Public Class JobTests
 
     ' Job 16: Protection > Calculator: the ratio of exciter to generator poles, more generator poles
     ' refused with a message, OK stores the ratio.
-    <Fact>
+    <JobFact>
     Public Sub PoleRatioCalculatorDividesThePolesAndRefusesMoreGeneratorPoles()
         _window.Run(AddressOf PoleRatio)
     End Sub
@@ -356,7 +402,7 @@ Public Class JobTests
 
     ' Job 25: Tools > Event Log > Clear All Events: No keeps the log, Yes clears it; the event log
     ' window shows what is left.
-    <Fact>
+    <JobFact>
     Public Sub EventLogClearAsksAndTheLogWindowShowsTheClearedLog()
         _window.Run(AddressOf ClearEventLog)
     End Sub
@@ -375,6 +421,151 @@ Public Class JobTests
         Dim cleared As String = logText()
         Assert.Contains("Log Cleared!", cleared)
         Assert.DoesNotContain("before the clear", cleared)
+    End Sub
+
+    ' Job 15: Gain > PID Calculator for a main field (PI): the gains for the chosen Tdo, applied and
+    ' kept on closing.
+    <JobFact>
+    Public Sub PidCalculatorGivesTheGainsForTheTimeConstant()
+        _window.Run(AddressOf PidCalculator)
+    End Sub
+
+    Private Sub PidCalculator()
+        Dim pid As PID = AppObjects.AppUtils.PID
+        Dim fieldType As PID.FieldTypeValues = pid.FieldType
+        pid.FieldType = PID.FieldTypeValues.Main
+        Try
+            Answering(Sub() Press(Member(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.GNS)), "btnCalcPID")),
+                      OnForm("PIDCalculator", Sub(calculator)
+                                                  CType(Member(calculator, "uiTdo"), ComboBox).SelectedItem = (5).ToString("0.00")
+                                                  Press(Member(calculator, "uiApply"))
+                                              End Sub), "Yes",
+                      OnForm("PIDCalculator", Sub(calculator) Press(Member(calculator, "uiClose"))))
+        Finally
+            pid.FieldType = fieldType
+        End Try
+        ' Both closed-loop poles at -4 / (Tdo / 8 + 1/2), the lead at a fifth of it.
+        Dim pole As Double = -4 / (5 / 8 + 0.5)
+        Dim kp As DECSLibrary.Setting = Setting("GNS", "27"), ki As DECSLibrary.Setting = Setting("GNS", "28")
+        Assert.Equal(-1 - 2 * 5 * pole, CDbl(kp.Current) / CInt(kp.Scale), 0.05)
+        Assert.Equal(5 * (pole ^ 2 + (pole / 5) ^ 2), CDbl(ki.Current) / CInt(ki.Scale), 0.05)
+    End Sub
+
+    ' The device stand-in on port 2101 with the program's settings database, and the program
+    ' connected to it over Ethernet and logged in (without the read of all settings).
+    Private Shared Function Connect() As TcpListener
+        Dim device As TcpListener = DeviceTests.StartDevice(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Decs400 Settings.xml"))
+        CType(AppObjects.AppUtils.Comm, DECS.DecsASCIIProtocol).Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
+        ' The application version opens the settings its level gates, as the firmware read does.
+        Dim version As String = ""
+        AppObjects.AppUtils.Comm.SendCommandGetResponse("gf-ver", version)
+        Setting("FIRMWARE", "2").Current = DECS.DecsASCIIProtocol.ParseAppVersionLine(version).Split(" "c)(1)
+        AppObjects.AppUtils.Comm.LoginToUnit(Nothing, "decs")
+        Assert.True(AppObjects.AppUtils.Comm.PasswordOK)
+        Return device
+    End Function
+
+    Private Shared Sub Disconnect(ByVal device As TcpListener)
+        If AppObjects.AppUtils.Comm.IsConnected Then CType(AppObjects.AppUtils.Comm, DECS.DecsASCIIProtocol).Disconnect()
+        device.Stop()
+    End Sub
+
+    ' Job 12: Communications > Change Password, a retype that differs refused, then Close; on the
+    ' next connection the old password is refused and the new one accepted.
+    <JobFact>
+    Public Sub ChangedPasswordIsTheOneTheDeviceTakesAfterClose()
+        _window.Run(AddressOf ChangePassword)
+    End Sub
+
+    Private Sub ChangePassword()
+        Dim device As TcpListener = Connect()
+        Try
+            Dim typed As Action(Of Form, String) = Sub(form, retyped)
+                                                      CType(Member(form, "uiNewPassword"), TextBox).Text = "new123"
+                                                      CType(Member(form, "uiRetypedNewPassword"), TextBox).Text = retyped
+                                                      Press(Member(form, "uiSave"))
+                                                  End Sub
+            ClickMenu("mnuCOMMChangePassword")
+            Dim change As ChangePasswordForm = Application.OpenForms.OfType(Of ChangePasswordForm)().Last()
+            Dim messages As List(Of String) = Answering(Sub() typed(change, "new124"), "OK")
+            Assert.False(AppObjects.AppUtils.Comm.PasswordChanged)
+            Assert.Contains("does not match", Assert.Single(messages))
+            Answering(Sub() typed(change, "new123"), "OK")
+            Assert.True(AppObjects.AppUtils.Comm.PasswordChanged)
+
+            ClickMenu("mnuCOMM_Close")
+            Assert.False(AppObjects.AppUtils.Comm.IsConnected)
+            CType(AppObjects.AppUtils.Comm, DECS.DecsASCIIProtocol).Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
+            AppObjects.AppUtils.Comm.LoginToUnit(Nothing, "decs")
+            Assert.False(AppObjects.AppUtils.Comm.PasswordOK)
+            AppObjects.AppUtils.Comm.LoginToUnit(Nothing, "new123")
+            Assert.True(AppObjects.AppUtils.Comm.PasswordOK)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
+    ' Job 23: Tools > Sequence of Events after the unit is started: the new events list the mode
+    ' change; Reset empties them.
+    <JobFact>
+    Public Sub SequenceOfEventsListsTheModeChangeUntilReset()
+        _window.Run(AddressOf SequenceOfEvents)
+    End Sub
+
+    Private Sub SequenceOfEvents()
+        Dim device As TcpListener = Connect()
+        Try
+            AppObjects.AppUtils.Operating.DoToggle(Operating.DataParams.UNIT_MODE_NDX)
+            Dim unitMode As String = Setting("OPG", CStr(Operating.DataParams.UNIT_MODE_NDX)).Name.ToUpperInvariant()
+            Dim listed As String = "", afterReset As String = ""
+            Answering(Sub() ClickMenu("mnuToolsSOE"),
+                      OnForm("SeqOfEventsForm", Sub(soe)
+                                                    listed = CType(Member(soe, "txtSeqEvents"), TextBox).Text
+                                                    Press(Member(soe, "btnReset"))
+                                                    afterReset = CType(Member(soe, "txtSeqEvents"), TextBox).Text
+                                                    soe.Close()
+                                                End Sub))
+            Assert.Contains(unitMode, listed)
+            Assert.Equal(AppObjects.AppUtils.SeqOfEvents.NO_EVENTS_TO_REPORT, afterReset)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
+    ' Job 24: Tools > Data Log: a record triggered, then downloaded as binary COMTRADE: the .cfg
+    ' names its channels and samples, and the .dat holds that many samples.
+    <JobFact>
+    Public Sub DataLogRecordIsDownloadedAsComtrade()
+        ' On the test's own thread: under Mono the download's BackgroundWorker reports its end
+        ' through the thread that made the first window, which the main window's thread may not be.
+        DataLog()
+    End Sub
+
+    Private Sub DataLog()
+        Dim device As TcpListener = Connect()
+        Dim file As String = Path.Combine(_folder, "record")
+        Try
+            Answering(Sub() ClickMenu("mnuToolsDataLog"),
+                      OnForm("DataLogDownload", Sub(log)
+                                                    Press(Member(log, "btnTriggerRecord"))
+                                                    Press(Member(log, "btnRefresh"))
+                                                    Press(Member(log, "btnDownloadRecord"))
+                                                End Sub),
+                      OnForm("ComtradeDownload", Sub(download)
+                                                     CType(Member(download, "uiOptionBinary"), RadioButton).Checked = True
+                                                     Press(Member(download, "uiDownloadFile"))
+                                                 End Sub), FileName(file), "OK",
+                      OnForm("ComtradeDownload", Sub(download) download.Close()),
+                      OnForm("DataLogDownload", Sub(log) log.Close()))
+        Finally
+            Disconnect(device)
+        End Try
+        Dim cfg() As String = IO.File.ReadAllLines(file & ".cfg")
+        Dim channels As Integer = CInt(cfg(1).Split(","c)(0))
+        Dim samples As Integer = CInt(cfg(channels + 4).Split(","c)(1))
+        Assert.Equal("BINARY", cfg(channels + 7))
+        ' Each sample: its number and time (4 bytes each) and 2 bytes a channel; XModem-1K fills the last block.
+        Assert.InRange(New FileInfo(file & ".dat").Length, samples * (8 + 2 * channels), samples * (8 + 2 * channels) + 1023)
     End Sub
 
 End Class
