@@ -505,6 +505,37 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' Job 13: Communications > NTP Settings: the server address and time zone offset typed there are
+    ' sent to the device, which gives them back on a read.
+    <JobFact>
+    Public Sub NtpSettingsAreSentToTheDevice()
+        _window.Run(AddressOf NtpSettings)
+    End Sub
+
+    Private Sub NtpSettings()
+        Dim device As TcpListener = Connect()
+        Try
+            Answering(Sub() ClickMenu("mnuCOMMNTPSettings"),
+                      OnForm("NTPSettings", Sub(ntp)
+                                                For Each box In {"uiNTP1", "uiNTP2", "uiNTP3", "uiNTP4"}.Zip({"10", "0", "0", "5"}, Function(n, v) New With {n, v})
+                                                    CType(Member(ntp, box.n), Control).Text = box.v
+                                                Next
+                                                CType(Member(ntp, "uiOffsetHours"), Control).Text = "-5"
+                                                Press(Member(ntp, "uiSendToDevice"))
+                                                ntp.Close()
+                                            End Sub))
+            Dim zone As DECSLibrary.Setting = Setting("SG-NTP", "2")
+            zone.Current = "0"
+            AppObjects.AppUtils.Comm.ReadSetting(Nothing, "SG-NTP", "2")
+            Assert.Equal(CStr(-5 * CInt(zone.Scale)), zone.Current)
+            Setting("SG-NTP", "1").Current = ""
+            AppObjects.AppUtils.Comm.ReadSetting(Nothing, "SG-NTP", "1")
+            Assert.Equal("10.0.0.5", Setting("SG-NTP", "1").Current)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
     ' Job 23: Tools > Sequence of Events after the unit is started: the new events list the mode
     ' change; Reset empties them.
     <JobFact>
