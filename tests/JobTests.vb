@@ -599,4 +599,38 @@ Public Class JobTests
         Assert.InRange(New FileInfo(file & ".dat").Length, samples * (8 + 2 * channels), samples * (8 + 2 * channels) + 1023)
     End Sub
 
+    ' Job 28: Analysis, the points of graph 1 saved to a graph file, cleared and opened again: the
+    ' points are back, and so is the graph's Y limit.
+    <JobFact>
+    Public Sub AnalysisGraphFileBringsBackTheGraphPoints()
+        _window.Run(AddressOf AnalysisGraphFile)
+    End Sub
+
+    Private Sub AnalysisGraphFile()
+        Dim file As String = Path.Combine(_folder, "graph.dg4")
+        IO.File.Delete(file)
+        Dim points As Double() = {1.5, 2.25, -0.5}
+        Dim collected As Func(Of Form, ZedGraph.PointPairList) = Function(rtm) CType(Member(rtm, "_CollectedGraphPoints"), ZedGraph.PointPairList())(0)
+        Dim yMax As String = "", reopened As New List(Of Double), yMaxBack As String = ""
+        Dim messages As List(Of String) = Answering(Sub() Press(Member(_main, "sbtnRTM")),
+                  OnForm("RTMForm", Sub(rtm)
+                                        Dim click As Action(Of String) = Sub(item) CType(Member(rtm, item), DevExpress.XtraBars.BarItem).PerformClick()
+                                        For x As Integer = 0 To points.Length - 1
+                                            collected(rtm).Add(x, points(x))
+                                        Next
+                                        Dim limit As Control = CType(Member(rtm, "uiGraph1YMax"), Control)
+                                        yMax = AppObjects.AppUtils.AppSettingsUtils.GetCurrent(limit)
+                                        click("btnSave")
+                                        click("btnClear")
+                                        AppObjects.AppUtils.AppSettingsUtils.SetCurrent(limit, "1")
+                                        click("btnOpen")
+                                        reopened.AddRange(collected(rtm).Select(Function(point) point.Y))
+                                        yMaxBack = AppObjects.AppUtils.AppSettingsUtils.GetCurrent(limit)
+                                        click("btnExit")
+                                    End Sub), FileName(file), FileName(file))
+        Assert.Empty(messages)
+        Assert.Equal(points, reopened)
+        Assert.Equal(yMax, yMaxBack)
+    End Sub
+
 End Class
