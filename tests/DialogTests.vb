@@ -17,12 +17,12 @@ Public Class DialogTests
         Return AppObjects.AppScreens.MainMDI
     End Function
 
-    ' The message box of a failed read ("Error Reading ...") would wait for a user: each one is
-    ' closed and its title kept.
-    Private Shared Function CloseErrorBoxes(ByVal titles As List(Of String)) As Timer
+    ' A message box (a failed read's "Error Reading ...", a send's success) would wait for a user:
+    ' each one is closed and its title kept.
+    Private Shared Function CloseMessageBoxes(ByVal titles As List(Of String)) As Timer
         Dim timer As New Timer() With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Text.StartsWith("Error")).ToList()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
                                        titles.Add(box.Text)
                                        box.Close()
                                    Next
@@ -86,12 +86,13 @@ Public Class DialogTests
     End Sub
 
     ' Job 21: the device keeps day-first dates and 12-hour times; its date has a day above 12, and
-    ' its time the A/P letter form that the dialog sends (10:11P12 is 22:11:12).
+    ' its time the A/P letter form that the dialog sends (10:11P12 is 22:11:12). A date and time
+    ' set in the dialog and sent are those the dialog reads from the device next.
     <Fact>
-    Public Sub ClockReadAcceptsATwelveHourAndADayFirstReply()
+    Public Sub ClockReadAcceptsATwelveHourAndADayFirstReplyAndIsSetByTheDialog()
         Dim boxes As New List(Of String)
         Dim device As TcpListener = Connect()
-        Dim closer As Timer = CloseErrorBoxes(boxes)
+        Dim closer As Timer = CloseMessageBoxes(boxes)
         Try
             For Each command As String In {"sg-clk=D,12,0", "rg-date=25-12-26", "rg-time=10:11P12"}
                 Send(command)
@@ -101,6 +102,15 @@ Public Class DialogTests
                 Assert.Empty(boxes)
                 Assert.Equal(New Date(2026, 12, 25), Find(Of DateTimePicker)(form, "uiDate").Value.Date)
                 Assert.Equal(22, Find(Of DateTimePicker)(form, "uiTime").Value.Hour)
+                Find(Of DateTimePicker)(form, "uiDate").Value = New Date(2027, 1, 31)
+                Find(Of DateTimePicker)(form, "uiTime").Value = New Date(2027, 1, 31, 13, 5, 0)
+                Find(Of Button)(form, "uiSendToDevice").PerformClick()
+            End Using
+            Assert.Equal({"Real-Time Clock Updated"}, boxes)
+            Using form As New RealTimeClockSetupForm()
+                form.Show()
+                Assert.Equal(New Date(2027, 1, 31), Find(Of DateTimePicker)(form, "uiDate").Value.Date)
+                Assert.Equal(13, Find(Of DateTimePicker)(form, "uiTime").Value.Hour)
             End Using
         Finally
             closer.Dispose()
