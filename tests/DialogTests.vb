@@ -119,18 +119,28 @@ Public Class DialogTests
     End Sub
 
     ' Job 22: the reply to SG-ID starts with the empty device name; the station and user names keep
-    ' their boxes.
+    ' their boxes. A station name typed and sent is the one the dialog reads from the device next.
     <Fact>
-    Public Sub AnEmptyDeviceNameKeepsTheOtherFieldsInPlace()
+    Public Sub AnEmptyDeviceNameKeepsTheOtherFieldsInPlaceAndATypedNameIsSent()
+        Dim boxes As New List(Of String)
         Dim device As TcpListener = Connect()
+        Dim closer As Timer = CloseMessageBoxes(boxes)
+        Dim names() As String = {"uiDeviceID", "uiStationID", "uiUserID1", "uiUserID2"}
         Try
             Send("SG-ID1=")
             Using form As New DeviceIDSetupForm()
                 form.Show()
-                Assert.Equal({"", "STATION 1", "USER 1", "USER 2"},
-                             {"uiDeviceID", "uiStationID", "uiUserID1", "uiUserID2"}.Select(Function(name) Find(Of TextBox)(form, name).Text))
+                Assert.Equal({"", "STATION 1", "USER 1", "USER 2"}, names.Select(Function(name) Find(Of TextBox)(form, name).Text))
+                Find(Of TextBox)(form, "uiStationID").Text = "STATION 7"
+                Find(Of Button)(form, "uiSendIDInfo").PerformClick()
+            End Using
+            Assert.Equal({"Device ID Info Updated"}, boxes)
+            Using form As New DeviceIDSetupForm()
+                form.Show()
+                Assert.Equal({"", "STATION 7", "USER 1", "USER 2"}, names.Select(Function(name) Find(Of TextBox)(form, name).Text))
             End Using
         Finally
+            closer.Dispose()
             Disconnect(device)
         End Try
     End Sub
