@@ -102,7 +102,7 @@ Public Class JobTests
     End Sub
 
     ' A control, menu item or field of a form that the form keeps to itself (Friend or Private).
-    Private Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
+    Friend Shared Function Member(ByVal owner As Object, ByVal name As String) As Object
         Const all As BindingFlags = BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.Instance
         Dim p As PropertyInfo = owner.GetType().GetProperty(name, all)
         If p IsNot Nothing Then Return p.GetValue(owner)
@@ -118,17 +118,17 @@ Public Class JobTests
     End Function
 
     ' Presses a button as a click does (also one that cannot take focus).
-    Private Shared Sub Press(ByVal button As Object)
+    Friend Shared Sub Press(ByVal button As Object)
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(button, {EventArgs.Empty})
     End Sub
 
     ''' <summary>A user's answer to a dialog: the form it is for (type name or Name), and what is done there.</summary>
-    Private Class Answer
+    Friend Class Answer
         Public Form As String
         Public Act As Action(Of Form)
     End Class
 
-    Private Shared Function OnForm(ByVal name As String, ByVal act As Action(Of Form)) As Answer
+    Friend Shared Function OnForm(ByVal name As String, ByVal act As Action(Of Form)) As Answer
         Return New Answer With {.Form = name, .Act = act}
     End Function
 
@@ -163,7 +163,7 @@ Public Class JobTests
     ''' the text of a button ("Yes"), another dialog by an Answer. A dialog that comes unasked is
     ''' closed. Returns the captions and texts of the message boxes shown.
     ''' </summary>
-    Private Shared Function Answering(ByVal job As Action, ByVal ParamArray answers() As Object) As List(Of String)
+    Friend Shared Function Answering(ByVal job As Action, ByVal ParamArray answers() As Object) As List(Of String)
         Dim shown As New List(Of String)
         Dim pending As New Queue(Of Answer)(answers.Select(
             Function(a) If(TypeOf a Is Answer, CType(a, Answer), OnForm("MessageBoxForm",
