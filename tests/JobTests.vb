@@ -423,6 +423,25 @@ Public Class JobTests
         Assert.DoesNotContain("before the clear", cleared)
     End Sub
 
+    ' Job 26: Tools > Clear Logic, Yes: the logic the device held reads back cleared.
+    <JobFact>
+    Public Sub ClearLogicClearsTheDeviceLogic()
+        _window.Run(AddressOf ClearLogic)
+    End Sub
+
+    Private Sub ClearLogic()
+        Dim device As TcpListener = Connect()
+        Try
+            Dim response As String = ""
+            AppObjects.AppUtils.Comm.SendCommandGetResponse("EPC PLC 3001=11301", response)
+            Answering(Sub() ClickMenu("mnuToolsClearLogic"), "Yes")
+            AppObjects.AppUtils.Comm.SendCommandGetResponse("RPC PLC 3001=", response)
+            Assert.Equal("0", response.Replace(">", "").Trim())
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
     ' Job 15: Gain > PID Calculator for a main field (PI): the gains for the chosen Tdo, applied and
     ' kept on closing.
     <JobFact>
@@ -534,6 +553,100 @@ Public Class JobTests
         Finally
             Disconnect(device)
         End Try
+    End Sub
+
+    ' Job 13: Communications > Configure: the Modbus address typed for COM 2 and its parity chosen
+    ' there are sent to the device on OK, which gives them back on a read.
+    <JobFact>
+    Public Sub DeviceComConfigSendsTheModbusAddressAndParity()
+        _window.Run(AddressOf DeviceComConfig)
+    End Sub
+
+    Private Sub DeviceComConfig()
+        Dim device As TcpListener = Connect()
+        Try
+            Dim messages As List(Of String) = Answering(Sub() ClickMenu("mnuCOMM_Configure"),
+                      OnForm("DeviceComConfig", Sub(config)
+                                                    Dim address As TextBox = CType(Member(config, "txtCom2Address"), TextBox)
+                                                    address.Text = "12"
+                                                    GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(address, {New ComponentModel.CancelEventArgs()})
+                                                    CType(Member(config, "cboCom2Parity"), ComboBox).SelectedItem = "Odd"
+                                                    Press(Member(config, "btnOK"))
+                                                End Sub))
+            Assert.Empty(messages)
+            Dim modbus As String = "", com2 As String = ""
+            AppObjects.AppUtils.Comm.SendCommandGetResponse("SG-MODBUS2", modbus)
+            AppObjects.AppUtils.Comm.SendCommandGetResponse("S-COM2", com2)
+            Assert.Contains("SG-MODBUS2=12,", modbus.Replace(" ", ""))
+            Assert.Matches("S-COM2=\d+,O,", com2)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
+    ' Job 13: Communications > Ethernet Configure: the IP address typed there is sent to the device,
+    ' which gives it back on a read.
+    <JobFact>
+    Public Sub EthernetConfigureSendsTheTypedAddress()
+        _window.Run(AddressOf EthernetConfigure)
+    End Sub
+
+    Private Sub EthernetConfigure()
+        Dim device As TcpListener = Connect()
+        Try
+            Answering(Sub() ClickMenu("mnuCOMMEthernetConfigure"),
+                      OnForm("EthernetConfigure", Sub(ethernet)
+                                                      For Each box In {"uiIP1", "uiIP2", "uiIP3", "uiIP4"}.Zip({"10", "1", "2", "3"}, Function(n, v) New With {n, v})
+                                                          CType(Member(ethernet, box.n), Control).Text = box.v
+                                                      Next
+                                                      Press(Member(ethernet, "uiSendToDevice"))
+                                                      Press(Member(ethernet, "uiClose"))
+                                                  End Sub))
+            Dim ip As DECSLibrary.Setting = Setting("SG-IP", "2")
+            ip.Current = ""
+            AppObjects.AppUtils.Comm.ReadSetting(Nothing, "SG-IP", "2")
+            Assert.Equal("10.1.2.3", ip.Current)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
+    ' Job 13: Communications > NVRAM Upgrade (over serial): the device's settings are read and saved
+    ' to a .de4x file, the link is closed, and the firmware loader (not here) is reported missing.
+    <JobFact>
+    Public Sub NvramUpgradeSavesTheDeviceSettingsThenFindsNoLoader()
+        _window.Run(AddressOf NvramUpgrade)
+    End Sub
+
+    Private Sub NvramUpgrade()
+        Dim device As TcpListener = Connect()
+        Dim file As String = Path.Combine(_folder, "nvram.de4x")
+        IO.File.Delete(file)
+        Dim bus As DECSLibrary.Setting = Setting("CFG", "58")
+        ' The upgrade reads every readable setting, one command each (50 ms here): for this test
+        ' only the CFG table is readable, the others left out as the device's unreadable ones are.
+        Dim others As List(Of DECSLibrary.Setting) = (From g As DictionaryEntry In AppObjects.AppUtils.Settings Where CStr(g.Key) <> "CFG"
+                                                     From e As DictionaryEntry In CType(g.Value, DECSLibrary.Settings) Select CType(e.Value, DECSLibrary.Setting)).ToList()
+        Dim access As List(Of String) = others.Select(Function(item) item.Access).ToList()
+        Dim messages As New List(Of String)
+        Try
+            bus.Current = bus.Max
+            AppObjects.AppUtils.Comm.EditSetting("CFG", "58", "")
+            bus.Current = bus.Min
+            others.ForEach(Sub(item) item.Access = "N")
+            messages = Answering(Sub() ClickMenu("mnuCOMMNVRAMUpgrade"),
+                      OnForm("NVRAMUpgrade", Sub(upgrade) Press(Member(upgrade, "btnDownloadAllSettings"))), "Yes", "OK", FileName(file), "OK", "OK", "OK",
+                      OnForm("NVRAMUpgrade", Sub(upgrade) upgrade.Close()))
+        Finally
+            For i As Integer = 0 To others.Count - 1
+                others(i).Access = access(i)
+            Next
+            Disconnect(device)
+        End Try
+        Assert.True(messages.Last().Contains("BESTload was not found"), String.Join(" | ", messages))
+        Dim saved As AppSettingsFile = Nothing
+        AppObjects.AppUtils.FileIO.DeserializeAllSettings(file, saved, False, True)
+        Assert.Equal(bus.Max, saved.Settings("CFG")("58").Current)
     End Sub
 
     ' Job 23: Tools > Sequence of Events after the unit is started: the new events list the mode
