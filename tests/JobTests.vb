@@ -14,14 +14,17 @@ Public Class MainWindow
 
     Public Main As MDIMainForm
     Private _shipped As List(Of String)
-    Private ReadOnly _before As DECSLibrary.Settings_Collection = AppObjects.AppUtils.Settings
+    Private _before As DECSLibrary.Settings_Collection
 
     ' Windows Forms keeps a window to the thread that made it, and xunit runs tests on various
     ' threads: the window gets a thread of its own, and the tests run their jobs on it (Run).
+    ' The program's shared objects are made on it too: under Mono the first control made in the
+    ' process takes the posts of every thread's Windows Forms context (a BackgroundWorker's end).
     Public Sub New()
         If Environment.GetEnvironmentVariable("JOB_TESTS") <> "1" Then Return
         Dim started As New ManualResetEvent(False)
         Dim ui As New Thread(Sub()
+                                 _before = AppObjects.AppUtils.Settings
                                  _shipped = StartTests.ShipDataFiles()
                                  AppObjects.AppUtils.Settings = New DECSLibrary.Settings_Collection()
                                  ' The screens register under their names once a start: this start's own
@@ -35,7 +38,7 @@ Public Class MainWindow
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
-        Pump(Function() started.WaitOne(5))
+        started.WaitOne()
     End Sub
 
     ' The calling thread lets its own messages run while it waits: the program's objects made on it
@@ -680,9 +683,7 @@ Public Class JobTests
     ' names its channels and samples, and the .dat holds that many samples.
     <JobFact>
     Public Sub DataLogRecordIsDownloadedAsComtrade()
-        ' On the test's own thread: under Mono the download's BackgroundWorker reports its end
-        ' through the thread that made the first window, which the main window's thread may not be.
-        DataLog()
+        _window.Run(AddressOf DataLog)
     End Sub
 
     Private Sub DataLog()

@@ -178,8 +178,10 @@ Public Class ActiveSettingGroup
     Next i
     _GroupLabels = _GroupLabels.Substring(0, _GroupLabels.Length - vbCrLf.Length)
 
-    p_Control.Text = ""
-    p_Control.Text = _GroupLabels
+    ' The meter's refresh thread calls this: the box is written on its own thread.
+    Dim cr As New Refresh.ControlRefresh(p_Control)
+    cr.ReplaceText("")
+    cr.ReplaceText(_GroupLabels)
 
   End Sub
 
