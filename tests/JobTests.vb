@@ -626,8 +626,8 @@ Public Class JobTests
         Dim file As String = Path.Combine(_folder, "nvram.de4x")
         IO.File.Delete(file)
         Dim bus As DECSLibrary.Setting = Setting("CFG", "58")
-        ' The upgrade reads every readable setting, one command each (50 ms here): for this test
-        ' only the CFG table is readable, the others left out as the device's unreadable ones are.
+        ' The upgrade reads every readable setting, one command each (the link waits 50 ms before
+        ' each): for this test only the CFG table is readable, the others left out as unreadable.
         Dim others As List(Of DECSLibrary.Setting) = (From g As DictionaryEntry In AppObjects.AppUtils.Settings Where CStr(g.Key) <> "CFG"
                                                      From e As DictionaryEntry In CType(g.Value, DECSLibrary.Settings) Select CType(e.Value, DECSLibrary.Setting)).ToList()
         Dim access As List(Of String) = others.Select(Function(item) item.Access).ToList()
@@ -640,6 +640,7 @@ Public Class JobTests
             messages = Answering(Sub() ClickMenu("mnuCOMMNVRAMUpgrade"),
                       OnForm("NVRAMUpgrade", Sub(upgrade) Press(Member(upgrade, "btnDownloadAllSettings"))), "Yes", "OK", FileName(file), "OK", "OK", "OK",
                       OnForm("NVRAMUpgrade", Sub(upgrade) upgrade.Close()))
+            Assert.False(AppObjects.AppUtils.Comm.IsConnected)
         Finally
             For i As Integer = 0 To others.Count - 1
                 others(i).Access = access(i)
