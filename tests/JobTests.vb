@@ -14,14 +14,17 @@ Public Class MainWindow
 
     Public Main As MDIMainForm
     Private _shipped As List(Of String)
-    Private ReadOnly _before As DECSLibrary.Settings_Collection = AppObjects.AppUtils.Settings
+    Private _before As DECSLibrary.Settings_Collection
 
     ' Windows Forms keeps a window to the thread that made it, and xunit runs tests on various
     ' threads: the window gets a thread of its own, and the tests run their jobs on it (Run).
+    ' The program's shared objects are made on it too: under Mono the first control made in the
+    ' process takes the posts of every thread's Windows Forms context (a BackgroundWorker's end).
     Public Sub New()
         If Environment.GetEnvironmentVariable("JOB_TESTS") <> "1" Then Return
         Dim started As New ManualResetEvent(False)
         Dim ui As New Thread(Sub()
+                                 _before = AppObjects.AppUtils.Settings
                                  _shipped = StartTests.ShipDataFiles()
                                  AppObjects.AppUtils.Settings = New DECSLibrary.Settings_Collection()
                                  ' The screens register under their names once a start: this start's own
@@ -35,7 +38,7 @@ Public Class MainWindow
         ui.SetApartmentState(ApartmentState.STA)
         ui.IsBackground = True
         ui.Start()
-        Pump(Function() started.WaitOne(5))
+        started.WaitOne()
     End Sub
 
     ' The calling thread lets its own messages run while it waits: the program's objects made on it
@@ -423,6 +426,25 @@ Public Class JobTests
         Assert.DoesNotContain("before the clear", cleared)
     End Sub
 
+    ' Job 26: Tools > Clear Logic, Yes: the logic the device held reads back cleared.
+    <JobFact>
+    Public Sub ClearLogicClearsTheDeviceLogic()
+        _window.Run(AddressOf ClearLogic)
+    End Sub
+
+    Private Sub ClearLogic()
+        Dim device As TcpListener = Connect()
+        Try
+            Dim response As String = ""
+            AppObjects.AppUtils.Comm.SendCommandGetResponse("EPC PLC 3001=11301", response)
+            Answering(Sub() ClickMenu("mnuToolsClearLogic"), "Yes")
+            AppObjects.AppUtils.Comm.SendCommandGetResponse("RPC PLC 3001=", response)
+            Assert.Equal("0", response.Replace(">", "").Trim())
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
     ' Job 15: Gain > PID Calculator for a main field (PI): the gains for the chosen Tdo, applied and
     ' kept on closing.
     <JobFact>
@@ -536,6 +558,101 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' Job 13: Communications > Configure: the Modbus address typed for COM 2 and its parity chosen
+    ' there are sent to the device on OK, which gives them back on a read.
+    <JobFact>
+    Public Sub DeviceComConfigSendsTheModbusAddressAndParity()
+        _window.Run(AddressOf DeviceComConfig)
+    End Sub
+
+    Private Sub DeviceComConfig()
+        Dim device As TcpListener = Connect()
+        Try
+            Dim messages As List(Of String) = Answering(Sub() ClickMenu("mnuCOMM_Configure"),
+                      OnForm("DeviceComConfig", Sub(config)
+                                                    Dim address As TextBox = CType(Member(config, "txtCom2Address"), TextBox)
+                                                    address.Text = "12"
+                                                    GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(address, {New ComponentModel.CancelEventArgs()})
+                                                    CType(Member(config, "cboCom2Parity"), ComboBox).SelectedItem = "Odd"
+                                                    Press(Member(config, "btnOK"))
+                                                End Sub))
+            Assert.Empty(messages)
+            Dim modbus As String = "", com2 As String = ""
+            AppObjects.AppUtils.Comm.SendCommandGetResponse("SG-MODBUS2", modbus)
+            AppObjects.AppUtils.Comm.SendCommandGetResponse("S-COM2", com2)
+            Assert.Contains("SG-MODBUS2=12,", modbus.Replace(" ", ""))
+            Assert.Matches("S-COM2=\d+,O,", com2)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
+    ' Job 13: Communications > Ethernet Configure: the IP address typed there is sent to the device,
+    ' which gives it back on a read.
+    <JobFact>
+    Public Sub EthernetConfigureSendsTheTypedAddress()
+        _window.Run(AddressOf EthernetConfigure)
+    End Sub
+
+    Private Sub EthernetConfigure()
+        Dim device As TcpListener = Connect()
+        Try
+            Answering(Sub() ClickMenu("mnuCOMMEthernetConfigure"),
+                      OnForm("EthernetConfigure", Sub(ethernet)
+                                                      For Each box In {"uiIP1", "uiIP2", "uiIP3", "uiIP4"}.Zip({"10", "1", "2", "3"}, Function(n, v) New With {n, v})
+                                                          CType(Member(ethernet, box.n), Control).Text = box.v
+                                                      Next
+                                                      Press(Member(ethernet, "uiSendToDevice"))
+                                                      Press(Member(ethernet, "uiClose"))
+                                                  End Sub))
+            Dim ip As DECSLibrary.Setting = Setting("SG-IP", "2")
+            ip.Current = ""
+            AppObjects.AppUtils.Comm.ReadSetting(Nothing, "SG-IP", "2")
+            Assert.Equal("10.1.2.3", ip.Current)
+        Finally
+            Disconnect(device)
+        End Try
+    End Sub
+
+    ' Job 13: Communications > NVRAM Upgrade (over serial): the device's settings are read and saved
+    ' to a .de4x file, the link is closed, and the firmware loader (not here) is reported missing.
+    <JobFact>
+    Public Sub NvramUpgradeSavesTheDeviceSettingsThenFindsNoLoader()
+        _window.Run(AddressOf NvramUpgrade)
+    End Sub
+
+    Private Sub NvramUpgrade()
+        Dim device As TcpListener = Connect()
+        Dim file As String = Path.Combine(_folder, "nvram.de4x")
+        IO.File.Delete(file)
+        Dim bus As DECSLibrary.Setting = Setting("CFG", "58")
+        ' The upgrade reads every readable setting, one command each (the link waits 50 ms before
+        ' each): for this test only the CFG table is readable, the others left out as unreadable.
+        Dim others As List(Of DECSLibrary.Setting) = (From g As DictionaryEntry In AppObjects.AppUtils.Settings Where CStr(g.Key) <> "CFG"
+                                                     From e As DictionaryEntry In CType(g.Value, DECSLibrary.Settings) Select CType(e.Value, DECSLibrary.Setting)).ToList()
+        Dim access As List(Of String) = others.Select(Function(item) item.Access).ToList()
+        Dim messages As New List(Of String)
+        Try
+            bus.Current = bus.Max
+            AppObjects.AppUtils.Comm.EditSetting("CFG", "58", "")
+            bus.Current = bus.Min
+            others.ForEach(Sub(item) item.Access = "N")
+            messages = Answering(Sub() ClickMenu("mnuCOMMNVRAMUpgrade"),
+                      OnForm("NVRAMUpgrade", Sub(upgrade) Press(Member(upgrade, "btnDownloadAllSettings"))), "Yes", "OK", FileName(file), "OK", "OK", "OK",
+                      OnForm("NVRAMUpgrade", Sub(upgrade) upgrade.Close()))
+            Assert.False(AppObjects.AppUtils.Comm.IsConnected)
+        Finally
+            For i As Integer = 0 To others.Count - 1
+                others(i).Access = access(i)
+            Next
+            Disconnect(device)
+        End Try
+        Assert.True(messages.Last().Contains("BESTload was not found"), String.Join(" | ", messages))
+        Dim saved As AppSettingsFile = Nothing
+        AppObjects.AppUtils.FileIO.DeserializeAllSettings(file, saved, False, True)
+        Assert.Equal(bus.Max, saved.Settings("CFG")("58").Current)
+    End Sub
+
     ' Job 23: Tools > Sequence of Events after the unit is started: the new events list the mode
     ' change; Reset empties them.
     <JobFact>
@@ -567,9 +684,7 @@ Public Class JobTests
     ' names its channels and samples, and the .dat holds that many samples.
     <JobFact>
     Public Sub DataLogRecordIsDownloadedAsComtrade()
-        ' On the test's own thread: under Mono the download's BackgroundWorker reports its end
-        ' through the thread that made the first window, which the main window's thread may not be.
-        DataLog()
+        _window.Run(AddressOf DataLog)
     End Sub
 
     Private Sub DataLog()
