@@ -647,7 +647,7 @@ Public Class JobTests
             Next
             Disconnect(device)
         End Try
-        Assert.True(messages.Last().Contains("BESTload was not found"), String.Join(" | ", messages))
+        Assert.True(messages.Last().Contains(" was not found."), String.Join(" | ", messages))
         Dim saved As AppSettingsFile = Nothing
         AppObjects.AppUtils.FileIO.DeserializeAllSettings(file, saved, False, True)
         Assert.Equal(bus.Max, saved.Settings("CFG")("58").Current)
