@@ -46,9 +46,12 @@ Public Class MainWindow
         End While
     End Sub
 
-    Public Sub Run(ByVal job As Action)
+    ' Without pump, the calling thread only waits: under Mono every thread that lets messages run
+    ' reads the one X connection's events, and a graph that scrolls (the RTM window's) waits in
+    ' XplatUIX11.ScrollWindow for an event that the other thread may have taken, for ever.
+    Public Sub Run(ByVal job As Action, Optional ByVal pump As Boolean = True)
         Dim result As IAsyncResult = Main.BeginInvoke(job)
-        Pump(Function() result.AsyncWaitHandle.WaitOne(5))
+        If pump Then MainWindow.Pump(Function() result.AsyncWaitHandle.WaitOne(5))
         Main.EndInvoke(result)
     End Sub
 
@@ -169,11 +172,14 @@ Public Class JobTests
             Function(a) If(TypeOf a Is Answer, CType(a, Answer), OnForm("MessageBoxForm",
                 Sub(box) box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = CStr(a)).PerformClick()))))
         Dim last As Form = Nothing
+        ' The dialogs whose answer is running: one that comes back on top (a message box it opened
+        ' is gone) is not a new dialog.
+        Dim busy As New HashSet(Of Form)
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick,
             Sub()
                 Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-                If dialog Is Nothing OrElse dialog Is last Then Return
+                If dialog Is Nothing OrElse dialog Is last OrElse busy.Contains(dialog) Then Return
                 last = dialog
                 dialog.BeginInvoke(
                     Sub()
@@ -184,7 +190,9 @@ Public Class JobTests
                         Dim kind As String = dialog.GetType().Name
                         If kind = "MessageBoxForm" Then shown.Add(dialog.Text & ": " & CStr(Member(dialog, "msgbox_text")))
                         If pending.Count > 0 AndAlso (pending.Peek().Form = kind OrElse pending.Peek().Form = dialog.Name) Then
+                            busy.Add(dialog)
                             pending.Dequeue().Act(dialog)
+                            busy.Remove(dialog)
                         Else
                             shown.Add("unasked " & kind)
                             dialog.Close()
@@ -631,6 +639,115 @@ Public Class JobTests
         Assert.Empty(messages)
         Assert.Equal(points, reopened)
         Assert.Equal(yMax, yMaxBack)
+    End Sub
+
+    ' Lets the window's messages run until done() or the seconds are up.
+    Private Shared Sub Until(ByVal done As Func(Of Boolean), ByVal seconds As Integer)
+        Dim limit As Date = Now.AddSeconds(seconds)
+        While Not done() AndAlso Now < limit
+            Application.DoEvents()
+            Thread.Sleep(20)
+        End While
+    End Sub
+
+    ' A user's edit of a box: it takes the focus, is changed, and is left (the program checks the
+    ' edit then, and sends a setting's).
+    Private Shared Sub Edit(ByVal box As Object, ByVal change As Action)
+        Const friendly As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        GetType(Control).GetMethod("OnGotFocus", friendly).Invoke(box, {EventArgs.Empty})
+        change()
+        GetType(Control).GetMethod("OnValidating", friendly).Invoke(box, {New ComponentModel.CancelEventArgs()})
+    End Sub
+
+    ' Job 28: Analysis, Start: the monitor's frames give graph 1 (Vab) the device's voltage, which
+    ' follows its AVR setpoint; Stop. Step response: the AVR setpoint raised by the test's 8 %.
+    ' Time response: a step of the test's 20 % started from the test signal window; the monitor's
+    ' points rise to 20 % above the raised voltage.
+    <JobFact>
+    Public Sub AnalysisMonitorShowsTheStepAndTimeResponses()
+        ' The calling thread must not read the window's events while the graphs scroll (MainWindow.Run).
+        _window.Run(AddressOf AnalysisMonitor, False)
+    End Sub
+
+    Private Sub AnalysisMonitor()
+        Dim device As TcpListener = Connect()
+        Dim before As Double() = Nothing, after As Double() = Nothing
+        Dim setPoint As Double, raised As Double
+        Try
+            Answering(Sub() Press(Member(_main, "sbtnRTM")),
+                  OnForm("RTMForm", Sub(rtm)
+                                        Dim click As Action(Of String) = Sub(item) CType(Member(rtm, item), DevExpress.XtraBars.BarItem).PerformClick()
+                                        Dim collected As ZedGraph.PointPairList() = CType(Member(rtm, "_CollectedGraphPoints"), ZedGraph.PointPairList())
+                                        Dim points As Func(Of Integer, Action, Double()) =
+                                            Function(count, startOrStop)
+                                                startOrStop()
+                                                Until(Function() collected(0).Count >= count, 10)
+                                                startOrStop()
+                                                Return collected(0).Select(Function(point) point.Y).ToArray()
+                                            End Function
+                                        before = points(60, Sub() click("btnStart"))
+                                        click("btnStepResponse")
+                                        click("btnTimeResponse")
+                                        Dim timeResponse As Form = CType(Member(rtm, "TRForm"), Form)
+                                        Dim signal As ComboBox = CType(Member(timeResponse, "uiSTSSignal"), ComboBox)
+                                        Edit(signal, Sub() signal.SelectedIndex = 1)
+                                        Dim magnitude As TextBox = CType(Member(timeResponse, "uiSTSMagnitude"), TextBox)
+                                        Edit(magnitude, Sub() magnitude.Text = "20")
+                                        after = points(240, Sub() Press(Member(timeResponse, "uiStart")))
+                                        click("btnExit")
+                                    End Sub),
+                  OnForm("RTMStepResponseForm", Sub(stepResponse)
+                                                    setPoint = CDbl(CType(Member(stepResponse, "uiAVRSetPoint"), TextBox).Text)
+                                                    Dim percent As TextBox = CType(Member(stepResponse, "uiAVRRaisePercent"), TextBox)
+                                                    Edit(percent, Sub() percent.Text = "8")
+                                                    raised = CDbl(CType(Member(stepResponse, "uiAVRRaiseValue"), TextBox).Text)
+                                                    Press(Member(stepResponse, "uiAVRSendRaise"))
+                                                    Press(Member(stepResponse, "uiExit"))
+                                                End Sub))
+        Finally
+            Disconnect(device)
+        End Try
+        Assert.Equal(setPoint * 1.08, raised, 1)
+        ' The device's values have a ripple of 1.5 % at most; the step rises as 1 - e^-t (t in s), to
+        ' 20 % above the raised voltage after the 4 s of points.
+        Assert.All(before, Sub(y) Assert.InRange(y, setPoint * 0.98, setPoint * 1.02))
+        Assert.InRange(after.Max(), raised * 1.2 * 0.98, raised * 1.2 * 1.02)
+    End Sub
+
+    ' Job 28: Analysis, frequency response at the test's 10 Hz (manual, 1 s delay): its result carries
+    ' the phase of the device's loop there (the stand-in's first order, time constant 0.01 s:
+    ' -atan(2 pi 10 0.01), its ten readings 0.05 degrees lower on average), and the test ends.
+    <JobFact>
+    Public Sub AnalysisFrequencyResponseGivesThePhaseAtTheFrequencyAsked()
+        _window.Run(AddressOf AnalysisFrequencyResponse, False)
+    End Sub
+
+    Private Sub AnalysisFrequencyResponse()
+        Dim device As TcpListener = Connect()
+        Dim phase As String = "", frequency As String = ""
+        Dim messages As List(Of String)
+        Try
+            messages = Answering(Sub() Press(Member(_main, "sbtnRTM")),
+                  OnForm("RTMForm", Sub(rtm)
+                                        CType(Member(rtm, "btnFreqResponse"), DevExpress.XtraBars.BarItem).PerformClick()
+                                        Dim response As RTMFreqResponseForm = CType(Member(rtm, "FRForm"), RTMFreqResponseForm)
+                                        CType(Member(response, "uiFRMode"), ComboBox).SelectedIndex = 1
+                                        CType(Member(response, "uiManualFreq"), ComboBox).SelectedItem = Format(10, "0.0")
+                                        CType(Member(response, "uiFRTimeDelay"), TextBox).Text = "1"
+                                        Dim start As Button = CType(Member(response, "uiStart"), Button)
+                                        Press(start)
+                                        Until(Function() start.Text = "Start", 20)
+                                        phase = CType(Member(response, "uiPhase"), TextBox).Text
+                                        frequency = CType(Member(response, "uiTestFreq"), TextBox).Text
+                                        Press(Member(response, "uiExit"))
+                                        CType(Member(rtm, "btnExit"), DevExpress.XtraBars.BarItem).PerformClick()
+                                    End Sub), "OK")
+        Finally
+            Disconnect(device)
+        End Try
+        Assert.Contains("finished", Assert.Single(messages))
+        Assert.Equal("10", frequency)
+        Assert.Equal(-Math.Atan(2 * Math.PI * 10 * 0.01) * 180 / Math.PI - 0.05, CDbl(phase), 1)
     End Sub
 
 End Class

@@ -1222,13 +1222,14 @@ Public Class RTMStepResponseForm
     '----------------------------------------------------------------------
     Private Sub uiExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiExit.Click
 
-        ' Hiding keeps the form instance, so the next Show reuses it without running Load.
+        ' The dialog ends by its result, not hidden: so its Closing runs (metering and refresh stopped)
+        ' and, under Mono, the Analysis window is enabled again (Close would first validate every box).
         If _communicationActive Then
 
         End If
 
         ' Close form
-        Me.Hide()
+        Me.DialogResult = DialogResult.Cancel
 
     End Sub
 
