@@ -54,7 +54,8 @@ graphVal(I) = IEEEToSingle(VArray)
 
 Next
 
-PlotDataRoutine(graphVal)
+' The graphs are the window's controls: they are drawn on its thread, as SetText marshals its labels.
+Invoke(New Action(Of Single())(AddressOf PlotDataRoutine), graphVal)
 
 End Sub
 
