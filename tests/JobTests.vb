@@ -831,15 +831,17 @@ Public Class JobTests
 
     ' Job 28: Analysis, frequency response at the test's 10 Hz (manual, 1 s delay): its result carries
     ' the phase of the device's loop there (the stand-in's first order, time constant 0.01 s:
-    ' -atan(2 pi 10 0.01), its ten readings 0.05 degrees lower on average), and the test ends.
+    ' -atan(2 pi 10 0.01), its ten readings 0.05 degrees lower on average), and the test ends; the
+    ' Bode plot shows it.
     <JobFact>
-    Public Sub AnalysisFrequencyResponseGivesThePhaseAtTheFrequencyAsked()
+    Public Sub AnalysisFrequencyResponseGivesThePhaseAtTheFrequencyAskedAndTheBodePlotShowsIt()
         _window.Run(AddressOf AnalysisFrequencyResponse, False)
     End Sub
 
     Private Sub AnalysisFrequencyResponse()
         Dim device As TcpListener = Connect()
         Dim phase As String = "", frequency As String = ""
+        Dim plotted As ZedGraph.PointPair = Nothing, bodeClosed As Boolean
         Dim messages As List(Of String)
         Try
             messages = Answering(Sub() Press(Member(_main, "sbtnRTM")),
@@ -854,6 +856,11 @@ Public Class JobTests
                                         Until(Function() start.Text = "Start", 20)
                                         phase = CType(Member(response, "uiPhase"), TextBox).Text
                                         frequency = CType(Member(response, "uiTestFreq"), TextBox).Text
+                                        Press(Member(response, "uiBodePlot"))
+                                        Dim bode As Form = CType(Member(response, "BodePlotForm"), Form)
+                                        plotted = CType(Member(bode, "uiPhaseGraph"), ZedGraph.ZedGraphControl).GraphPane.CurveList(0).Points(0)
+                                        Press(Member(bode, "uiClose"))
+                                        bodeClosed = bode.IsDisposed AndAlso Member(response, "BodePlotForm") Is Nothing
                                         Press(Member(response, "uiExit"))
                                         CType(Member(rtm, "btnExit"), DevExpress.XtraBars.BarItem).PerformClick()
                                     End Sub), "OK")
@@ -863,6 +870,10 @@ Public Class JobTests
         Assert.Contains("finished", Assert.Single(messages))
         Assert.Equal("10", frequency)
         Assert.Equal(-Math.Atan(2 * Math.PI * 10 * 0.01) * 180 / Math.PI - 0.05, CDbl(phase), 1)
+        ' The Bode plot draws the result at its frequency, and its Close closes it.
+        Assert.Equal(10, plotted.X)
+        Assert.Equal(CDbl(phase), plotted.Y, 3)
+        Assert.True(bodeClosed)
     End Sub
 
 End Class
