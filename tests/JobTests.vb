@@ -535,6 +535,14 @@ Public Class JobTests
         End Try
     End Sub
 
+    ' An IP address typed into a dialog's four boxes (their names: the prefix and 1 to 4).
+    Private Shared Sub TypeAddress(ByVal dialog As Form, ByVal prefix As String, ByVal address As String)
+        Dim parts() As String = address.Split("."c)
+        For i As Integer = 0 To 3
+            CType(Member(dialog, prefix & (i + 1)), Control).Text = parts(i)
+        Next
+    End Sub
+
     ' Job 13: Communications > NTP Settings: the server address and time zone offset typed there are
     ' sent to the device, which gives them back on a read.
     <JobFact>
@@ -547,9 +555,7 @@ Public Class JobTests
         Try
             Answering(Sub() ClickMenu("mnuCOMMNTPSettings"),
                       OnForm("NTPSettings", Sub(ntp)
-                                                For Each box In {"uiNTP1", "uiNTP2", "uiNTP3", "uiNTP4"}.Zip({"10", "0", "0", "5"}, Function(n, v) New With {n, v})
-                                                    CType(Member(ntp, box.n), Control).Text = box.v
-                                                Next
+                                                TypeAddress(ntp, "uiNTP", "10.0.0.5")
                                                 CType(Member(ntp, "uiOffsetHours"), Control).Text = "-5"
                                                 Press(Member(ntp, "uiSendToDevice"))
                                                 ntp.Close()
@@ -607,9 +613,7 @@ Public Class JobTests
         Try
             Answering(Sub() ClickMenu("mnuCOMMEthernetConfigure"),
                       OnForm("EthernetConfigure", Sub(ethernet)
-                                                      For Each box In {"uiIP1", "uiIP2", "uiIP3", "uiIP4"}.Zip({"10", "1", "2", "3"}, Function(n, v) New With {n, v})
-                                                          CType(Member(ethernet, box.n), Control).Text = box.v
-                                                      Next
+                                                      TypeAddress(ethernet, "uiIP", "10.1.2.3")
                                                       Press(Member(ethernet, "uiSendToDevice"))
                                                       Press(Member(ethernet, "uiClose"))
                                                   End Sub))
