@@ -17,12 +17,12 @@ Public Class DialogTests
         Return AppObjects.AppScreens.MainMDI
     End Function
 
-    ' A message box (a failed read's "Error Reading ...", a send's success) would wait for a user:
-    ' each one is closed and its title kept.
+    ' A message box of the dialogs (a failed read's "Error Reading ...", a send's "... Updated" or
+    ' "... Not Updated") would wait for a user: each one is closed and its title kept.
     Private Shared Function CloseMessageBoxes(ByVal titles As List(Of String)) As Timer
         Dim timer As New Timer() With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso (f.Text.StartsWith("Error") OrElse f.Text.EndsWith("Updated"))).ToList()
                                        titles.Add(box.Text)
                                        box.Close()
                                    Next
