@@ -91,10 +91,18 @@ Public Class DeviceTests
         Assert.False(comm.IsConnected)
     End Sub
 
-    ' Job 20 on the program's own settings database: the Start/Stop toggle reaches the device, and
-    ' the unit mode read back from it is the new one, then the old one after a second toggle.
-    <Fact>
-    Public Sub StartStopToggleIsReadBackAsTheNewUnitMode()
+    ' The application version ("VER 1.03.02.00.09 <date>") opens the settings its level gates
+    ' (CCCheckOk), as the firmware read does on connect.
+    Friend Shared Sub ReadAppVersion()
+        Dim version As String = ""
+        AppObjects.AppUtils.Comm.SendCommandGetResponse("gf-ver", version)
+        AppObjects.AppUtils.Settings("FIRMWARE")("2").Current = DECS.DecsASCIIProtocol.ParseAppVersionLine(version).Split(" "c)(1)
+    End Sub
+
+    ' The device stand-in and the program's settings both on the program's own settings database,
+    ' the program connected and logged in for the job; afterwards disconnected, the device stopped
+    ' and the settings as they were.
+    Private Shared Sub OnProgramDatabase(ByVal job As Action(Of Global.DECS400.Communications))
         Dim file As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Decs400 Settings.xml")
         Dim device As TcpListener = StartDevice(file)
         Dim comm As Global.DECS400.Communications = AppObjects.AppUtils.Comm
@@ -105,23 +113,28 @@ Public Class DeviceTests
             AppObjects.AppUtils.SettingsUtils.InitSettings(file, AppObjects.AppUtils.Settings)
             CallBuildInfo("InitFirmwareVersion", Nothing)
             link.Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
-            ' The application version ("VER 1.03.02.00.09 <date>") opens the settings its level gates
-            ' (CCCheckOk), as the firmware read does on connect.
-            Dim version As String = ""
-            comm.SendCommandGetResponse("gf-ver", version)
-            AppObjects.AppUtils.Settings("FIRMWARE")("2").Current = DECS.DecsASCIIProtocol.ParseAppVersionLine(version).Split(" "c)(1)
+            ReadAppVersion()
             comm.LoginToUnit(Nothing, "decs")
+            job(comm)
+        Finally
+            If link.IsConnected Then link.Disconnect()
+            device.Stop()
+            AppObjects.AppUtils.Settings = before
+        End Try
+    End Sub
+
+    ' Job 20 on the program's own settings database: the Start/Stop toggle reaches the device, and
+    ' the unit mode read back from it is the new one, then the old one after a second toggle.
+    <Fact>
+    Public Sub StartStopToggleIsReadBackAsTheNewUnitMode()
+        OnProgramDatabase(Sub(comm)
             Dim unitMode As DECSLibrary.Setting = AppObjects.AppUtils.Settings("OPG")(CStr(Operating.DataParams.UNIT_MODE_STATUS_NDX))
             For Each expected As String In {"1", "0"}
                 AppObjects.AppUtils.Operating.DoToggle(Operating.DataParams.UNIT_MODE_NDX)
                 comm.ReadSetting(Nothing, "OPG", unitMode.Index)
                 Assert.Equal(expected, unitMode.Current)
             Next
-        Finally
-            If link.IsConnected Then link.Disconnect()
-            device.Stop()
-            AppObjects.AppUtils.Settings = before
-        End Try
+        End Sub)
     End Sub
 
     ' Job 27: an input mapping and a timer made by the logic editor's data (PLCCommandClass) are sent as
@@ -169,21 +182,7 @@ Public Class DeviceTests
     ' field current about 5.0 A (half the rated 10.0 A) and power factor about 1.
     <Fact>
     Public Sub MonitorFramesCarryTheTwoParametersTheProgramChose()
-        Dim file As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Decs400 Settings.xml")
-        Dim device As TcpListener = StartDevice(file)
-        Dim comm As Global.DECS400.Communications = AppObjects.AppUtils.Comm
-        Dim link As DECS.DecsASCIIProtocol = comm
-        Dim before As DECSLibrary.Settings_Collection = AppObjects.AppUtils.Settings
-        AppObjects.AppUtils.Settings = New DECSLibrary.Settings_Collection()
-        Dim monitor As RTMComms = Nothing
-        Try
-            AppObjects.AppUtils.SettingsUtils.InitSettings(file, AppObjects.AppUtils.Settings)
-            CallBuildInfo("InitFirmwareVersion", Nothing)
-            link.Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
-            Dim version As String = ""
-            comm.SendCommandGetResponse("gf-ver", version)
-            AppObjects.AppUtils.Settings("FIRMWARE")("2").Current = DECS.DecsASCIIProtocol.ParseAppVersionLine(version).Split(" "c)(1)
-            comm.LoginToUnit(Nothing, "decs")
+        OnProgramDatabase(Sub(comm)
             AppObjects.AppUtils.Settings("TST")("13").Current = "12"
             AppObjects.AppUtils.Settings("TST")("14").Current = "23"
             Assert.True(comm.EditSetting("TST", "13", "1"))
@@ -191,16 +190,20 @@ Public Class DeviceTests
 
             Dim frame() As Byte = Nothing
             Dim received As New ManualResetEvent(False)
-            monitor = New RTMComms()
-            AddHandler monitor.GraphData, Sub(buffer() As Byte)
-                                              frame = CType(buffer.Clone(), Byte())
-                                              received.Set()
-                                          End Sub
-            monitor.CommMode = RTMComms.RTMCommMode.RTMMonitor
-            comm.SendCommandGetResponse("R-A=EN", "", ">", False, 0, -1, False, True)
-            Assert.True(received.WaitOne(5000))
-            monitor.CommMode = RTMComms.RTMCommMode.Standard
-            comm.SendCommandGetResponse(Chr(27), "")
+            Dim monitor As New RTMComms()
+            Try
+                AddHandler monitor.GraphData, Sub(buffer() As Byte)
+                                                  frame = CType(buffer.Clone(), Byte())
+                                                  received.Set()
+                                              End Sub
+                monitor.CommMode = RTMComms.RTMCommMode.RTMMonitor
+                comm.SendCommandGetResponse("R-A=EN", "", ">", False, 0, -1, False, True)
+                Assert.True(received.WaitOne(5000))
+                monitor.CommMode = RTMComms.RTMCommMode.Standard
+                comm.SendCommandGetResponse(Chr(27), "")
+            Finally
+                monitor.Dispose()
+            End Try
 
             For sample As Integer = 0 To 5
                 Dim values(1) As Single
@@ -211,12 +214,7 @@ Public Class DeviceTests
                 Assert.InRange(values(0), 4.8F, 5.2F)
                 Assert.InRange(values(1), 0.96F, 1.04F)
             Next
-        Finally
-            If monitor IsNot Nothing Then monitor.Dispose()
-            If link.IsConnected Then link.Disconnect()
-            device.Stop()
-            AppObjects.AppUtils.Settings = before
-        End Try
+        End Sub)
     End Sub
 
 End Class

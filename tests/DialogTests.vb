@@ -47,6 +47,19 @@ Public Class DialogTests
         device.Stop()
     End Sub
 
+    ' A job of a dialog against the device, given the titles of the message boxes it shows.
+    Private Shared Sub OnDevice(ByVal job As Action(Of List(Of String)))
+        Dim boxes As New List(Of String)
+        Dim device As TcpListener = Connect()
+        Dim closer As Timer = CloseMessageBoxes(boxes)
+        Try
+            job(boxes)
+        Finally
+            closer.Dispose()
+            Disconnect(device)
+        End Try
+    End Sub
+
     Private Shared Function Send(ByVal command As String) As String
         Dim reply As String = ""
         AppObjects.AppUtils.Comm.SendCommandGetResponse(command, reply)
@@ -90,10 +103,7 @@ Public Class DialogTests
     ' set in the dialog and sent are those the dialog reads from the device next.
     <Fact>
     Public Sub ClockReadAcceptsATwelveHourAndADayFirstReplyAndIsSetByTheDialog()
-        Dim boxes As New List(Of String)
-        Dim device As TcpListener = Connect()
-        Dim closer As Timer = CloseMessageBoxes(boxes)
-        Try
+        OnDevice(Sub(boxes)
             For Each command As String In {"sg-clk=D,12,0", "rg-date=25-12-26", "rg-time=10:11P12"}
                 Send(command)
             Next
@@ -112,21 +122,15 @@ Public Class DialogTests
                 Assert.Equal(New Date(2027, 1, 31), Find(Of DateTimePicker)(form, "uiDate").Value.Date)
                 Assert.Equal(13, Find(Of DateTimePicker)(form, "uiTime").Value.Hour)
             End Using
-        Finally
-            closer.Dispose()
-            Disconnect(device)
-        End Try
+        End Sub)
     End Sub
 
     ' Job 22: the reply to SG-ID starts with the empty device name; the station and user names keep
     ' their boxes. A station name typed and sent is the one the dialog reads from the device next.
     <Fact>
     Public Sub AnEmptyDeviceNameKeepsTheOtherFieldsInPlaceAndATypedNameIsSent()
-        Dim boxes As New List(Of String)
-        Dim device As TcpListener = Connect()
-        Dim closer As Timer = CloseMessageBoxes(boxes)
         Dim names() As String = {"uiDeviceID", "uiStationID", "uiUserID1", "uiUserID2"}
-        Try
+        OnDevice(Sub(boxes)
             Send("SG-ID1=")
             Using form As New DeviceIDSetupForm()
                 form.Show()
@@ -139,10 +143,7 @@ Public Class DialogTests
                 form.Show()
                 Assert.Equal({"", "STATION 7", "USER 1", "USER 2"}, names.Select(Function(name) Find(Of TextBox)(form, name).Text))
             End Using
-        Finally
-            closer.Dispose()
-            Disconnect(device)
-        End Try
+        End Sub)
     End Sub
 
     ' Job 31: Enter in the test window puts no newline into the box, sends the typed line, and the

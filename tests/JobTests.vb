@@ -70,9 +70,7 @@ Public Class MainWindow
             End Sub)
         AppObjects.AppScreens = New Screens()
         AppObjects.AppUtils.Settings = _before
-        For Each folder As String In _shipped
-            Directory.Delete(folder, True)
-        Next
+        StartTests.RemoveShippedDataFiles(_shipped)
     End Sub
 
 End Class
@@ -486,10 +484,7 @@ Public Class JobTests
     Private Shared Function Connect() As TcpListener
         Dim device As TcpListener = DeviceTests.StartDevice(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "Decs400 Settings.xml"))
         CType(AppObjects.AppUtils.Comm, DECS.DecsASCIIProtocol).Connect(ICommunicationPort.ConnectionMethod.Ethernet, "127.0.0.1")
-        ' The application version opens the settings its level gates, as the firmware read does.
-        Dim version As String = ""
-        AppObjects.AppUtils.Comm.SendCommandGetResponse("gf-ver", version)
-        Setting("FIRMWARE", "2").Current = DECS.DecsASCIIProtocol.ParseAppVersionLine(version).Split(" "c)(1)
+        DeviceTests.ReadAppVersion()
         AppObjects.AppUtils.Comm.LoginToUnit(Nothing, "decs")
         Assert.True(AppObjects.AppUtils.Comm.PasswordOK)
         Return device
@@ -585,8 +580,7 @@ Public Class JobTests
             Dim messages As List(Of String) = Answering(Sub() ClickMenu("mnuCOMM_Configure"),
                       OnForm("DeviceComConfig", Sub(config)
                                                     Dim address As TextBox = CType(Member(config, "txtCom2Address"), TextBox)
-                                                    address.Text = "12"
-                                                    GetType(Control).GetMethod("OnValidating", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(address, {New ComponentModel.CancelEventArgs()})
+                                                    Edit(address, Sub() address.Text = "12")
                                                     CType(Member(config, "cboCom2Parity"), ComboBox).SelectedItem = "Odd"
                                                     Press(Member(config, "btnOK"))
                                                 End Sub))
@@ -726,6 +720,11 @@ Public Class JobTests
         Assert.InRange(New FileInfo(file & ".dat").Length, samples * (8 + 2 * channels), samples * (8 + 2 * channels) + 1023)
     End Sub
 
+    ' Clicks a button of the Analysis window's bar.
+    Private Shared Sub ClickBar(ByVal rtm As Form, ByVal item As String)
+        CType(Member(rtm, item), DevExpress.XtraBars.BarItem).PerformClick()
+    End Sub
+
     ' Job 28: Analysis, the points of graph 1 saved to a graph file, cleared and opened again: the
     ' points are back, and so is the graph's Y limit.
     <JobFact>
@@ -741,19 +740,18 @@ Public Class JobTests
         Dim yMax As String = "", reopened As New List(Of Double), yMaxBack As String = ""
         Dim messages As List(Of String) = Answering(Sub() Press(Member(_main, "sbtnRTM")),
                   OnForm("RTMForm", Sub(rtm)
-                                        Dim click As Action(Of String) = Sub(item) CType(Member(rtm, item), DevExpress.XtraBars.BarItem).PerformClick()
                                         For x As Integer = 0 To points.Length - 1
                                             collected(rtm).Add(x, points(x))
                                         Next
                                         Dim limit As Control = CType(Member(rtm, "uiGraph1YMax"), Control)
                                         yMax = AppObjects.AppUtils.AppSettingsUtils.GetCurrent(limit)
-                                        click("btnSave")
-                                        click("btnClear")
+                                        ClickBar(rtm, "btnSave")
+                                        ClickBar(rtm, "btnClear")
                                         AppObjects.AppUtils.AppSettingsUtils.SetCurrent(limit, "1")
-                                        click("btnOpen")
+                                        ClickBar(rtm, "btnOpen")
                                         reopened.AddRange(collected(rtm).Select(Function(point) point.Y))
                                         yMaxBack = AppObjects.AppUtils.AppSettingsUtils.GetCurrent(limit)
-                                        click("btnExit")
+                                        ClickBar(rtm, "btnExit")
                                     End Sub), FileName(file), FileName(file))
         Assert.Empty(messages)
         Assert.Equal(points, reopened)
@@ -795,7 +793,6 @@ Public Class JobTests
         Try
             Answering(Sub() Press(Member(_main, "sbtnRTM")),
                   OnForm("RTMForm", Sub(rtm)
-                                        Dim click As Action(Of String) = Sub(item) CType(Member(rtm, item), DevExpress.XtraBars.BarItem).PerformClick()
                                         Dim collected As ZedGraph.PointPairList() = CType(Member(rtm, "_CollectedGraphPoints"), ZedGraph.PointPairList())
                                         Dim points As Func(Of Integer, Action, Double()) =
                                             Function(count, startOrStop)
@@ -804,16 +801,16 @@ Public Class JobTests
                                                 startOrStop()
                                                 Return collected(0).Select(Function(point) point.Y).ToArray()
                                             End Function
-                                        before = points(60, Sub() click("btnStart"))
-                                        click("btnStepResponse")
-                                        click("btnTimeResponse")
+                                        before = points(60, Sub() ClickBar(rtm, "btnStart"))
+                                        ClickBar(rtm, "btnStepResponse")
+                                        ClickBar(rtm, "btnTimeResponse")
                                         Dim timeResponse As Form = CType(Member(rtm, "TRForm"), Form)
                                         Dim signal As ComboBox = CType(Member(timeResponse, "uiSTSSignal"), ComboBox)
                                         Edit(signal, Sub() signal.SelectedIndex = 1)
                                         Dim magnitude As TextBox = CType(Member(timeResponse, "uiSTSMagnitude"), TextBox)
                                         Edit(magnitude, Sub() magnitude.Text = "20")
                                         after = points(240, Sub() Press(Member(timeResponse, "uiStart")))
-                                        click("btnExit")
+                                        ClickBar(rtm, "btnExit")
                                     End Sub),
                   OnForm("RTMStepResponseForm", Sub(stepResponse)
                                                     setPoint = CDbl(CType(Member(stepResponse, "uiAVRSetPoint"), TextBox).Text)
@@ -850,7 +847,7 @@ Public Class JobTests
         Try
             messages = Answering(Sub() Press(Member(_main, "sbtnRTM")),
                   OnForm("RTMForm", Sub(rtm)
-                                        CType(Member(rtm, "btnFreqResponse"), DevExpress.XtraBars.BarItem).PerformClick()
+                                        ClickBar(rtm, "btnFreqResponse")
                                         Dim response As RTMFreqResponseForm = CType(Member(rtm, "FRForm"), RTMFreqResponseForm)
                                         CType(Member(response, "uiFRMode"), ComboBox).SelectedIndex = 1
                                         CType(Member(response, "uiManualFreq"), ComboBox).SelectedItem = Format(10, "0.0")
@@ -866,7 +863,7 @@ Public Class JobTests
                                         Press(Member(bode, "uiClose"))
                                         bodeClosed = bode.IsDisposed AndAlso Member(response, "BodePlotForm") Is Nothing
                                         Press(Member(response, "uiExit"))
-                                        CType(Member(rtm, "btnExit"), DevExpress.XtraBars.BarItem).PerformClick()
+                                        ClickBar(rtm, "btnExit")
                                     End Sub), "OK")
         Finally
             Disconnect(device)

@@ -63,9 +63,7 @@ Public Class LanguageTests
         Finally
             SelectedLanguage.SelectedCulture = before
             AppObjects.AppUtils.Settings = settings
-            For Each folder As String In shipped
-                Directory.Delete(folder, True)
-            Next
+            StartTests.RemoveShippedDataFiles(shipped)
         End Try
         ' Each language has its own text on the four style codes.
         Assert.Equal(3, texts.Distinct().Count())

@@ -86,9 +86,7 @@ Public Class SettingsDatabaseTests
             converter.Dispose()
             AppObjects.AppScreens.MainMDI.Dispose()
             AppObjects.AppScreens.MainMDI = main
-            For Each folder As String In shipped
-                Directory.Delete(folder, True)
-            Next
+            StartTests.RemoveShippedDataFiles(shipped)
         End Try
     End Sub
 

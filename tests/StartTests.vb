@@ -30,6 +30,13 @@ Public Class StartTests
         Return made
     End Function
 
+    ' The folders ShipDataFiles made, removed again.
+    Friend Shared Sub RemoveShippedDataFiles(ByVal made As List(Of String))
+        For Each folder As String In made
+            Directory.Delete(folder, True)
+        Next
+    End Sub
+
     <Fact>
     Public Sub StartLoadsTheSettingsDatabaseAndRegistersTheNineScreens()
         Dim shipped As List(Of String) = ShipDataFiles()
@@ -62,9 +69,7 @@ Public Class StartTests
             Threading.Thread.Sleep(1000)
             main.Dispose()
             AppObjects.AppUtils.Settings = before
-            For Each folder As String In shipped
-                Directory.Delete(folder, True)
-            Next
+            RemoveShippedDataFiles(shipped)
         End Try
     End Sub
 
