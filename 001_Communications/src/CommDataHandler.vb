@@ -160,6 +160,8 @@ Public Class CommDataHandler
         ' already hooked by assigning it. Any event or data produced during Connect therefore has
         ' somewhere to go.
         If _useCommThreads Then
+            ' stop any comm threads left from an earlier connect
+            If _commThreads IsNot Nothing Then _commThreads.StopThreads()
             ' create and initialize the comm threads for this object
             _commThreads = New CommThreads
             _commThreads.Initialize(_port)
@@ -184,6 +186,8 @@ Public Class CommDataHandler
     ''' </summary>
     ''' <remarks></remarks>
     Public Sub Disconnect()
+        ' nothing to do if there is no port
+        If _port Is Nothing Then Return
         ' disconnect the communication port
         _port.Disconnect()
         ' destroy this object
