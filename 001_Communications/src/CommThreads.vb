@@ -187,7 +187,7 @@ Public Class CommThreads
 
         Try
 
-            ' Returns at once when StartThreads has not run since Initialize.
+            ' Returns at once when the threads are not currently started.
             If Not _threadsStarted Then
                 Return True
             End If
@@ -205,6 +205,7 @@ Public Class CommThreads
                 _packetReceiverThread = Nothing
             End If
             _packetSenderThread = Nothing
+            _threadsStarted = False
 
         Catch ex As Exception
             RaiseEvent AddExceptionEvent(ex, True)
@@ -366,7 +367,19 @@ Public Class CommThreads
                 If _packetSendQueue.Count > 0 AndAlso _dataReceived.WaitOne(50, True) Then
 
                     '  Get the data to send.
-                    Dim txBuffer As Byte() = _packetSendQueue.Dequeue
+                    Dim txBuffer As Byte() = Nothing
+                    Dim dequeued As Boolean = False
+                    SyncLock _packetSendQueue.SyncRoot
+                        If _packetSendQueue.Count > 0 Then
+                            txBuffer = _packetSendQueue.Dequeue
+                            dequeued = True
+                        End If
+                    End SyncLock
+                    If Not dequeued Then
+                        '  The queue was cleared meanwhile, so give back the send signal.
+                        _dataReceived.Set()
+                        Continue Do
+                    End If
                     _sender.SendPacket(txBuffer)
 
                     '  Let the receive thread know to go on and receive now that we 
