@@ -308,7 +308,6 @@ Namespace DECS
             Dim numOfBytesRead As Integer = 0
 
             Dim enc As New System.Text.ASCIIEncoding()
-            Dim utf7Enc As New System.Text.UTF7Encoding()
 
             '' reset the output string
             response = String.Empty
@@ -347,7 +346,7 @@ Namespace DECS
                         If isRawResponse Then
                             codedData = BinaryUtils.ByteArrayToHex(data, False)
                         Else
-                            codedData = utf7Enc.GetString(data)
+                            codedData = Encoding.GetEncoding("iso-8859-1").GetString(data)
                         End If
                         ' Response gathers every read of this call; it was reset at the top.
                         response = $"{response}{codedData}"
@@ -412,7 +411,9 @@ Namespace DECS
                            Optional ByVal comPort As String = "COM1", _
                            Optional ByVal baudRate As Integer = 9600)
 
-            ' Each Connect builds a new handler, and WithEvents moves the event hooks to it.
+            ' Each Connect builds a new handler, and WithEvents moves the event hooks to it. A link
+            ' still open on the old handler is closed first.
+            If IsConnected Then Disconnect()
             _dataHandler = New CommDataHandler(False)
             _dataHandler.Connect(connMethod, ipAddress, comPort, baudRate)
 
@@ -420,7 +421,7 @@ Namespace DECS
             Thread.Sleep(250)
 
             ' Modem links skip the handshake and the baud search. The flag set here makes every
-            ' later read on them wait up to 60 s.
+            ' later read on them wait up to MaxTimeOutMs.
             If connMethod <> ICommunicationPort.ConnectionMethod.Modem Then
                 _isModemConnection = False
                 DoSpecialConnectionChecks(connMethod, ipAddress, comPort, baudRate)
@@ -431,9 +432,9 @@ Namespace DECS
         End Sub
 
         Public Sub Disconnect()
-            ' This requires a prior Connect; _dataHandler is Nothing before Connect and after
-            ' Disconnect.
-            _dataHandler.Disconnect()
+            ' _dataHandler is Nothing before Connect and after Disconnect; then this only clears
+            ' the field.
+            _dataHandler?.Disconnect()
             _dataHandler = Nothing
         End Sub
 
@@ -449,14 +450,14 @@ Namespace DECS
                                   Optional ByVal timeOutTimeMs As Integer = -1)
 
             _readTimeOutTimer.Enabled = False
-            ' The order of these branches decides the timeout. A modem link always gets 60 s, even
+            ' The order of these branches decides the timeout. A modem link always gets MaxTimeOutMs, even
             ' when timeOutTimeMs is passed. timeOutTimeMs counts only when disableTimer is True.
             ' Otherwise the interval is GetWaitTime(2000), about 3906 ms.
             If _isModemConnection Then
-                _readTimeOutTimer.Interval = DEFAULT_MAX_TIMEOUT_MS
+                _readTimeOutTimer.Interval = _maxTimeOutMs
 
             ElseIf disableTimer And (timeOutTimeMs < 0) Then
-                _readTimeOutTimer.Interval = DEFAULT_MAX_TIMEOUT_MS
+                _readTimeOutTimer.Interval = _maxTimeOutMs
 
             ElseIf disableTimer Then
                 ' A timeOutTimeMs of 0 makes Timer.Interval throw ArgumentException. GetResponse
@@ -529,7 +530,7 @@ Namespace DECS
             Threading.Thread.Sleep(250)
 
             ' The 650 ms timeout applies because disableTimer is True, unless the link is a modem,
-            ' which forces 60 s. The pre-sleep is GetWaitTime(6), about 12 ms.
+            ' which forces MaxTimeOutMs. The pre-sleep is GetWaitTime(6), about 12 ms.
             status = SendCommandGetResponse("access", response, ">", True, timeOut, GetWaitTime("access".Length))
 
             If status = SendStatus.Invalid Then
