@@ -107,6 +107,10 @@ Public Class Multicaster
 
         Dim returnArray As New ArrayList
 
+        If _udpClient Is Nothing OrElse _udpClient.Client Is Nothing Then
+            Return returnArray
+        End If
+
         Try
             _responses = New ArrayList
 
@@ -118,6 +122,9 @@ Public Class Multicaster
             _sendThread.Start()
 
             _currentTime = 0
+            SyncLock _finishedLock
+                _isFinished = False
+            End SyncLock
             _multiCastTimer.Start()
             ' Pumps messages to keep the forms responsive while waiting; the loop ends only when
             ' the timer sets _isFinished.
@@ -152,6 +159,7 @@ Public Class Multicaster
     Private Sub Send()
         Try
             Dim sendMessage As Byte() = BinaryUtils.AsciiToByteArray(_message)
+            _udpClient.Client.SetSocketOption(SocketOptionLevel.IP, SocketOptionName.MulticastTimeToLive, _timeToLive)
             _udpClient.Send(sendMessage, sendMessage.Length, _endPt)
             Dim Receive As Byte()
             ' the remote endpoint is updated with the address of the host
