@@ -107,6 +107,7 @@ Public Class Receiver
 		Dim numBytesRead As Integer = 0
 		Dim isTimeout As Boolean = False
 		Dim readStream As System.IO.MemoryStream
+		Dim startTime As Date = Date.Now
 
 		readStream = New System.IO.MemoryStream
 
@@ -115,6 +116,9 @@ Public Class Receiver
 
 		'wait for data to arrive
 		Do While _port.Available <= 0	'wait for device to respond
+			If (Now - startTime).TotalMilliseconds > 10000 Then
+				Exit Do
+			End If
 			System.Threading.Thread.Sleep(10)
 		Loop
 
@@ -297,9 +301,6 @@ Public Class RS232
 			End With
 
 			RaiseEvent OnError(errorArgs)
-			' After a failed Open the port object is dropped, and Connect, Disconnect, Read and
-			' Write read PortName outside their Try blocks, so a new RS232 is needed to try again.
-			_serialConn = Nothing
 
 		End Try
 
@@ -338,11 +339,6 @@ Public Class RS232
 			End With
 
 			RaiseEvent OnError(errorArgs)
-
-		Finally
-			' The port object is cleared even when Close fails, so an instance can be disconnected
-			' only once and cannot be reopened.
-			_serialConn = Nothing
 
 		End Try
 
@@ -386,9 +382,9 @@ Public Class RS232
 			Loop
 
 			Dim nBytesToRead As Integer = size
-			' data is replaced by a new array of exactly size bytes; the return value is the count
+			' data is replaced by a new array of offset plus size bytes; the return value is the count
 			' actually read and may be less than size.
-			Dim tempBuff(nBytesToRead - 1) As Byte
+			Dim tempBuff(offset + nBytesToRead - 1) As Byte
 			returnValue = _serialConn.Read(tempBuff, offset, nBytesToRead)
 			data = tempBuff
 
@@ -450,9 +446,9 @@ Public Class RS232
 		Try
 
 			_serialConn.Write(data, offset, size)
-			' Reports the full array length rather than size; SendPacket relies on this to finish
+			' Reports size, the count written; SendPacket relies on this to finish
 			' in one pass, e.g. a 10-byte packet returns 10 and ends the loop.
-			returnValue = data.Length
+			returnValue = size
 
 
 		Catch ex As System.Exception
