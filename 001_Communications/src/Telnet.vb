@@ -170,8 +170,8 @@ Public Class Telnet
             RaiseEvent OnError(errArgs)
 
             ' reset variables
-            _endPoint = Nothing
-            _tcpclient = Nothing
+            _tcpclient.Close()
+            _tcpclient = New System.Net.Sockets.TcpClient
             _tcpstream = Nothing
 
         End Try
@@ -189,7 +189,7 @@ Public Class Telnet
 
         Try
             ' The stream is closed before the client that owns it.
-            _tcpstream.Close()
+            If _tcpstream IsNot Nothing Then _tcpstream.Close()
             _tcpclient.Close()
 
             ' set the event arguments and raise the OnDisconnected event
@@ -225,8 +225,8 @@ Public Class Telnet
         Finally
 
             ' reset variables
-            _endPoint = Nothing
-            _tcpclient = Nothing
+            _tcpstream = Nothing
+            _tcpclient = New System.Net.Sockets.TcpClient
 
         End Try
 
@@ -303,7 +303,7 @@ Public Class Telnet
                 Dim buffer(iSize - 1) As Byte
                 ' The stream read may return fewer bytes than size, or 0 once the remote side has
                 ' closed, so callers must use the returned count rather than data.Length.
-                count = _tcpstream.Read(buffer, offset, iSize)
+                count = _tcpstream.Read(buffer, 0, iSize)
                 data = buffer
 
             Else
