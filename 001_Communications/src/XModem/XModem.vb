@@ -173,15 +173,23 @@ Namespace XModem
                     'If you read new data, you'll write new data into packet buffer.
 
                     'We need to read packet no(1byte) + inverted packet no(1byte) + data + crc(1 or 2byte)
-                    For packetIndex = 0 To (packetSize + (If(crcEnabled, 1, 0) + 3) - 1)
-                        'Read the bytes after SOH
-                        xbuff(packetIndex + 1) = _port.ReadByte(READ_TIME_OUT)
-                    Next
+                    Dim packetComplete As Boolean = True
+                    Try
+                        For packetIndex = 0 To (packetSize + (If(crcEnabled, 1, 0) + 3) - 1)
+                            'Read the bytes after SOH
+                            xbuff(packetIndex + 1) = _port.ReadByte(READ_TIME_OUT)
+                        Next
+                    Catch
+                        ' packet ended early; drop what arrived and ask for it again
+                        packetComplete = False
+                        _port.FlushInput()
+                    End Try
 
                     ' The data is kept only if the sequence byte matches its complement, equals
-                    ' expectedSeq and passes Check. Otherwise the NAK asks for a resend and
+                    ' expectedSeq and passes Check. A repeat of the previous packet is acknowledged
+                    ' again without being kept. Otherwise the NAK asks for a resend and
                     ' expectedSeq stays unchanged.
-                    If ((xbuff(1) = CByte(Not (xbuff(2)))) AndAlso (xbuff(1) = expectedSeq) AndAlso Check(crcEnabled, xbuff, 3, packetSize)) Then
+                    If (packetComplete AndAlso (xbuff(1) = CByte(Not (xbuff(2)))) AndAlso (xbuff(1) = expectedSeq) AndAlso Check(crcEnabled, xbuff, 3, packetSize)) Then
                         ' got valid packet.
                         result.Write(xbuff, 3, packetSize)
                         _port.WriteByte(ACK)
@@ -193,6 +201,9 @@ Namespace XModem
                         End If
                         ' trigger progress event
                         RaiseEvent DataPacketTransferred(result.Length, GetDuration)
+                    ElseIf (packetComplete AndAlso (xbuff(1) = CByte(Not (xbuff(2)))) AndAlso (xbuff(1) = ((expectedSeq + 255) Mod 256)) AndAlso Check(crcEnabled, xbuff, 3, packetSize)) Then
+                        ' the sender missed our ACK and sent the previous packet again
+                        _port.WriteByte(ACK)
                     Else
                         ' error, try again
                         _port.WriteByte(NAK)
