@@ -46,12 +46,15 @@ Namespace XModem
 
         Private _fileNameAndPath As String = String.Empty
 
+        Private _workerError As Exception = Nothing
+
 
         ''' <summary>
         ''' After Destroy, _xModem is Nothing and reading this throws NullReferenceException.
         ''' </summary>
         Public ReadOnly Property Status() As TransferStatus
             Get
+                If _workerError IsNot Nothing Then Return TransferStatus.Failed
                 Return _xModem.Status
             End Get
         End Property
@@ -86,6 +89,7 @@ Namespace XModem
         ''' </summary>
         Public Function Download(ByVal fileNameAndPath As String) As TransferStatus
             Me._fileNameAndPath = fileNameAndPath
+            _workerError = Nothing
             ' download the file
             _worker.RunWorkerAsync()
 
@@ -96,8 +100,8 @@ Namespace XModem
                 Application.DoEvents()
             End While
             ' BackgroundWorker captures exceptions from DoWork, including one from CreateFile, and
-            ' does not rethrow them here, so this status reflects only the transfer.
-            Return _xModem.Status
+            ' does not rethrow them here; RunWorkerCompleted records them so they are reported as Failed.
+            Return Status
         End Function
 
 
@@ -158,7 +162,10 @@ Namespace XModem
 
 
         Private Sub _worker_RunWorkerCompleted(ByVal sender As Object, ByVal e As RunWorkerCompletedEventArgs) Handles _worker.RunWorkerCompleted
-
+            If e.Error IsNot Nothing Then
+                _workerError = e.Error
+                RaiseEvent AddEventToLog("XModemFileTransfer.Download() failed: " & e.Error.Message)
+            End If
         End Sub
 
 
