@@ -810,6 +810,7 @@ Public Class AppDataLog
                 days = Math.DivRem(balance, TrendParameters.DAY_FACTOR, remainder)
                 balance = remainder
                 remainder = 0
+                hours = 0
             End If
 
             'Hours
@@ -1769,7 +1770,7 @@ Public Class AppDataLog
                     list.Items.Add(i)
                 End If
             Next
-            list.SelectedIndex = theValue
+            list.SelectedIndex = theValue \ 2
         End Sub
 
         Sub InitSeconds(ByRef list As Object)
