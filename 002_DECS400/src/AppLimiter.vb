@@ -120,6 +120,7 @@ Public Class AppLimiter
                        ByVal Offline2 As Boolean, ByVal Online2 As Boolean)
 
             ' Initialize local members.
+            _PLOTTING_DATA = MLString.ml_string(1924, "Updating Takeover OEL Curve (Please Wait...)")
             _DisplayOffline = Offline
             _DisplayOnline = Online
             _DisplayOffline2 = Offline2
@@ -1176,6 +1177,8 @@ Public Class AppLimiter
         Public Sub RefreshSeries(ByRef chart As ZedGraph.GraphPane, ByVal group As DECSLibrary.Limiter.UEL.Group, ByVal series As DECSLibrary.Limiter.UEL.Series,
                                  ByVal curveOption As DECSLibrary.Limiter.UEL.CurveOptions, ByVal xData() As Double, ByVal yData() As Double)
 
+            RemoveHandler chart.XAxis.ScaleFormatEvent, AddressOf Me.XScaleFormatEvent
+            RemoveHandler chart.YAxis.ScaleFormatEvent, AddressOf Me.YScaleFormatEvent
             AddHandler chart.XAxis.ScaleFormatEvent, AddressOf Me.XScaleFormatEvent
             AddHandler chart.YAxis.ScaleFormatEvent, AddressOf Me.YScaleFormatEvent
 
