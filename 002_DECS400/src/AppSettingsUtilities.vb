@@ -118,9 +118,9 @@ Public Class AppSettingsUtilities
 
         Dim ret As FileCompareResults
 
-        If fileVer < databaseVer Then
+        If Val(fileVer) < Val(databaseVer) Then
             ret = FileCompareResults.IsOlder
-        ElseIf fileVer > databaseVer Then
+        ElseIf Val(fileVer) > Val(databaseVer) Then
             ret = FileCompareResults.IsNewer
         Else
             Return FileCompareResults.IsEqual
