@@ -134,7 +134,9 @@ Module AppTest
         m_TestPic1 = Nothing
         m_TestPic2 = Nothing
         m_TestPic3 = Nothing
+        m_TestPic4.Image.Dispose()
         m_TestPic4 = Nothing
+        m_TestPic5.Image.Dispose()
         m_TestPic5 = Nothing
 
         _print.PrintPreviewForImages(owner, p_Pics, "DECS-400 Test Header", "DECS-400 Test Print Preview of Images")
