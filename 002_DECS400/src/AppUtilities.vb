@@ -790,7 +790,7 @@ Public Class AppUtilities
 
     Public Function IAmDeveloping() As Boolean
 
-        Dim rkOpened As RegistryKey
+        Dim rkOpened As RegistryKey = Nothing
         Dim k_IAmDeveloping As Boolean
         k_IAmDeveloping = False
 
@@ -808,6 +808,10 @@ Public Class AppUtilities
             End If
         Catch ex As Exception
             FileIO.UpdateLog("AppUtilities.IAmDebugging Error ==> " & ex.Message & vbCrLf & ex.StackTrace, "")
+        Finally
+            If rkOpened IsNot Nothing Then
+                rkOpened.Close()
+            End If
         End Try
         IAmDeveloping = k_IAmDeveloping
 
