@@ -296,6 +296,14 @@ Module BuildInfo
                 ParseStyleInfo(tempData)
 
                 ParseVersionInfo(unitApp, Data, APP_VER_MSG)
+                If unitApp.Current = OFFLINE Then
+                    unitModel.Current = OFFLINE
+                    unitStyle.Current = OFFLINE_VAL
+                    unitApp.Current = String.Format("{0}.{0}.{0}", OFFLINE_VAL)
+                    RefreshFirmwareSettings(unitModel.Current, unitStyle.Current, unitApp.Current, unitDsp.Current, unitBoot.Current, unitSerial.Current, _
+                                            unitDate.Current, dspDate.Current, bootDate.Current, partnumApp.Current)
+                    Exit Sub
+                End If
                 ParseVersionInfo(unitDsp, Data, DSP_VER_MSG)
                 ParseVersionInfo(unitBoot, Data, BOOT_VER_MSG)
                 ParseVersionInfo(unitSerial, Data, SERIAL_NUM_MSG)
@@ -370,6 +378,7 @@ Module BuildInfo
 
                 MessageBox.Show(message1, message2, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 AppUtils.Comm.Disconnect()
+                setting.Current = OFFLINE
             End If
         Else
 
@@ -396,7 +405,7 @@ Module BuildInfo
             ' The unit's date is read as en-US, rewritten in the current culture, then reparsed in
             ' that culture for the short-date text.
             Dim p_dateTime As System.DateTime = System.DateTime.Parse(value, New CultureInfo("en-US"))
-            value = Format("{0}", p_dateTime.ToString(d_cultureSystem))
+            value = String.Format("{0}", p_dateTime.ToString(d_cultureSystem))
             setting.Current = DateTime.Parse(value).ToShortDateString()
             d_cultureSystem = Nothing
         Catch ex As Exception
