@@ -96,6 +96,10 @@ Public Class ChangePasswordForm
         'Do nothing
     End Sub
 
+    Private Sub ChangePasswordForm_Disposed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub ChangePasswordForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         AppObjects.AppUtils.Comm.PasswordChanged = False
         Me.uiNewPassword.Focus()
