@@ -152,6 +152,7 @@ Partial Public Class MDIMainForm
     Dim form As New CommConfigure
     form.StartPosition = FormStartPosition.CenterParent
     form.ShowDialog(Me)
+    form.Dispose()
     form = Nothing
 
   End Sub
