@@ -169,6 +169,7 @@ Public Class AppDataLog
             Dim DL As DataLogDownload
             DL = New DataLogDownload
             DL.ShowDialog(AppScreens.MainMDI)
+            DL.Dispose()
         Else
             AppUtils.DisplayMessageBox(AppUtilities.MessageCases.CommError, Nothing, Nothing, MLString.ml_string(1422, "Comm is not open."))
             Exit Sub

@@ -58,6 +58,12 @@ Public Class DataLogDownload
 
     End Sub
 
+    Private Sub frmDataLogDownload_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+
+        RemoveHandler MLRuntime.MLRuntime.LanguageChanged, AddressOf ml_UpdateControls
+
+    End Sub
+
     ''' <summary>
     ''' Refreshes the report summary and then rebuilds the record list, which in turn reloads the
     ''' selected record.
@@ -335,9 +341,9 @@ Public Class DataLogDownload
 
         Dim app_data_log As AppDataLog = AppUtils.DataLog
 
-        ' This branch tests the shared RecordList, not the list box. The two only agree because
-        ' UpdateRecordList fills the box from RecordList.
-        If (app_data_log.RecordList.Length > 0) Then
+        ' Clearing the list box raises this event with nothing selected while RecordList still
+        ' holds the records, so the selection is tested too.
+        If (app_data_log.RecordList.Length > 0) AndAlso (Me.lstRecordList.SelectedItem IsNot Nothing) Then
 
             SelectedItem = Me.lstRecordList.SelectedItem.ToString
 
