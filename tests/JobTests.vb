@@ -388,8 +388,8 @@ Public Class JobTests
         Dim generator As Control = CType(Member(calculator, "uiGeneratorPoles"), Control)
         Dim exciter As Control = CType(Member(calculator, "uiExciterPoles"), Control)
         Dim ratio As Control = CType(Member(calculator, "uiPoleRatio"), Control)
-        ' The ratio is kept scaled as the generator poles are, and shown as the ratio's row says.
-        Dim scale As Integer = CInt(Setting("EDM", "1").Scale)
+        ' The ratio is kept scaled and shown as the ratio's row says.
+        Dim scale As Integer = CInt(Setting("EDM", "31").Scale)
         Dim shown As Func(Of Double, String) = Function(r) Format(CInt(r * scale) / CInt(Setting("EDM", "31").Scale), Setting("EDM", "31").Format)
         generator.Text = "4"
         exciter.Text = "12"

@@ -68,15 +68,16 @@ Public Class EdmPoleRatio
     Public Sub UpdatePolesFromDatabase()
 
 
-        ' The scale read for GEN_POLES unscales both pole values below. With a scale of 10, a
+        ' Each pole value below is unscaled with its own table scale. With a scale of 10, a
         ' stored "40" gives 4 poles.
-        Dim excPolesScale As Integer = AppUtils.AppSettingsUtils.GetScale(EdmPoleRatio.TABLE, EdmPoleRatio.Index.GEN_POLES)
+        Dim excPolesScale As Integer = AppUtils.AppSettingsUtils.GetScale(EdmPoleRatio.TABLE, EdmPoleRatio.Index.EXC_POLES)
+        Dim genPolesScale As Integer = AppUtils.AppSettingsUtils.GetScale(EdmPoleRatio.TABLE, EdmPoleRatio.Index.GEN_POLES)
         Dim genPolesAsString As String = AppUtils.Settings(EdmPoleRatio.TABLE)(EdmPoleRatio.Index.GEN_POLES).Current
         Dim excPolesAsString As String = AppUtils.Settings(EdmPoleRatio.TABLE)(EdmPoleRatio.Index.EXC_POLES).Current
 
         'Unscale module pole value and update pole ratio
         '_excPoles = Excitation Pole value / Scale factor
-        _genPoles = CSng(genPolesAsString) / excPolesScale
+        _genPoles = CSng(genPolesAsString) / genPolesScale
         _excPoles = CSng(excPolesAsString) / excPolesScale
 
     End Sub
@@ -136,7 +137,7 @@ Public Class EdmPoleRatio
     End Sub
 
     ''' <summary>
-    ''' Example: 2 generator and 6 exciter poles with a GEN_POLES scale of 10 give a ratio of 3 and
+    ''' Example: 2 generator and 6 exciter poles with a POLE_RATIO scale of 10 give a ratio of 3 and
     ''' a scaled ratio of 30.
     ''' </summary>
     Public Sub CalculateValidPoleRatio()
@@ -145,7 +146,7 @@ Public Class EdmPoleRatio
         Dim result As Single
         ' CInt rounds half to even when the ratio is scaled below. 0.25 with a scale of 10 gives
         ' 2.5, which becomes 2.
-        Dim excPolesScale As String = settingsUtils.GetScale(EdmPoleRatio.TABLE, EdmPoleRatio.Index.GEN_POLES)
+        Dim excPolesScale As String = settingsUtils.GetScale(EdmPoleRatio.TABLE, EdmPoleRatio.Index.POLE_RATIO)
 
         'Check for Divide by zero before calculations
         'i.e. do not divide by zero
