@@ -58,25 +58,32 @@ Public Class EthernetConfigure
 
     Private _ipAddress, _gateway, _subnet As String
     Private Function GetValidIPAddress() As Boolean
-        ' The parts are joined without range or format checks, so this always returns True.
-        ' Whatever text is in the boxes, empty included, is sent as entered.
+        ' Each part must be a whole number from 0 to 255, otherwise False is returned.
+        ' The joined value is only kept in the property until the user confirms the send.
+        If Not IsValidAddress(uiIP1.Text, uiIP2.Text, uiIP3.Text, uiIP4.Text) Then Return False
         IPAddress = uiIP1.Text & "." & uiIP2.Text & "." & uiIP3.Text & "." & uiIP4.Text
-        AppUtils.Comm.CommSettings.IPAddress = IPAddress
-        AppUtils.Settings.Item(TABLE).Item(IP_ADDR_NDX).Current = IPAddress
         Return True
     End Function
 
     Private Function GetValidGatewayAddress() As Boolean
+        If Not IsValidAddress(uiDG1.Text, uiDG2.Text, uiDG3.Text, uiDG4.Text) Then Return False
         Gateway = uiDG1.Text & "." & uiDG2.Text & "." & uiDG3.Text & "." & uiDG4.Text
-        AppUtils.Comm.CommSettings.GatewayAddress = Gateway
-        AppUtils.Settings.Item(TABLE).Item(GATEWAY_ADDR_NDX).Current = Gateway
         Return True
     End Function
 
     Private Function GetValidSubnetAddress() As Boolean
+        If Not IsValidAddress(uiSM1.Text, uiSM2.Text, uiSM3.Text, uiSM4.Text) Then Return False
         Subnet = uiSM1.Text & "." & uiSM2.Text & "." & uiSM3.Text & "." & uiSM4.Text
-        AppUtils.Comm.CommSettings.NetmaskAddress = Subnet
-        AppUtils.Settings.Item(TABLE).Item(NETMASK_ADDR_NDX).Current = Subnet
+        Return True
+    End Function
+
+    Friend Shared Function IsValidAddress(ByVal ParamArray parts() As String) As Boolean
+        Dim n As Integer
+        For Each part As String In parts
+            If Not Integer.TryParse(part, Globalization.NumberStyles.None, Globalization.CultureInfo.InvariantCulture, n) OrElse n > 255 Then
+                Return False
+            End If
+        Next
         Return True
     End Function
 
@@ -133,14 +140,14 @@ Public Class EthernetConfigure
     End Sub
 
     Private Sub uiSendToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiSendToDevice.Click
-        Dim status As Boolean = True
         Dim resp As String = ""
         Dim result As DialogResult
         Dim state As Integer = CInt(uiUseDHCP.CheckState)
-        ' CheckAddress has already pushed the box values into CommSettings and Settings. Answering
-        ' No at the prompt leaves them changed in memory.
+        ' CheckAddress only checks the box values. They are pushed into CommSettings and Settings
+        ' once the user confirms.
         If CheckAddress() = False Then
-            status = False
+            MsgBox("Each part of an address must be a whole number from 0 to 255.", MsgBoxStyle.Exclamation)
+            Exit Sub
         Else
             ' Over Ethernet the device must be power-cycled, and the link will drop, so the user
             ' confirms first.
@@ -150,6 +157,12 @@ Public Class EthernetConfigure
                     Exit Sub
                 End If
             End If
+            AppUtils.Comm.CommSettings.IPAddress = IPAddress
+            AppUtils.Comm.CommSettings.GatewayAddress = Gateway
+            AppUtils.Comm.CommSettings.NetmaskAddress = Subnet
+            AppUtils.Settings.Item(TABLE).Item(IP_ADDR_NDX).Current = IPAddress
+            AppUtils.Settings.Item(TABLE).Item(GATEWAY_ADDR_NDX).Current = Gateway
+            AppUtils.Settings.Item(TABLE).Item(NETMASK_ADDR_NDX).Current = Subnet
             'lets first save the settings
             AppUtils.Comm.CommSettings.Save()
 
@@ -212,13 +225,12 @@ Public Class EthernetConfigure
 
     Private Sub uiDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiDownload.Click
         If ReadDHCP() = False Then
-            _prevalue = 0
+            uiUseDHCP.CheckState = CheckState.Unchecked
         Else
-            _prevalue = 1
+            uiUseDHCP.CheckState = CheckState.Checked
         End If
 
-        ' This overwrites the value set just above. The ReadDHCP call still refreshes NET 10 from
-        ' the device, but the checkbox is not changed.
+        ' The checkbox now shows the DHCP state just read from NET 10, and the baseline follows it.
         _prevalue = CInt(uiUseDHCP.CheckState)
         ReadAddress()
 
