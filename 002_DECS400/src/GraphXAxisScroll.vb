@@ -42,6 +42,8 @@ Public Class GraphXAxisScroll
     uiRange.Text = Format(LowPointNumber, "####0") & " - " & Format(Temp, "####0")
     uiXAxisLeftPoint.Minimum = LowPointNumber
     uiXAxisLeftPoint.Maximum = Temp
+    If CurrentLeftXPoint < LowPointNumber Then CurrentLeftXPoint = LowPointNumber
+    If CurrentLeftXPoint > Temp Then CurrentLeftXPoint = Temp
     uiXAxisLeftPoint.Text = Format(CurrentLeftXPoint, "####0")
     ' The text is converted to Integer on assignment.
     Me._currentLeftPoint = uiXAxisLeftPoint.Text
@@ -49,11 +51,11 @@ Public Class GraphXAxisScroll
 
 
   Private Sub uiXAxisLeftPoint_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uiXAxisLeftPoint.ValueChanged
-    ' Out-of-range text is ignored and XAxisChange is not raised.
-    If CInt(uiXAxisLeftPoint.Text) < CInt(uiXAxisLeftPoint.Minimum) Then Exit Sub
-    If CInt(uiXAxisLeftPoint.Text) > CInt(uiXAxisLeftPoint.Maximum) Then Exit Sub
-    Me._currentLeftPoint = uiXAxisLeftPoint.Text
-    RaiseEvent XAxisChange(uiXAxisLeftPoint.Text)
+    ' Out-of-range values are ignored and XAxisChange is not raised.
+    If CInt(uiXAxisLeftPoint.Value) < CInt(uiXAxisLeftPoint.Minimum) Then Exit Sub
+    If CInt(uiXAxisLeftPoint.Value) > CInt(uiXAxisLeftPoint.Maximum) Then Exit Sub
+    Me._currentLeftPoint = CInt(uiXAxisLeftPoint.Value)
+    RaiseEvent XAxisChange(CInt(uiXAxisLeftPoint.Value))
 
   End Sub
 
