@@ -10,6 +10,10 @@ Public Class HelpInfo
 
     End Sub
 
+    Private Sub frmHelpInfo_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub frmHelpInfo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Set HelpFileName before showing the form; the file is read once here, as rich text.
         txtInfo.LoadFile(richTextFileName, RichTextBoxStreamType.RichText)
