@@ -62,9 +62,16 @@ Public Class Logic
     Dim c As Integer
 
     ''' <summary>
-    ''' The number of data limits total.
+    ''' Set when the last clear of device logic threw.
     ''' </summary>
-    Public Const DATA_LIMITS_TOTAL = 444
+    ''' <remarks></remarks>
+    Dim _resetLogicFailed As Boolean
+
+    ''' <summary>
+    ''' The number of logic items a full read or clear pass processes, without the LED items of
+    ''' firmware above 4 and 7.
+    ''' </summary>
+    Public Const DATA_LIMITS_TOTAL = 446
 
     ''' <summary>
     ''' The default directory that stores the logic settings file.
@@ -290,6 +297,7 @@ LEAVE_SUB:
                 ' the in-memory data is kept. The items sent below then start from an empty
                 ' device.
                 ResetAllLogic(False, False)
+                If _resetLogicFailed Then GoTo LEAVE_SUB
             Else
                 ' On firmware 6 and above the device is not cleared first. Instead 91000 is
                 ' set, 92000 is set and 91000 is cleared again, in that order. 92000 is set
@@ -394,7 +402,7 @@ LEAVE_SUB:
         Dim tokens() As String = AppObjects.AppUtils.Settings("FIRMWARE")(2).Current.Split(".")
 
         'Update the wait box information to let the user know the program is doing something.
-        UpdateWaitBox(True, DATA_LIMITS_TOTAL)
+        UpdateWaitBox(True, DATA_LIMITS_TOTAL + If(CInt(tokens(4)) > 4, 3, 0) + If(CInt(tokens(4)) > 7, 4, 0))
 
         ' Process IN Buffer gates.
         For inc = 1 To 66
@@ -708,6 +716,7 @@ Leave_Sub:
     ''' <remarks></remarks>
     Public Sub ResetAllLogic(Optional ByVal flagAskForClear As Boolean = True, Optional ByVal flagClearLogicInMemory As Boolean = True)
         Cursor.Current = Cursors.WaitCursor
+        _resetLogicFailed = False
 
         Try
             Dim result As DialogResult = DialogResult.Yes
@@ -732,12 +741,15 @@ Leave_Sub:
             GoTo LEAVE_SUB
 
         Catch ex As Exception
+            _resetLogicFailed = True
+            MessageBox.Show(ex.Message, ml_string(1571, "Error Processing Logic Command"), MessageBoxButtons.OK, MessageBoxIcon.Error)
             AppObjects.AppUtils.FileIO.UpdateLog("   ==> " & ex.Message & ControlChars.NewLine & ex.StackTrace, "")
             GoTo LEAVE_SUB
 
         End Try
 
 LEAVE_SUB:
+        AppObjects.AppScreens.MainMDI.WaitBox.Visible = False
         Cursor.Current = Cursors.Default
     End Sub
 
