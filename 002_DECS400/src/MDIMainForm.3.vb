@@ -230,6 +230,7 @@ Partial Public Class MDIMainForm
     'Prep EEPROM upgrade Form
     Dim form As New NVRAMUpgrade
     form.ShowDialog(Me)
+    form.Dispose()
     My.Forms.NVRAMUpgrade = Nothing
 
 
@@ -464,7 +465,8 @@ Partial Public Class MDIMainForm
       Cursor.Current = Cursors.WaitCursor
 
       trvExplorer.BeginUpdate()
-      For Each tnParent In Me.trvExplorer.Nodes
+      For i As Integer = Me.trvExplorer.Nodes.Count - 1 To 0 Step -1
+        tnParent = Me.trvExplorer.Nodes(i)
         If tnParent.Text = screenName Then
           trvExplorer.Nodes.Remove(tnParent)
         End If
@@ -709,6 +711,7 @@ Partial Public Class MDIMainForm
       MessageBox.Show(MLString.ml_string(1381, "An error occurred when attempting to Open the file.") & vbCrLf & vbCrLf & MLString.ml_string(1382, "Cause:  ") & ex.Message, MLString.ml_string(1380, "Open File ERROR"), MessageBoxButtons.OK, MessageBoxIcon.Error)
     Finally
       settingsFile = Nothing
+      SendLogicCmdFlag = False
       AppObjects.AppUtils.Comm.MasterStopMetering = False
       If AppObjects.AppUtils.Comm.IsConnected Then
         AppObjects.AppUtils.Comm.MeteringDisabled = False
