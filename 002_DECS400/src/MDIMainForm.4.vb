@@ -582,6 +582,7 @@ Partial Public Class MDIMainForm
 
         frm.ShowDialog(Me)
         '
+        frm.Dispose()
         frm = Nothing
 
         AppUtils.Comm.MasterStopMetering = False
