@@ -87,6 +87,8 @@ Public Class Meter
         Private _Alarm As Boolean
         Private _UnitDataChanged As Boolean
         Private _retries As Integer
+        Private _NumOfLoAIndexes As Integer
+        Private _NumOfLoBIndexes As Integer
 
         Public Sub ClearPCMTData()
             InitHiPriorityData()
@@ -139,6 +141,7 @@ Public Class Meter
             If firmVer < 4 Then
                 numOfIndexes = i_RelayOutputs
             End If
+            _NumOfLoAIndexes = numOfIndexes
 
             For index = 1 To numOfIndexes
                 group = AppUtils.Settings(c_table).Item(CStr(index)).Group
@@ -196,6 +199,7 @@ Public Class Meter
             If firmVer < 8 Then
                 numOfIndexes = i_NumOfIndexes
             End If
+            _NumOfLoBIndexes = numOfIndexes
 
             For index = 1 To numOfIndexes
                 With AppUtils.Settings(c_table).Item(CStr(index))
@@ -308,7 +312,7 @@ Public Class Meter
                     Exit Sub
                 End If
 
-                For index = 1 To AppUtils.Settings(table).Count
+                For index = 1 To _NumOfLoAIndexes
 
                     group = AppUtils.Settings(table).Item(CStr(index)).Group
                     stepVal = AppUtils.Settings(table).Item(CStr(index)).StepVal
@@ -359,7 +363,7 @@ Public Class Meter
                     Exit Sub
                 End If
 
-                For index = 1 To AppUtils.Settings(table).Count
+                For index = 1 To _NumOfLoBIndexes
                     With AppUtils.Settings(table).Item(CStr(index))
                         hexStr = p_Data.Substring(position - 1, CInt(CDbl(.StepVal) * 2))
                         .Current = CStr(AppUtils.HexToDec(hexStr))
@@ -517,7 +521,7 @@ Public Class Meter
                         _Alarm = AlarmsMasked(value, CInt(numOfBytes))
                     Case Is = "PCSCFlags"
                         If InStr(value, "1") Then
-                            _UnitDataChanged = False
+                            _UnitDataChanged = True
                         Else
                             _UnitDataChanged = False
                         End If
@@ -621,7 +625,7 @@ Public Class Meter
 #Region "Methods"
 
         Public Sub Dispose() Implements System.IDisposable.Dispose
-            Dispose()
+            _MeterTimer.Dispose()
             System.GC.SuppressFinalize(Me)
         End Sub
 
