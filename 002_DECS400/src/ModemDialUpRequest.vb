@@ -32,6 +32,17 @@ Public Class ModemDialUpRequest
         Me.uiPhoneNumber.Focus()
     End Sub
 
+    Private Sub ModemDialUpRequest_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+        If Me.Visible Then
+            RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+            AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+        End If
+    End Sub
+
+    Private Sub ModemDialUpRequest_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub uiCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiCancel.Click
         DialogResult = DialogResult.Cancel
         Me.Close()
