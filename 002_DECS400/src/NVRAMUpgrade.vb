@@ -85,13 +85,13 @@ Public Class NVRAMUpgrade
                 Dim macInHex As String()
                 ' For example, "SG-IP1=0 1A 2B 3 4C 5D" followed by a line feed gives the tokens
                 ' 0, 1A, 2B, 3, 4C, 5D, which become "001A2B034C5D".
-                macInHex = sa(0).Split(separators)
+                macInHex = sa(0).TrimEnd(CChar(vbCr)).Split(separators)
 
                 'pad single hex digits with a leading zero
                 Dim token As String
                 For Each token In macInHex
                     ' Empty tokens from doubled spaces and a lone CR token are skipped. A CR that
-                    ' is attached to the last octet is not skipped.
+                    ' is attached to the last octet is trimmed before the split.
                     If token = "" Or token = vbCr Then
                         Continue For
                     Else
