@@ -142,9 +142,10 @@ Public Class PCTest
     End Sub
 
     Private Sub btnTEST_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnTEST.Click
-        Dim DECSTestModeWin As New TestModeOptions
-        ' Test mode options open modal and owned by this console.
-        DECSTestModeWin.ShowDialog(Me)
+        Using DECSTestModeWin As New TestModeOptions
+            ' Test mode options open modal and owned by this console.
+            DECSTestModeWin.ShowDialog(Me)
+        End Using
     End Sub
 
 #Region " Send Message to Change Control Text "
