@@ -317,6 +317,9 @@ Public Class PIDCalculator
         ' New supports parameters so that you can initialize setting values.
         InitializeComponent()
 
+        ' Set the initial generator information.
+        _DEFAULT_GEN_INFO = ml_string(1905, "Default")
+
         ' Initialize settings.
         _Group = settingsGroup
         ' Each index is an item key in the "GNS" settings table. Every later read and write goes
@@ -819,7 +822,11 @@ Public Class PIDCalculator
         End If
 
         ' Calculate the PID values.
-        PIDCalculation()
+        If AppUtils.PID.FieldType = PID.FieldTypeValues.Exciter Then
+            PIDCalculation()
+        Else
+            PICalculation()
+        End If
 
     End Sub
 
@@ -1327,6 +1334,9 @@ Public Class PIDCalculator
             .Current = selection.Kg * CInt(.Scale)
         End With
 
+        ' Show the Td and Kg values.
+        RefreshParamControls()
+
         ' Set the Tdo value.
         uiTdo.SelectedItem = Format(selection.Tdo, _TDO_FORMAT)
 
@@ -1376,11 +1386,17 @@ Public Class PIDCalculator
 
                 For idx = 0 To restoredList.Records1.Length - 1
 
-                    ' Every "." in the string is replaced, including any inside the generator
+                    ' Every "," in the string is replaced, including any inside the generator
                     ' information text.
-                    restoredList.Records1(idx) = restoredList.Records1(idx).Replace(".", Format(0.5, "0.0").Substring(1, 1))
+                    restoredList.Records1(idx) = restoredList.Records1(idx).Replace(",", Format(0.5, "0.0").Substring(1, 1))
 
                 Next
+
+                If restoredList.Records2 IsNot Nothing Then
+                    For idx = 0 To restoredList.Records2.Length - 1
+                        restoredList.Records2(idx) = restoredList.Records2(idx).Replace(",", Format(0.5, "0.0").Substring(1, 1))
+                    Next
+                End If
 
             Else
 
