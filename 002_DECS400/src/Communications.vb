@@ -1885,6 +1885,7 @@ Public Class Communications
                 dlgResult = Windows.Forms.DialogResult.Cancel
                 newPassword = New Password()
                 dlgResult = newPassword.ShowDialog(AppScreens.MainMDI)
+                newPassword.Dispose()
 
                 ' Cancel ends the loop. A wrong password offers Retry, and the loop runs again
                 ' only if the user picks Retry.

@@ -49,6 +49,10 @@ Public Class Password
         Me.ActiveControl = txtPassword
     End Sub
 
+    Private Sub Password_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 #Region " Send Message to Change Control Text "
     Private Sub ml_UpdateControls()
         Me.Text = ml_string(455, "Password")
