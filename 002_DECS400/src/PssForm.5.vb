@@ -117,9 +117,7 @@ Partial Public Class PssForm
         Label45.Text = ml_string(1193, "SSW 7 - 4th Lead/Lag Stage")
         Label46.Text = ml_string(1194, "SSW 6 - 3rd Lead/Lag Stage")
         Label47.Text = ml_string(1195, "SSW 5 - Torsional Filter 2")
-        ' "SSW 5 - Torsional Filter 2" is looked up under three ids (537, 538, 1195) for Label7,
-        ' Label48 and Label47. Each label shows only what its own id returns.
-        Label48.Text = ml_string(538, "SSW 5 - Torsional Filter 2")
+        Label48.Text = ml_string(538, "SSW 4 - Torsional Filter 1")
         Label49.Text = ml_string(539, "SSW 3 - PSS Signal")
         Label5.Text = ml_string(1196, "Power-On Threshold")
         Label50.Text = ml_string(540, "SSW 2 - PSS Signal")
