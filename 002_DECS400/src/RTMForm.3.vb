@@ -92,7 +92,7 @@ Private Sub RTMForm_Closing(sender As System.Object, e As System.ComponentModel.
 
 'If the RTM has been disabled, make sure no errors get
 'generated.
-If (_Communications.CommMode = RTMComms.RTMCommMode.RTMMonitor) Then
+If (_Communications IsNot Nothing AndAlso _Communications.CommMode = RTMComms.RTMCommMode.RTMMonitor) Then
 ' The test is stopped and one refresh period allowed to pass before the
 ' communications object is disposed.
 Call ProcessStartButton(RTMTestStatusEnum.StopTest)
@@ -780,7 +780,7 @@ End Select
 
 ' Format(0.5, "0.0") yields the current culture's decimal separator, so on a comma
 ' culture "0.67" is shown as "0,67".
-If Format(0.5, "0.0").IndexOf(".") <> -1 Then _currentTestFreq = _currentTestFreq.Replace(".", Format(0.5, "0.0").Substring(1, 1))
+If Format(0.5, "0.0").IndexOf(".") = -1 Then _currentTestFreq = _currentTestFreq.Replace(".", Format(0.5, "0.0").Substring(1, 1))
 
 Result = _Communications.SendCommand("edit systest 58=" + testFreq.ToString())
 
