@@ -256,11 +256,15 @@ Partial Public Class RTMForm
       TempGraphPane.Rect = RectPane
       TempGraphPane.Border.IsVisible = False
 
-      TempGraphPane.GetImage.Save(TmpFileName, System.Drawing.Imaging.ImageFormat.Bmp)
+      Using PaneImage As Drawing.Image = TempGraphPane.GetImage
+        PaneImage.Save(TmpFileName, System.Drawing.Imaging.ImageFormat.Bmp)
+      End Using
 
       Reader = New FileStream(TmpFileName, FileMode.Open)
 
-      CustomImageObject.Image = Drawing.Image.FromStream(Reader)
+      Using StreamImage As Drawing.Image = Drawing.Image.FromStream(Reader)
+        CustomImageObject.Image = New Drawing.Bitmap(StreamImage)
+      End Using
 
       CustomImageObject.Description = uiGraph1Parameter.Text
       CustomImageList(IndexCounter) = CustomImageObject
@@ -278,11 +282,15 @@ Partial Public Class RTMForm
       TempGraphPane.BaseDimension = 3
       TempGraphPane.Rect = RectPane
       'X-axis range is ok
-      TempGraphPane.GetImage.Save(TmpFileName, System.Drawing.Imaging.ImageFormat.Bmp)
+      Using PaneImage As Drawing.Image = TempGraphPane.GetImage
+        PaneImage.Save(TmpFileName, System.Drawing.Imaging.ImageFormat.Bmp)
+      End Using
 
       Reader = New FileStream(TmpFileName, FileMode.Open)
 
-      CustomImageObject.Image = Drawing.Image.FromStream(Reader)
+      Using StreamImage As Drawing.Image = Drawing.Image.FromStream(Reader)
+        CustomImageObject.Image = New Drawing.Bitmap(StreamImage)
+      End Using
 
       CustomImageObject.Description = uiGraph2Parameter.Text
       CustomImageList(IndexCounter) = CustomImageObject
@@ -336,7 +344,7 @@ Partial Public Class RTMForm
   Private Sub btnExit_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnExit.ItemClick
     ' In monitor mode a stop request is sent first. The form then waits one refresh period (1000
     ' ms) before closing.
-    If _Communications.CommMode = RTMComms.RTMCommMode.RTMMonitor Then
+    If _Communications IsNot Nothing AndAlso _Communications.CommMode = RTMComms.RTMCommMode.RTMMonitor Then
       Call ProcessStartButton(RTMTestStatusEnum.StopTest)
       Threading.Thread.Sleep(_THREAD_REFRESH_RATE)
     End If
@@ -481,9 +489,13 @@ Partial Public Class RTMForm
 
   Private Sub btnGraphHelp_CheckedChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnGraphHelp.CheckedChanged
 
-    GraphHelpForm = New RTMGraphHelp
-    GraphHelpForm.TopMost = True
-    GraphHelpForm.Show()
+    If btnGraphHelp.Checked Then
+      GraphHelpForm = New RTMGraphHelp
+      GraphHelpForm.TopMost = True
+      GraphHelpForm.Show()
+    ElseIf GraphHelpForm IsNot Nothing Then
+      GraphHelpForm.Close()
+    End If
 
   End Sub
 
