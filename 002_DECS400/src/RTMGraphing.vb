@@ -246,6 +246,7 @@ Public Class RTMGraphing
             .Default_Min = CInt(settings.Item(paramIndex).Default_Min)
             .Default_Max = CInt(settings.Item(paramIndex).Default_Max)
             activeControlFormat = paramFormat
+            .Format = paramFormat
             If updatingMin Then
                 ' The parameter default set above is replaced. A min row defaults to the
                 ' parameter's Min, and a max row defaults to its Max.
