@@ -706,7 +706,7 @@ Public Class RTMStepResponseForm
     'Inputs: Object caller and event args.
     'Outputs: None.
     '----------------------------------------------------------------------
-    Private Sub FVRPercentEnterEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiTabControl.Enter, uiFVRRaisePercent.Enter
+    Private Sub FVRPercentEnterEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiFVRLowerPercent.Enter, uiFVRRaisePercent.Enter
 
         Dim LabelText As String
         Dim label As Control
@@ -747,7 +747,7 @@ Public Class RTMStepResponseForm
     'Inputs: Object caller and event args.
     'Outputs: None.
     '----------------------------------------------------------------------
-    Private Sub FVRPercentLeaveEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiTabControl.Leave, uiFVRRaisePercent.Leave
+    Private Sub FVRPercentLeaveEvent(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiFVRLowerPercent.Leave, uiFVRRaisePercent.Leave
 
         SetStatusBar("", "", "", "")
 
@@ -1073,6 +1073,12 @@ Public Class RTMStepResponseForm
     End Sub
 
     Private Sub RTMStepResponseForm_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+
+    End Sub
+
+    Private Sub RTMStepResponseForm_Disposed(sender As Object, e As System.EventArgs) Handles Me.Disposed
+
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
     End Sub
 
