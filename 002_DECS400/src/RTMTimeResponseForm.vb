@@ -14,6 +14,8 @@ Public Class RTMTimeResponseForm
 
     ''Local variable used when communications is connected.
     Private _CommunicationActive As Boolean
+    ''True while the owner has set the Start button to read Stop.
+    Private _TestRunning As Boolean
     Public Event FormClosing()
     Public Event TestStatus(ByVal Status As RTMForm.RTMTestStatusEnum)
 
@@ -172,11 +174,12 @@ Public Class RTMTimeResponseForm
     End Sub
 
     ''' <summary>
-    ''' The owner writes "Start" or "Stop" here, and this text is the only test state the form
-    ''' keeps.
+    ''' The owner writes "Start" or "Stop" here, and the form keeps only whether this text reads
+    ''' "Stop".
     ''' </summary>
     Public WriteOnly Property StartButtonText() As String
         Set(ByVal Value As String)
+            _TestRunning = (Value = MLString.ml_string(1659, "Stop"))
             uiStart.Text = Value
         End Set
     End Property
@@ -281,7 +284,11 @@ Public Class RTMTimeResponseForm
         ' the constructor.
         uiSSFSweepType.Items.Item(0) = MLString.ml_string(1903, "Linear Sweep")
         uiSSFSweepType.Items.Item(1) = MLString.ml_string(1904, "Log Sweep")
-        uiStart.Text = MLString.ml_string(1662, "Start")
+        If _TestRunning Then
+            uiStart.Text = MLString.ml_string(1659, "Stop")
+        Else
+            uiStart.Text = MLString.ml_string(1662, "Start")
+        End If
         uiSTSSignal.Items.Item(0) = MLString.ml_string(1899, "None")
         uiSTSSignal.Items.Item(1) = MLString.ml_string(1701, "Step")
         uiSTSSignal.Items.Item(2) = MLString.ml_string(1900, "Sine")
