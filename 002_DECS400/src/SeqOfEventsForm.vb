@@ -52,6 +52,10 @@ Public Class SeqOfEventsForm
     Private Sub frmSeqOfEvents_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
 
     End Sub
+
+    Private Sub frmSeqOfEvents_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
 #End Region
 
 #Region " Begin Form Logic "
