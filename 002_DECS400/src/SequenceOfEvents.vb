@@ -76,6 +76,7 @@ Public Class SequenceOfEvents
     If AppObjects.AppUtils.Comm.IsConnected Then
       Dim SOEform As New SeqOfEventsForm
       SOEform.ShowDialog(AppObjects.AppScreens.MainMDI)
+      SOEform.Dispose()
     Else
       AppObjects.AppUtils.DisplayMessageBox(AppUtilities.MessageCases.CommError, Nothing, Nothing, MLString.ml_string(1422, "Comm is not open."))
     End If
@@ -86,9 +87,10 @@ Public Class SequenceOfEvents
 
     Dim temp As String
     Dim temp2 As String
-    ' Drops the upper-case echo of the command (Replace is case-sensitive) and every ">" in the
-    ' text.
-    temp = p_Data.Replace(UCase(command), "").Replace(">", "").Trim
+    ' Drops every ">" in the text and the upper-case echo of the command where the text starts
+    ' with it (a case-sensitive match).
+    temp = p_Data.Replace(">", "").Trim
+    If temp.StartsWith(UCase(command), StringComparison.Ordinal) Then temp = temp.Substring(command.Length).Trim
 
     temp2 = AppObjects.AppUtils.ConvertDeviceStringToUnicode(temp)
     ' Any other command leaves both ReportSummary and EventList unchanged.
