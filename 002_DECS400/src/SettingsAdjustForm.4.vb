@@ -187,6 +187,7 @@ Partial Public Class SettingsAdjustForm
             Label48.Enabled = False
             Label49.Enabled = False
             Label166.Enabled = False
+            Label167.Enabled = False
             CustomComboBox9.Enabled = False
             CustomComboBox10.Enabled = False
             LinkLabel8.Enabled = False
