@@ -115,11 +115,12 @@ Public Class SettingsFileConverter
         End If
 
         Dim pdtl As New PLCCommandClass
-        Dim defaultsFile As New System.IO.FileStream(filelocation, System.IO.FileMode.Open)
-        Dim deserializer As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
-        ' The file must hold a serialized PLCCommandClass; any other type fails the CType with
-        ' InvalidCastException.
-        pdtl = CType(deserializer.Deserialize(defaultsFile), PLCCommandClass)
+        Using defaultsFile As New System.IO.FileStream(filelocation, System.IO.FileMode.Open)
+            Dim deserializer As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+            ' The file must hold a serialized PLCCommandClass; any other type fails the CType with
+            ' InvalidCastException.
+            pdtl = CType(deserializer.Deserialize(defaultsFile), PLCCommandClass)
+        End Using
         _decs400settings.Logic = pdtl
 
     End Sub
@@ -678,14 +679,14 @@ Public Class SettingsFileConverter
                         ' rather than from the cNdx cursor, so cNdx does not move past them. Each
                         ' relay's pair sits 20 lines after the previous relay's: 333/334, 353/354,
                         ' 373/374 and 393/394.
-                        If _decs300SettingData.Length >= 333 Then
+                        If _decs300SettingData.Length > 333 Then
                             If Not IsNumeric(_decs300SettingData(333)) Then
                                 cNdx = cNdx - 1
                                 Exit Select
                             End If
                             AddToLogic(CInt(_decs300SettingData(333)), 1, 14)
                         End If
-                        If _decs300SettingData.Length >= 334 Then
+                        If _decs300SettingData.Length > 334 Then
                             If Not IsNumeric(_decs300SettingData(334)) Then
                                 cNdx = cNdx - 1
                                 Exit Select
@@ -716,14 +717,14 @@ Public Class SettingsFileConverter
                             AddToLogic(CInt(_decs300SettingData(cNdx)), 2, ndx)
                             ndx = ndx + 1
                         End While
-                        If _decs300SettingData.Length >= 353 Then
+                        If _decs300SettingData.Length > 353 Then
                             If Not IsNumeric(_decs300SettingData(353)) Then
                                 cNdx = cNdx - 1
                                 Exit Select
                             End If
                             AddToLogic(CInt(_decs300SettingData(353)), 2, 14)
                         End If
-                        If _decs300SettingData.Length >= 354 Then
+                        If _decs300SettingData.Length > 354 Then
                             If Not IsNumeric(_decs300SettingData(354)) Then
                                 cNdx = cNdx - 1
                                 Exit Select
@@ -752,14 +753,14 @@ Public Class SettingsFileConverter
                             AddToLogic(CInt(_decs300SettingData(cNdx)), 3, ndx)
                             ndx = ndx + 1
                         End While
-                        If _decs300SettingData.Length >= 373 Then
+                        If _decs300SettingData.Length > 373 Then
                             If Not IsNumeric(_decs300SettingData(373)) Then
                                 cNdx = cNdx - 1
                                 Exit Select
                             End If
                             AddToLogic(CInt(_decs300SettingData(373)), 3, 14)
                         End If
-                        If _decs300SettingData.Length >= 374 Then
+                        If _decs300SettingData.Length > 374 Then
                             If Not IsNumeric(_decs300SettingData(374)) Then
                                 cNdx = cNdx - 1
                                 Exit Select
@@ -788,14 +789,14 @@ Public Class SettingsFileConverter
                             AddToLogic(CInt(_decs300SettingData(cNdx)), 4, ndx)
                             ndx = ndx + 1
                         End While
-                        If _decs300SettingData.Length >= 393 Then
+                        If _decs300SettingData.Length > 393 Then
                             If Not IsNumeric(_decs300SettingData(393)) Then
                                 cNdx = cNdx - 1
                                 Exit Select
                             End If
                             AddToLogic(CInt(_decs300SettingData(393)), 4, 14)
                         End If
-                        If _decs300SettingData.Length >= 394 Then
+                        If _decs300SettingData.Length > 394 Then
                             If Not IsNumeric(_decs300SettingData(394)) Then
                                 cNdx = cNdx - 1
                                 Exit Select
