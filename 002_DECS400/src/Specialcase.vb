@@ -457,10 +457,10 @@ Public Class SpecialCase
                     tempVal = CInt(value + .GetScale(table, index))
                     .SetCurrent("TST", index, Format(tempVal, .GetFormat(table, index)))
                 Case 58, 82, 83 'Triac Firing Frequency
-                    tempVal2 = CInt(value) / 1000
+                    tempVal2 = CInt(value)
                     ' Must mirror the table in GetSpecial_TST_PARAM: position n here stores the
-                    ' frequency that the get side maps back to n. The position is CInt(value) /
-                    ' 1000, so only 0, 1000, 2000 ... 12000 select a frequency; anything else
+                    ' frequency that the get side maps back to n. The position is CInt(value),
+                    ' so only 0, 1, 2 ... 12 select a frequency; anything else
                     ' stores an empty string.
                     Select Case tempVal2
                         Case 0 : text = "100"
