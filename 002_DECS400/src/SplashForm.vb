@@ -32,4 +32,8 @@ Public Class SplashForm
         Me.Text = MLString.ml_string(717, "BESTCOMS Initializing...")
     End Sub
 
+    Private Sub SplashForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 End Class
