@@ -29,7 +29,7 @@ Module modMain
             Application.Run(New MDIMainForm())
 
         Catch Ex As Exception
-
+            MessageBox.Show(Ex.ToString(), Application.ProductName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
