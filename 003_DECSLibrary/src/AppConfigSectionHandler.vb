@@ -22,6 +22,7 @@ Public Class AppConfigSectionData
     Default Public ReadOnly Property Setting( _
     ByVal Name As String) As String
         Get
+            If (Not _IsDataValid) Then LoadConfig()
             Return _Data.Item(Name)
         End Get
     End Property
