@@ -211,6 +211,7 @@ Public Class CheckedListBoxUtilities
 
         If p_SearchString.Length > 0 Then
             Dim index As Integer = -1
+            Dim firstIndex As Integer = -1
 
             ' FindString matches a prefix, ignores case and wraps to the top after the last item.
             ' It returns -1 only when no item matches at all.
@@ -218,9 +219,12 @@ Public Class CheckedListBoxUtilities
                 ' Locate the index of the next occurrence.
                 index = checklist.FindString(p_SearchString, index)
 
-                ' If the term is not found, then exit the loop.
-                If index = -1 Then
+                ' If the term is not found, or the search has wrapped back to the first match, then exit the loop.
+                If index = -1 OrElse index = firstIndex Then
                     Exit Do
+                End If
+                If firstIndex = -1 Then
+                    firstIndex = index
                 End If
                 If checklist.SelectedIndices.Count > 0 AndAlso index = checklist.SelectedIndices(0) Then
                     Exit Sub
