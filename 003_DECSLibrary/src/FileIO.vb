@@ -131,12 +131,13 @@ Public Class FileIO
             If openDialog.ShowDialog() = DialogResult.OK Then
                 ' The whole file is read into memory before OpenNotepad is raised; any error is
                 ' shown in a message box and not rethrown.
-                Dim Reader As StreamReader = File.OpenText(openDialog.FileName)
-                If Reader IsNot Nothing Then
-                    Dim text As String = Reader.ReadToEnd
-                    Reader.Close()
-                    RaiseEvent OpenNotepad(text, openDialog.FileName)
-                End If
+                Using Reader As StreamReader = File.OpenText(openDialog.FileName)
+                    If Reader IsNot Nothing Then
+                        Dim text As String = Reader.ReadToEnd
+                        Reader.Close()
+                        RaiseEvent OpenNotepad(text, openDialog.FileName)
+                    End If
+                End Using
             End If
         Catch ex As Exception
             MessageBox.Show(ex.StackTrace, ex.Message)
@@ -203,6 +204,8 @@ Public Class FileIO
             File.SetLastAccessTime(fileNameAndPath, DateTime.Now)
         Catch ex As Exception
             RaiseEvent UpdateTestWindow(ex.Message)
+        Finally
+            sw.Close()
         End Try
     End Sub
 
@@ -224,6 +227,11 @@ Public Class FileIO
                             MessageBoxButtons.OK, _
                             MessageBoxIcon.Exclamation)
             RaiseEvent UpdateTestWindow(ex.Message)
+        Finally
+            Try
+                sw.Close()
+            Catch
+            End Try
         End Try
     End Sub
 
