@@ -68,13 +68,14 @@ Public Class DECSLibraryTests
                                          series = s : xs = x : ys = y
                                      End Sub
 
-        ' Time dial 0.5: TMax is about 1223, so the tail of the 20..2100 axis sits at IMin.
+        ' Time dial 0.5: TMax is about 1223; X runs in 105 steps of TMax / 100, so the points past
+        ' TMax sit at IMin.
         oel.CalculateCurveParams(2.0F, 1.0F, 0.5F, Limiter.TakeoverOEL.CurveOption.PlotOnline, Limiter.TakeoverOEL.Group.Primary)
         Assert.Equal(Limiter.TakeoverOEL.Series.Online, series)
         Assert.Equal(106, xs.Length)
         Assert.Equal(2.0, ys(0))
         For i As Integer = 1 To 105
-            Assert.Equal(20.0 * i, xs(i))
+            Assert.Equal(i * xs(1), xs(i), 0.01)
             If xs(i) > 1230 Then
                 Assert.Equal(1.0, ys(i), 4)
             ElseIf xs(i) < 1210 Then
@@ -83,11 +84,12 @@ Public Class DECSLibraryTests
             Assert.True(ys(i) <= ys(i - 1) + 0.000001)
         Next
 
-        ' Time dial 3 with IMax/IMin 2.4: TMin is about 22, so the point at 20 is held at IMax.
+        ' Time dial 3 with IMax/IMin 2.4: TMax is about 7343, so X ends near 7710.
         oel.CalculateCurveParams(2.4F, 1.0F, 3.0F, Limiter.TakeoverOEL.CurveOption.PlotOffline, Limiter.TakeoverOEL.Group.Secondary)
         Assert.Equal(Limiter.TakeoverOEL.Series.Offline, series)
-        Assert.Equal(2.4, ys(1), 5)
-        Assert.Equal(OelY(40, 3.0, 1.0), ys(2), 3)
+        Assert.Equal(2.4, ys(0), 5)
+        Assert.InRange(xs(105), 7650.0, 7770.0)
+        Assert.Equal(OelY(xs(1), 3.0, 1.0), ys(1), 3)
     End Sub
 
     <Fact>

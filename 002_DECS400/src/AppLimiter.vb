@@ -335,8 +335,13 @@ Public Class AppLimiter
 
             End Select
 
-            ' Determine maximum value for X-Axis.
-            chart.XAxis.Scale.Max = XData.GetValue(105)
+            ' Determine maximum value for X-Axis; with both curves shown, the online curve (drawn
+            ' second) keeps the end of the offline curve in view.
+            If offline And online And chartSeries = DECSLibrary.Limiter.TakeoverOEL.Series.Online Then
+                chart.XAxis.Scale.Max = Math.Max(chart.XAxis.Scale.Max, XData(105))
+            Else
+                chart.XAxis.Scale.Max = XData.GetValue(105)
+            End If
 
         End Sub
 

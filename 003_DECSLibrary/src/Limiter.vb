@@ -111,8 +111,8 @@ Public Class Limiter
                 ' 1.03) is about -0.039, so TMax is roughly 2450 times the time dial.
                 TMax = CurveConstants.A_TERM * p_TimeDial / (CurveConstants.B_TERM + Sqrt(CurveConstants.C_TERM + CurveConstants.D_TERM * (CurveConstants.ASYMPT)))
 
-                ' This only sets the point count. TMax * 1.05 / (0.01 * TMax) is 105 for any
-                ' nonzero TMax, which gives arrays of 106 points.
+                ' The X step. TMax * 1.05 / (0.01 * TMax) is 105 for any nonzero TMax, which
+                ' gives arrays of 106 points.
                 Dim Delta As Single = 0.01 * TMax
 
                 Dim count As Integer = TMax * 1.05 / Delta
@@ -134,9 +134,8 @@ Public Class Limiter
 
                 Dim iTime As Integer
                 For iTime = 1 To count
-                    ' X spacing uses the fixed CurveConstants.DELTA of 20, not the local Delta, so
-                    ' X runs from 20 to 2100 whatever TMax is.
-                    XData(iTime) = iTime * CurveConstants.DELTA
+                    ' X runs from Delta to 1.05 * TMax in steps of Delta.
+                    XData(iTime) = iTime * Delta
 
                     ' This solves t = A*TD / (B + Sqrt(C + D*x)) for x, the current as a multiple
                     ' of AsymtValue. At t = TMax x is 1.03, so Y = IMin; at t = TMin Y = IMax. The
