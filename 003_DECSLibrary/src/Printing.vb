@@ -72,12 +72,13 @@ Public Class Printing
                     saveFileDialog1.FileName &= ".txt"
                 End If
                 ' File.CreateText replaces an existing file of the same name.
-                Dim sw As StreamWriter = System.IO.File.CreateText(saveFileDialog1.FileName)
-                For Each line As String In text
-                    sw.WriteLine(line)
-                Next
-                sw.Flush()
-                sw.Close()
+                Using sw As StreamWriter = System.IO.File.CreateText(saveFileDialog1.FileName)
+                    For Each line As String In text
+                        sw.WriteLine(line)
+                    Next
+                    sw.Flush()
+                    sw.Close()
+                End Using
                 RaiseEvent UpdateLog(dialogTitle & " " & saveFileDialog1.FileName)
             Else
                 RaiseEvent UpdateLog("Print To File Cancelled")
@@ -317,7 +318,10 @@ Public Class Printing
             Loop Until nextPageFlag
 
             e.Graphics.DrawString(document.Footer & " " & document.PageNumber, FooterAndDescFont, Brushes.Black, footerX, footerY)
-            If document.Offset < document.Images.GetUpperBound(0) Then
+            HeaderFont.Dispose()
+            FooterAndDescFont.Dispose()
+            PrintFont.Dispose()
+            If document.Offset <= document.Images.GetUpperBound(0) Then
                 e.HasMorePages = True
             Else
                 ' Resetting both lets the same document be printed again from its first image and
