@@ -509,7 +509,8 @@ Public Class SettingsUtilities
         Return retVal
     End Function
     ''' <summary>
-    ''' Returns the Tag as text, or "" when the control has no Tag.
+    ''' Returns the Tag as text, without any prefix up to the first pipe, or "" when the control has
+    ''' no Tag.
     ''' </summary>
     Public Shared Function GetTag(ByVal sender As Object) As String
         '************************************************************
@@ -528,7 +529,7 @@ Public Class SettingsUtilities
                 Return ""
             End If
             TAG = oTemp.Tag.ToString
-            If InStr(TAG, "|") <= 0 Then
+            If InStr(TAG, "|") > 0 Then
                 TAG = TAG.Substring(TAG.IndexOf("|") + 1)
             End If
             Return TAG
