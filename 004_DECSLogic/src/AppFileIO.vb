@@ -88,6 +88,8 @@ Public Class AppFileIO
             Dim fileName As String = Path.GetFileName(_currentFileName)
             Dim fi As New IO.FileInfo(_currentFileName)
 
+            If fi.Directory.Parent Is Nothing Then Return _currentFileName
+
             fileName = Path.GetPathRoot(_currentFileName) & "...\" & fi.Directory.Parent.ToString() & "\" & fileName
 
             Return fileName
@@ -231,11 +233,12 @@ Public Class AppFileIO
         Dim resultString As String = ""
 
         Dim readStrm As New System.IO.FileStream(filePathAndName, System.IO.FileMode.Open)
-        Dim formatter As New BinaryFormatter()
+        Dim formatter As System.Runtime.Serialization.IFormatter = New BinaryFormatter()
+        If filePathAndName.EndsWith(".xml", StringComparison.Ordinal) Then formatter = New SoapFormatter()
 
         Try
 
-            ' Use the BinaryFormatter to deserialize the data from the stream.
+            ' Use the formatter to deserialize the data from the stream.
             owner.Cursor = Cursors.WaitCursor
             holdData = CType(formatter.Deserialize(readStrm), PLCCommandClass)
             RaiseEvent LogicFileOpened(data, holdData, filePathAndName)
