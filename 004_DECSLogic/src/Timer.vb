@@ -12,6 +12,10 @@ Public Class Timer
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub 
 
+    Private Sub Timer_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Public Sub Init()
 
         ' Starts with no mode chosen and both timers at 0, which passes validation.
@@ -48,7 +52,7 @@ Public Class Timer
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub Timer_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtT2.GotFocus, txtT1.GotFocus
-        Me.Select(False, Text.Length <> 0)
+        CType(sender, TextBox).SelectAll()
 
     End Sub
 
@@ -83,9 +87,9 @@ Public Class Timer
         lblT1.Text = ml_string(27, "T1")
         lblT2.Text = ml_string(28, "T2")
         ' A language change resets both timer values to "0", discarding what was entered.
-        txtT1.Lines(0) = ml_string(25, "0")
         txtT1.Text = ml_string(25, "0")
-        txtT2.Lines(0) = ml_string(25, "0")
+        txtT1.Lines(0) = ml_string(25, "0")
         txtT2.Text = ml_string(25, "0")
+        txtT2.Lines(0) = ml_string(25, "0")
     End Sub
 End Class
