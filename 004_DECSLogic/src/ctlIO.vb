@@ -21,6 +21,10 @@ Public Class ctlIO
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
+    Private Sub ctlIO_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub cboIO_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboIO.SelectedValueChanged
         RaiseEvent ChangeMe()
     End Sub
