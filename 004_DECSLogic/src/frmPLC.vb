@@ -259,7 +259,7 @@ Public Class frmPLC
             ' Special ids 800 to 809, built the same way with an offset of 800.
             sText = AppUtils.PLCFileIO.GetResourceString("INPUT." & CStr(800 + iCnt))
             If sText Is Nothing Or sText = "" Then
-                UcSource.ctlElement.Add(ml_string(154, "TRUE") & CStr(iCnt), 800 + iCnt)
+                UcSource.ctlElement.Add("FALSE" & CStr(iCnt), 800 + iCnt)
             Else
                 UcSource.ctlElement.Add(sText, 800 + iCnt)
             End If
@@ -340,8 +340,8 @@ Public Class frmPLC
             _dataChanged = True ' set to true so will force file save prompt
             iResult = MessageBox.Show(ml_string(37, "Do you want to save your new Logic to a file before closing?"), ml_string(38, "Save Logic To File?"), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
             If iResult = Windows.Forms.DialogResult.Yes Then
-                ' Closing continues whatever SaveFile returns.
-                SaveFile()
+                ' Closing stops when the save is cancelled or fails.
+                If Not SaveFile() Then Return False
             ElseIf iResult = Windows.Forms.DialogResult.Cancel Then
                 Return False
             End If
