@@ -26,11 +26,10 @@ Public Class NTPSettings
     ' address.
     '*******************************************************************************
     Private Function GetValidIPAddress() As Boolean
-        ' The address is built from the raw box text and stored in memory. It is not trimmed or
-        ' checked.
+        ' Each part must be a whole number from 0 to 255, otherwise False is returned. The
+        ' address is stored in memory only once the user confirms the send.
+        If Not EthernetConfigure.IsValidAddress(uiNTP1.Text, uiNTP2.Text, uiNTP3.Text, uiNTP4.Text) Then Return False
         IPAddress = uiNTP1.Text & "." & uiNTP2.Text & "." & uiNTP3.Text & "." & uiNTP4.Text
-        AppUtils.Comm.CommSettings.NTPAddress = IPAddress  ' Update in memory
-        AppUtils.Settings(TABLE).Item(IP_ADDR_NDX).Current = IPAddress ' Update in memory
 
         Return True
 
@@ -92,7 +91,6 @@ Public Class NTPSettings
     Private Sub uiSendToDevice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiSendToDevice.Click
         Dim response As Integer
         Dim Result As DialogResult
-        Dim ok As Boolean = True
         Dim cmd As String
         Dim _newval As String
         cmd = ""
@@ -100,7 +98,8 @@ Public Class NTPSettings
         ' CheckAddress has the side effect of setting IPAddress from the four boxes. EditSetting
         ' below depends on that.
         If CheckAddress() = False Then
-            ok = False
+            MsgBox("Each part of the address must be a whole number from 0 to 255.", MsgBoxStyle.Exclamation)
+            Exit Sub
         Else
             If AppUtils.CommEthernet.EthernetFlag Then
 
@@ -112,6 +111,8 @@ Public Class NTPSettings
                 End If
 
             End If
+            AppUtils.Comm.CommSettings.NTPAddress = IPAddress  ' Update in memory
+            AppUtils.Settings(TABLE).Item(IP_ADDR_NDX).Current = IPAddress ' Update in memory
             AppUtils.Comm.CommSettings.Save()
             With AppUtils.Comm
                 .EditSetting(TABLE, IP_ADDR_NDX, IPAddress, "", True)
