@@ -28,7 +28,11 @@ Public Class Persistence
                 ' first, try deserializing with the current
                 ' configured type (no surrogate)
                 fmt = CreateFormatter()
-                obj = fmt.Deserialize(sr)
+                If Path.GetExtension(filename) = ".xml" Then
+                    obj = New SoapFormatter().Deserialize(sr)
+                Else
+                    obj = fmt.Deserialize(sr)
+                End If
                 results = "Attempt to Deserialize successful:  " & filename
             Catch exSystem As System.SystemException
                 Try
