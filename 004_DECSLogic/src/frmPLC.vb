@@ -108,6 +108,10 @@ Public Class frmPLC
         ml_UpdateControls()
     End Sub
 
+    Private Sub frmPLC_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 
 #End Region
 

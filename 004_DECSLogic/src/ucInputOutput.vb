@@ -25,6 +25,10 @@ Public Class ucInputOutput
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
+    Private Sub ucInputOutput_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub ctlLayer_ChangeMe() Handles ctlLayer.ChangeMe
 
         ' Values 0 and 6 are the Input and Output entries added by the Populate methods; they pick
