@@ -16,6 +16,10 @@ Public Class EventLog
 
     End Sub
 
+    Private Sub EventLog_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 #Region " Form Events"
     Private Sub frmEventLog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LoadEvents()

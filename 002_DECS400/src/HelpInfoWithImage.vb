@@ -16,6 +16,10 @@ Public Class HelpInfoWithImage
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
+    Private Sub HelpInfoWithImage_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     Private Sub mnuZoom200_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuZoom200.Click
         Try
             ' Fixed zooms skip the 3000 limit, so 2000 becomes 4000.

@@ -12,6 +12,10 @@ Public Class PCTest
 
     End Sub
 
+    Private Sub PCTest_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 
     ''' <summary>
     ''' WM_CLOSE (0x10) is swallowed and the form is only hidden, so closing the window does not

@@ -26,6 +26,10 @@ Public Class RTMBodePlotForm
 
     End Sub
 
+    Private Sub RTMBodePlotForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     ''' <summary>
     ''' Every handler that reads the results assumes this was set first. The form never creates the
     ''' collection itself.

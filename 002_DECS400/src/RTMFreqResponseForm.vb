@@ -32,6 +32,10 @@ Public Class RTMFreqResponseForm
 
 	End Sub
 
+	Private Sub RTMFreqResponseForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+		RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+	End Sub
+
 	Public ReadOnly Property AutoMinFreq() As Integer
 		Get
 

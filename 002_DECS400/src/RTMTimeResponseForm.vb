@@ -45,6 +45,10 @@ Public Class RTMTimeResponseForm
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
 
+    Private Sub RTMTimeResponseForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
     ''' <summary>
     ''' This is read only during Load, so set it before the form is shown.
     ''' </summary>
