@@ -191,6 +191,7 @@ Public Class AppDataLog
             Else 'If the comm connection type = direct connect.
                 TR = New TrendingDownload
                 TR.ShowDialog(AppScreens.MainMDI)
+                TR.Dispose()
             End If
         Else
             AppUtils.DisplayMessageBox(AppUtilities.MessageCases.CommError, Nothing, Nothing, MLString.ml_string(1422, "Comm is not open."))

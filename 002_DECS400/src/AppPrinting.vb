@@ -132,6 +132,7 @@ Public Class AppPrinting
             'do not print
             readprintflag = True
         End If
+        frmPrintInfo.Dispose()
 
         '======================================================================
         'screen-by-screen

@@ -34,6 +34,10 @@ Public Class ComtradeDownload
 		AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 	End Sub
 
+	Private Sub ComtradeDownload_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+		RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+	End Sub
+
 	Public Sub New(ByRef decsDataHandler As Global.Communications.DECS.IDecsDataHandler, ByVal xModemPort As Global.Communications.XModem.IXModemPort)
 		'
 		' Use this constructor for production

@@ -332,6 +332,7 @@ Public Class DataLogDownload
             MessageBox.Show(msg, MLRuntime.MLString.ml_string(1342, "No Records"), MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         End If
+        RecordDownload.Dispose()
 
     End Sub
 

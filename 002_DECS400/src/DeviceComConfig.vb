@@ -40,6 +40,10 @@ Partial Public Class DeviceComConfig
         'register the handler to the MlRuntime LanguageChanged event.
         AddHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
     End Sub
+
+    Private Sub DeviceComConfig_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
     Private Sub InitDeviceComParameters()
         Dim data As String
         GetComDataFromDevice()

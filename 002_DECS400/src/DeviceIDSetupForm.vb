@@ -296,6 +296,10 @@ Public Class DeviceIDSetupForm
 
     End Sub
 
+    Private Sub DeviceIDSetupForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 #End Region
 
 End Class

@@ -16,6 +16,10 @@ Public Class LogicDefaults
 
     End Sub
 
+    Private Sub LogicDefaults_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 #End Region
 
 #Region "Control Events"

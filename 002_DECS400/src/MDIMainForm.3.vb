@@ -71,6 +71,7 @@ Partial Public Class MDIMainForm
     If Not Me.Validate Then Exit Sub
 
     dialog.ShowDialog(Me)
+    dialog.Dispose()
 
   End Sub
 
@@ -162,6 +163,7 @@ Partial Public Class MDIMainForm
     'Prep Com Port Setup Form
     Dim form As New DeviceComConfig
     form.ShowDialog(Me)
+    form.Dispose()
     form = Nothing
 
   End Sub
@@ -298,6 +300,7 @@ Partial Public Class MDIMainForm
     Dim dialog As New RealTimeClockSetupForm
     AppObjects.AppUtils.FileIO.UpdateLog("Real-Time Clock Setup Thread Created.")
     dialog.ShowDialog(Me)
+    dialog.Dispose()
     dialog = Nothing
     AppObjects.AppUtils.FileIO.UpdateLog("Real-Time Clock Setup Thread Destroyed.")
 
@@ -308,6 +311,7 @@ Partial Public Class MDIMainForm
     Dim dialog As New DeviceIDSetupForm
     AppObjects.AppUtils.FileIO.UpdateLog("Device ID Setup Thread Created.")
     dialog.ShowDialog(Me)
+    dialog.Dispose()
     dialog = Nothing
     AppObjects.AppUtils.FileIO.UpdateLog("Device ID Setup Thread Destroyed.")
 
@@ -385,6 +389,7 @@ Partial Public Class MDIMainForm
 
     Dim frm As New AboutForm
     frm.ShowDialog(Me)
+    frm.Dispose()
     frm = Nothing
 
   End Sub

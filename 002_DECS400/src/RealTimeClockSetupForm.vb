@@ -68,6 +68,10 @@ Public Class RealTimeClockSetupForm
         AddHandler MLRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
 
     End Sub
+
+    Private Sub RealTimeClockSetupForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MLRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
 #End Region
 
     Private Sub uiClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiClose.Click

@@ -39,6 +39,10 @@ Public Class TrendingDownload
 
     End Sub
 
+    Private Sub TrendingDownload_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MlRuntime.MlRuntime.LanguageChanged, AddressOf Me.ml_UpdateControls
+    End Sub
+
 
     Public Sub New(ByRef decsDataHandler As IDecsDataHandler, _
                    xModemPort As IXModemPort)

@@ -14,6 +14,10 @@ Partial Public Class frmPrintHeader
 
     End Sub
 
+    Private Sub frmPrintHeader_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        RemoveHandler MLRuntime.MlRuntime.LanguageChanged, AddressOf ml_UpdateControls
+    End Sub
+
 #Region " Control Actions  "
     Private Sub uiSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles uiSave.Click
         ' Setting DialogResult on a modal dialog ends ShowDialog with OK, and the caller can
