@@ -92,13 +92,14 @@ Public Class CommunicationsTests
                                       replies.Add(CByte(stream.ReadByte()))
                                   End Sub
                 sendAndWait(Block(1, blocks(0), False))
+                sendAndWait(Block(1, blocks(0), False)) ' sent again as if its ACK was lost: ACKed, not kept
                 sendAndWait(Block(2, blocks(1), True))
                 sendAndWait(Block(2, blocks(1), False))
                 sendAndWait(Block(3, blocks(2), False))
                 sendAndWait(New Byte() {EOT})
             End Sub, saved)
         Assert.Equal(AscW("C"c), start)
-        Assert.Equal(New Byte() {ACK, NAK, ACK, ACK, ACK}, replies.ToArray())
+        Assert.Equal(New Byte() {ACK, ACK, NAK, ACK, ACK, ACK}, replies.ToArray())
         Assert.Equal(XModemFileTransfer.TransferStatus.Completed, status)
         Assert.Equal(blocks.SelectMany(Function(b) b).ToArray(), saved)
     End Sub
@@ -129,6 +130,7 @@ Public Class CommunicationsTests
         Dim answers As New Dictionary(Of String, String) From {
             {"access", vbCrLf & "ACCESS=2" & vbCrLf & ">"},
             {"read CFG 1=", vbCrLf & "CFG 1=5" & vbCrLf & ">"},
+            {"read CFG 2=", vbCrLf & "CFG 2=+5" & vbCrLf & ">"},
             {"nonsense", vbCrLf & "?" & vbCrLf}}
         Dim listener As New TcpListener(IPAddress.Loopback, Telnet.DEFAULT_IPPORT)
         listener.Server.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
@@ -167,6 +169,8 @@ Public Class CommunicationsTests
             Dim response As String = ""
             Assert.Equal(DecsASCIIProtocol.SendStatus.SendOK, protocol.SendCommandGetResponse("read CFG 1=", response))
             Assert.Contains("CFG 1=5", response)
+            Assert.Equal(DecsASCIIProtocol.SendStatus.SendOK, protocol.SendCommandGetResponse("read CFG 2=", response))
+            Assert.Contains("CFG 2=+5", response)
             Assert.Equal(DecsASCIIProtocol.SendStatus.Invalid, protocol.SendCommandGetResponse("nonsense", response))
             Assert.Equal(DecsASCIIProtocol.SendStatus.TimeOut, protocol.SendCommandGetResponse("quiet", response, ">", True, 0, 300))
             Assert.Equal("", response)
@@ -175,7 +179,7 @@ Public Class CommunicationsTests
             listener.Stop()
         End Try
         Assert.True(peer.Join(5000))
-        Assert.Equal(New String() {"access", "read CFG 1=", "nonsense", "quiet"}, received.ToArray())
+        Assert.Equal(New String() {"access", "read CFG 1=", "read CFG 2=", "nonsense", "quiet"}, received.ToArray())
     End Sub
 
 End Class

@@ -69,20 +69,22 @@ Public Class DECSLogicTests
         Dim data As New PLCCommandClass
         SaveMapping(data)
         SaveTimer(data, 11)
-        Dim fileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".del")
         Dim fileIO As New AppFileIO
         AddHandler fileIO.LogicFileOpened, AddressOf LogicFileOpened
-        Try
-            Using owner As New Form
-                Assert.StartsWith(AppFileIO.SAVE_RESULTS_SUCCESSFUL, fileIO.SerializeAllData(owner, fileName, data))
-                Dim opened As New PLCCommandClass
-                Assert.StartsWith("Attempt to deserialize successful", fileIO.DeserializeAllData(owner, fileName, opened))
-                Assert.NotSame(data, opened)
-                Assert.Equal(Commands(data), Commands(opened))
-            End Using
-        Finally
-            File.Delete(fileName)
-        End Try
+        For Each ext As String In {".del", ".xml"}
+            Dim fileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ext)
+            Try
+                Using owner As New Form
+                    Assert.StartsWith(AppFileIO.SAVE_RESULTS_SUCCESSFUL, fileIO.SerializeAllData(owner, fileName, data))
+                    Dim opened As New PLCCommandClass
+                    Assert.StartsWith("Attempt to deserialize successful", fileIO.DeserializeAllData(owner, fileName, opened))
+                    Assert.NotSame(data, opened)
+                    Assert.Equal(Commands(data), Commands(opened))
+                End Using
+            Finally
+                File.Delete(fileName)
+            End Try
+        Next
     End Sub
 
     <Fact>
