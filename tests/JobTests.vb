@@ -461,10 +461,12 @@ Public Class JobTests
     Private Sub PidCalculator()
         Dim pid As PID = AppObjects.AppUtils.PID
         Dim fieldType As PID.FieldTypeValues = pid.FieldType
+        Dim opened As Double
         pid.FieldType = PID.FieldTypeValues.Main
         Try
             Answering(Sub() Press(Member(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.GNS)), "btnCalcPID")),
                       OnForm("PIDCalculator", Sub(calculator)
+                                                  opened = CDbl(CType(Member(calculator, "uiKp"), Control).Text)
                                                   CType(Member(calculator, "uiTdo"), ComboBox).SelectedItem = (5).ToString("0.00")
                                                   Press(Member(calculator, "uiApply"))
                                               End Sub), "Yes",
@@ -472,7 +474,8 @@ Public Class JobTests
         Finally
             pid.FieldType = fieldType
         End Try
-        ' Both closed-loop poles at -4 / (Tdo / 8 + 1/2), the lead at a fifth of it.
+        ' Both closed-loop poles at -4 / (Tdo / 8 + 1/2), the lead at a fifth of it; it opens at 2.00.
+        Assert.Equal(-1 - 2 * 2 * (-4 / (2 / 8 + 0.5)), opened, 0.05)
         Dim pole As Double = -4 / (5 / 8 + 0.5)
         Dim kp As DECSLibrary.Setting = Setting("GNS", "27"), ki As DECSLibrary.Setting = Setting("GNS", "28")
         Assert.Equal(-1 - 2 * 5 * pole, CDbl(kp.Current) / CInt(kp.Scale), 0.05)
@@ -654,6 +657,8 @@ Public Class JobTests
             Disconnect(device)
         End Try
         Assert.True(messages.Last().Contains(" was not found."), String.Join(" | ", messages))
+        ' The value read as the MAC address (SG-IP1, the stand-in's DECS400), without the reply's CR.
+        Assert.Equal("DECS400", Setting("SG-IP", "1").Current)
         Dim saved As AppSettingsFile = Nothing
         AppObjects.AppUtils.FileIO.DeserializeAllSettings(file, saved, False, True)
         Assert.Equal(bus.Max, saved.Settings("CFG")("58").Current)
@@ -694,6 +699,22 @@ Public Class JobTests
     End Sub
 
     Private Sub DataLog()
+        ' The Data Log screen's trend period from the device's sample interval (DLG 101, in tenths of
+        ' a second, times 1200 points): 2.0 s shows 40 min; 72.0 s one day and no hour, and stays.
+        Dim screen As Form = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.DATALOG)), Form)
+        Dim rate As DECSLibrary.Setting = Setting("DLG", "101"), interval As String = rate.Current
+        Try
+            rate.Current = "20"
+            AppObjects.AppUtils.DataLog.InitTrendingSampleRate(screen)
+            Assert.Equal(40, CType(Member(screen, "uiTrendMinutes"), ComboBox).SelectedItem)
+            rate.Current = "720"
+            AppObjects.AppUtils.DataLog.InitTrendingSampleRate(screen)
+            Assert.Equal(0, CType(Member(screen, "uiTrendHours"), ComboBox).SelectedIndex)
+            Assert.Equal("720", rate.Current)
+        Finally
+            rate.Current = interval
+            AppObjects.AppUtils.DataLog.UpdateTrendingDuration()
+        End Try
         Dim device As TcpListener = Connect()
         Dim file As String = Path.Combine(_folder, "record")
         Try
@@ -850,7 +871,8 @@ Public Class JobTests
                                         ClickBar(rtm, "btnFreqResponse")
                                         Dim response As RTMFreqResponseForm = CType(Member(rtm, "FRForm"), RTMFreqResponseForm)
                                         CType(Member(response, "uiFRMode"), ComboBox).SelectedIndex = 1
-                                        CType(Member(response, "uiManualFreq"), ComboBox).SelectedItem = Format(10, "0.0")
+                                        Dim frequencies As ComboBox = CType(Member(response, "uiManualFreq"), ComboBox)
+                                        Edit(frequencies, Sub() frequencies.SelectedItem = Format(10, "0.0"))
                                         CType(Member(response, "uiFRTimeDelay"), TextBox).Text = "1"
                                         Dim start As Button = CType(Member(response, "uiStart"), Button)
                                         Press(start)
@@ -870,6 +892,8 @@ Public Class JobTests
         End Try
         Assert.Contains("finished", Assert.Single(messages))
         Assert.Equal("10", frequency)
+        ' The frequency picked in the box is kept as the device's value for it (TST 58, in mHz).
+        Assert.Equal("10000", Setting("TST", "58").Current)
         Assert.Equal(-Math.Atan(2 * Math.PI * 10 * 0.01) * 180 / Math.PI - 0.05, CDbl(phase), 1)
         ' The Bode plot draws the result at its frequency, and its Close closes it.
         Assert.Equal(10, plotted.X)
