@@ -1093,7 +1093,7 @@ Public Class PIDCalculator
     ''' </summary>
     Private Sub PICalculation()
 
-        ' Added for EPIC-2297, this assigns PI constant to Main Exciter
+        ' This assigns PI constant to Main Exciter
 
         Dim Tdo As Single
 
@@ -1130,7 +1130,7 @@ Public Class PIDCalculator
     ''' <remarks></remarks>
     Private Sub PIDCalculation()
 
-        ' Added for Exciter Support (Case: EPIC-2159)
+        ' Exciter support
         ' 2 PID loops, one standard FCR loop and the upper layer loop
         ' Upper layer loop designed as a bilinear delay
         ' followed by a delay and saturation

@@ -257,7 +257,6 @@ Public Class Limiter
             _plotting = False
         End Sub
 
-        '---CR 6801
         Public Sub CalculateInternalCurveParams(ByVal kVarValue As Single, ByVal kVarMax As Single, ByVal group As Group)
 
             ' The generated curve has 152 points. Points 1 to 150 step a factor f from 1.50 down
@@ -268,7 +267,7 @@ Public Class Limiter
             Dim CCAutoY(CurveConstants.AUTO_MAX_POINTS + 1) As Double
             Dim i As Integer
 
-            '<7278> good idea to initialize curve to zeros before starting...
+            'good idea to initialize curve to zeros before starting...
             For i = 0 To 151
                 CCAutoX(i) = 0
                 CCAutoY(i) = 0
@@ -309,8 +308,6 @@ Public Class Limiter
         ''' overwritten in the caller's array.
         ''' </summary>
         Public Function CalculateCustomCurveParams(ByVal points() As UELPoint, ByVal group As Group) As Boolean
-            '------CR 6985
-            '<7547-moved dcls for xdata & ydata up here>
             Dim xdata(6) As Double
             Dim ydata(6) As Double
 
@@ -331,12 +328,9 @@ Public Class Limiter
             ' Pads to five points using the last valid kW with kVAR 0. The check above guarantees
             ' at least two valid points, so numOfValidPoints - 1 is at least 1.
             If (numOfValidPoints < NUM_OF_POINTS) Then
-                '---CR 6037, 6075, & 6320
                 For i1 As Integer = numOfValidPoints To 4
-                    '---CR 5310---Start
                     points(i1).kW = points(numOfValidPoints - 1).kW
                     points(i1).kVAR = 0 'postpone until next power flow start
-                    '---CR 5310---End
                 Next
             End If
 
@@ -344,7 +338,6 @@ Public Class Limiter
             ' then become (0,30), (0,30), (10,25), (20,15), (20,0), (20,0), (20,0).
             Dim finalPoints() As UELPoint = GetFinalPoints(points, numOfValidPoints)
 
-            '----CR 5249
             For i2 As Integer = 0 To 6
                 xdata(i2) = finalPoints(i2).kW
                 ydata(i2) = finalPoints(i2).kVAR
