@@ -206,20 +206,20 @@ Public Class AppDataLog
     ''' <param name="command"></param>
     ''' <remarks></remarks>
     Public Sub ParseData(ByVal data As String, ByVal command As String)
-        Dim strCognitiveData As String
+        Dim strUnicodeData As String
         ' Strips the echoed command (upper case, with its CRLF) and every '>' prompt character
         ' from the reply.
         Dim strData As String = data.Replace(UCase(command & vbCrLf), "").Replace(">", "").Trim
 
         'Translate non-English characters
-        strCognitiveData = AppUtils.ConvertDeviceStringToUnicode(strData)
+        strUnicodeData = AppUtils.ConvertDeviceStringToUnicode(strData)
         'parse entries ready reports.
 
         Select Case command
             ' Only the exact "rr" command lands here. "rr=trig", "rr=stop" and the other "rr="
             ' commands fall to Case Else, where nothing parses them.
             Case DataCommands.REPORT_SUMMARY
-                ParseDataReportSummary(strCognitiveData)
+                ParseDataReportSummary(strUnicodeData)
 
             Case DataCommands.TRENDING_REPORT
                 ' The trend report is kept without the character translation used for the
@@ -237,7 +237,7 @@ Public Class AppDataLog
                 If InStr(data, "Password is required") Then
                     AskUserForPassword(AppScreens.MainMDI, data, command)
                 ElseIf InStr(command, DataCommands.GET_N_RECORD) Then
-                    ParseDataNRecordInfo(command, strCognitiveData)
+                    ParseDataNRecordInfo(command, strUnicodeData)
 
                 ElseIf InStr(command, DataCommands.GET_XMODEM_N_RECORD) Then 'process XMODEM Data Responses
                     ParseDataXModemDownload(data)

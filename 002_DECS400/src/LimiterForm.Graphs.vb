@@ -47,7 +47,7 @@ Partial Public Class LimiterForm
 
     End Sub
 
-    Private Sub takeover1_CursorChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TakeoverOEL1.DragLeave
+    Private Sub TakeoverOEL1_DragLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TakeoverOEL1.DragLeave
 
     End Sub
 

@@ -531,7 +531,7 @@ Partial Public Class MDIMainForm
     ''' This runs on Select, which fires when the File menu is highlighted or opened, not on a
     ''' click.
     ''' </summary>
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Select
+    Private Sub MenuItem1_Select(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Select
         If AppUtils.Control.InvalidData = True Then
             Exit Sub
         End If

@@ -125,7 +125,7 @@ Public Class Meter
             Dim index As Integer
             Dim group As String
             Dim numOfIndexes As Integer
-            Dim carrotCllup As String
+            Dim framing As String
             Dim firmVer As Integer
             Dim ver() As String
 
@@ -175,8 +175,8 @@ Public Class Meter
 
             ' The framing adds 22 hex characters: CR LF (4), the pcmt1 name (10) and CR LF plus
             ' prompt (8).
-            carrotCllup = _CR_LF_HEX & _PCMT1_HEX & _CR_LF_CARROT_SPACE_HEX
-            _TotalLoAChars = CInt(total + carrotCllup.Length)
+            framing = _CR_LF_HEX & _PCMT1_HEX & _CR_LF_CARROT_SPACE_HEX
+            _TotalLoAChars = CInt(total + framing.Length)
         End Sub
 
         Private Sub InitLoBPriorityData()
@@ -184,7 +184,7 @@ Public Class Meter
             Dim i_NumOfIndexes As Integer = 19
             Dim sPT As Integer = 0
             Dim index As Integer
-            Dim carrotCllup As String
+            Dim framing As String
             Dim numOfIndexes As Integer
             Dim firmVer As Integer
             Dim ver() As String
@@ -211,8 +211,8 @@ Public Class Meter
             Next
 
             ' The same 22-character framing as the LoA block, built from the pcmt2 name.
-            carrotCllup = _CR_LF_HEX & _PCMT2_HEX & _CR_LF_CARROT_SPACE_HEX
-            _TotalLoBChars = CInt(sPT + carrotCllup.Length)
+            framing = _CR_LF_HEX & _PCMT2_HEX & _CR_LF_CARROT_SPACE_HEX
+            _TotalLoBChars = CInt(sPT + framing.Length)
         End Sub
 
         Private Sub SendPCMT(ByVal p_Group As Integer)

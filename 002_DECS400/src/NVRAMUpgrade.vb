@@ -309,12 +309,12 @@ Public Class NVRAMUpgrade
                 AppScreens.MainMDI.SendLogicCmdFlag = False
 
                 'Update settings that have "Off On" style to not redlined - issue with NVRAM upgrade
-                Dim LimiterScn As SysConfigForm
+                Dim sysConfigScn As SysConfigForm
 
                 ' If the screen at ScnName(1) is not a SysConfigForm, the CType throws and the
                 ' Catch returns False, even though settings were already written.
-                LimiterScn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
-                LimiterScn.LimiterSettings()
+                sysConfigScn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+                sysConfigScn.LimiterSettings()
                 AppUtils.Special.HandleUELCurveSelectionFromFileOrUpload()
 
             Else

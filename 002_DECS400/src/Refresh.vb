@@ -753,13 +753,13 @@ Public Class Refresh
 
         Private Sub HandleRefreshException(ByVal sender As Object, ByVal ex As Exception)
             Dim sTitle As String = MLString.ml_string(1637, "Shutdown Exception! ==> ") & SettingsUtilities.GetTable(sender) & "." & SettingsUtilities.GetTableNdx(sender)
-            Dim sexMess As String = ex.Message & ControlChars.NewLine & ControlChars.NewLine & ex.StackTrace
+            Dim exMessage As String = ex.Message & ControlChars.NewLine & ControlChars.NewLine & ex.StackTrace
             Dim dr As DialogResult
             ' This modal box is shown from the refresh thread, and the walk stays blocked
             ' until the user answers. The log event below is raised only after the box is
             ' closed.
-            dr = MessageBox.Show(sexMess & vbNewLine & vbNewLine & MLString.ml_string(1947, "Do you want to shutdown the application?  If you choose 'No', the application will attempt to continue running."), sTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Hand)
-            RaiseEvent UpdateLog(sTitle & vbNewLine & sexMess)
+            dr = MessageBox.Show(exMessage & vbNewLine & vbNewLine & MLString.ml_string(1947, "Do you want to shutdown the application?  If you choose 'No', the application will attempt to continue running."), sTitle, MessageBoxButtons.YesNo, MessageBoxIcon.Hand)
+            RaiseEvent UpdateLog(sTitle & vbNewLine & exMessage)
             If dr = Windows.Forms.DialogResult.Yes Then
                 Dim myProc As Process = Process.GetCurrentProcess
                 ' Kill ends the process at once, with no form closing or cleanup.

@@ -114,14 +114,14 @@ Public Class SettingsFileConverter
             filelocation = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData), "NordaLin\DECS400", _LOGIC_DEFAULTS_FILENAME)
         End If
 
-        Dim pdtl As New PLCCommandClass
+        Dim defaultLogic As New PLCCommandClass
         Using defaultsFile As New System.IO.FileStream(filelocation, System.IO.FileMode.Open)
             Dim deserializer As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter()
             ' The file must hold a serialized PLCCommandClass; any other type fails the CType with
             ' InvalidCastException.
-            pdtl = CType(deserializer.Deserialize(defaultsFile), PLCCommandClass)
+            defaultLogic = CType(deserializer.Deserialize(defaultsFile), PLCCommandClass)
         End Using
-        _decs400settings.Logic = pdtl
+        _decs400settings.Logic = defaultLogic
 
     End Sub
     ''' <summary>

@@ -93,7 +93,7 @@ Public Class SpecialCase
 
     Private Function GetSpecial_SPECIAL(ByVal index As Integer, ByVal connected As Boolean) As String
         Dim strScreen As String = ""
-        Dim setupform As String = "SPECIAL"
+        Dim table As String = "SPECIAL"
         Select Case index
             Case 1 ' Rated Output Current (GEN_AMP_SCALE_FACTOR)
                 strScreen = AppUtils.Setpoints.UpdateGenRatedCurrent(connected)
@@ -107,7 +107,7 @@ Public Class SpecialCase
 
     Private Function GetSpecial_SYSCONFIG(ByVal index As Integer, ByVal connected As Boolean, Optional ByVal sender As Object = Nothing) As String
         Dim screen As String = ""
-        Dim setupform As String = "CFG"
+        Dim table As String = "CFG"
         Dim UnitValue As Integer
         Dim scrn As SysConfigForm
         Dim ScreenValue As String
@@ -121,7 +121,7 @@ Public Class SpecialCase
                     ' Stored value over scale, minus one, is the zero-based list position: stored
                     ' 3 with scale 1 shows as 2. SetSpecial_SYSCONFIG adds the scale to the
                     ' position to store it, so with scale 1 position 2 stores 3.
-                    UnitValue = CInt(AppUtils.Settings(setupform)(index).Current / .GetScale(setupform, index))
+                    UnitValue = CInt(AppUtils.Settings(table)(index).Current / .GetScale(table, index))
                     screen = CStr(UnitValue - 1)
                 Case 51 'Rated Frequency
                     ' The stored frequency over scale, as text, must match an item of uiGenFreq
@@ -129,12 +129,12 @@ Public Class SpecialCase
                     ' the data log sample intervals follow a frequency loaded from the device or a
                     ' file.
                     scrn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
-                    ScreenValue = CStr(AppUtils.Settings(setupform)(index).Current / .GetScale(setupform, index))
+                    ScreenValue = CStr(AppUtils.Settings(table)(index).Current / .GetScale(table, index))
                     screen = CStr(scrn.uiGenFreq.Items.IndexOf(ScreenValue))
                     HandleGenFrequency(CDbl(ScreenValue))
                 Case 57 'Field Voltage Isolation Board
                     scrn2 = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
-                    ScreenValue2 = CStr(AppUtils.Settings(setupform)(index).Current / .GetScale(setupform, index))
+                    ScreenValue2 = CStr(AppUtils.Settings(table)(index).Current / .GetScale(table, index))
                     screen = CStr(scrn2.cboFieldVoltIsolation.Items.IndexOf(ScreenValue2))
                 Case Else
                     Return ""
@@ -148,7 +148,7 @@ Public Class SpecialCase
         Dim screen As String = ""
         Dim scrn As SysConfigForm
         Dim ScreenValue As String
-        Dim setupform As String = "UnitStyle"
+        Dim table As String = "UnitStyle"
 
         scrn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
         With AppUtils.AppSettingsUtils
@@ -156,16 +156,16 @@ Public Class SpecialCase
                 Case 0 'PSSEnabled
                     ' Unit style settings hold the item text itself, not a scaled number, so the
                     ' position is found by text; text not in the list gives -1.
-                    ScreenValue = AppUtils.Settings(setupform)(index).Current
+                    ScreenValue = AppUtils.Settings(table)(index).Current
                     screen = CStr(scrn.cboStylePSSEnable.Items.IndexOf(ScreenValue))
                 Case 1 'Power Supply Style
-                    ScreenValue = AppUtils.Settings(setupform)(index).Current
+                    ScreenValue = AppUtils.Settings(table)(index).Current
                     screen = CStr(scrn.cboStylePowerSupply.Items.IndexOf(ScreenValue))
                 Case 2 'CT Style
-                    ScreenValue = AppUtils.Settings(setupform)(index).Current
+                    ScreenValue = AppUtils.Settings(table)(index).Current
                     screen = CStr(scrn.cboStyleCTRating.Items.IndexOf(ScreenValue))
                 Case 3 'Battery Enable
-                    ScreenValue = AppUtils.Settings(setupform)(index).Current
+                    ScreenValue = AppUtils.Settings(table)(index).Current
                     screen = CStr(scrn.cboStyleBatteryEnable.Items.IndexOf(ScreenValue))
                 Case Else 'Voltage Matching
                     Return ""
@@ -176,12 +176,12 @@ Public Class SpecialCase
 
     Private Function GetSpecial_DATALOG(ByVal index As Integer, ByVal connected As Boolean, Optional ByVal sender As Object = Nothing) As String
         Dim screen As String = ""
-        Dim setupform As String = "DLG"
+        Dim table As String = "DLG"
         Dim UnitValue As Integer
         With AppUtils.AppSettingsUtils
             Select Case index
                 Case 8 'Sampling Interval (5, 10, 20, 50, 100, 200, 500 ms)
-                    UnitValue = CInt(AppUtils.Settings(setupform)(index).Current / .GetScale(setupform, index))
+                    UnitValue = CInt(AppUtils.Settings(table)(index).Current / .GetScale(table, index))
                     screen = CStr(UnitValue - 1)
                 Case Else
                     Return ""
@@ -193,11 +193,11 @@ Public Class SpecialCase
     Private Function GetSpecial_EDM(ByVal index As Integer, ByVal connected As Boolean) As String
         Dim screen As String = ""
         Dim scale As String
-        Dim setupform As String
+        Dim table As String
 
         With AppUtils.AppSettingsUtils
-            setupform = "EDM"
-            scale = .GetScale(setupform, index)
+            table = "EDM"
+            scale = .GetScale(table, index)
             Select Case index
                 Case Else
                     Return ""
@@ -208,17 +208,17 @@ Public Class SpecialCase
 
     Private Function GetSpecial_GAIN(ByVal index As Integer, ByVal connected As Boolean) As String
         Dim screen As String = ""
-        Dim setupform As String = "GNS"
+        Dim table As String = "GNS"
         Dim UnitValue As Integer
 
         Select Case index
             Case 26
                 ' 1|10 Second slope mode
-                UnitValue = CInt(AppUtils.Settings(setupform)(index).Current / AppUtils.AppSettingsUtils.GetScale(setupform, index))
+                UnitValue = CInt(AppUtils.Settings(table)(index).Current / AppUtils.AppSettingsUtils.GetScale(table, index))
                 screen = CStr(UnitValue - 1)
             Case 126
                 ' 1|10 Second slope mode
-                UnitValue = CInt(AppUtils.Settings(setupform)(index).Current / AppUtils.AppSettingsUtils.GetScale(setupform, index))
+                UnitValue = CInt(AppUtils.Settings(table)(index).Current / AppUtils.AppSettingsUtils.GetScale(table, index))
                 screen = CStr(UnitValue - 1)
             Case Else
                 Return ""
@@ -231,14 +231,14 @@ Public Class SpecialCase
     ''' </summary>
     Public Function GetSpecial_LOGICTRIG(ByVal index As Integer, ByVal connected As Boolean) As String
         Dim screen As Integer = 0
-        Dim setupform As String = "LGT"
+        Dim table As String = "LGT"
         Select Case index
             Case 5 To 23
                 ' Mode Triggers (includes DLG5 alarm events in the DFR cat)
-                GetModeTriggerValue(index, AppUtils.Settings(setupform)(index).Current, screen, True)
+                GetModeTriggerValue(index, AppUtils.Settings(table)(index).Current, screen, True)
             Case 28
                 ' Mode Triggers - Alarm events
-                GetModeTriggerValue(index, AppUtils.Settings(setupform)(index).Current, screen, True)
+                GetModeTriggerValue(index, AppUtils.Settings(table)(index).Current, screen, True)
             Case Else
                 Return ""
         End Select
@@ -250,7 +250,7 @@ Public Class SpecialCase
     ''' </summary>
     Public Function GetSpecial_LOG_PARAM(ByVal index As Integer, ByVal connected As Boolean) As String
         Dim screen As String = ""
-        Dim setupform As String = "LogParamSelection"
+        Dim table As String = "LogParamSelection"
         Select Case index
             Case Else
                 Dim val As Boolean = AppUtils.DataLog.LevelTrig.GetSelectedValue(index, AppUtils.Settings)
@@ -261,7 +261,7 @@ Public Class SpecialCase
 
     Public Function GetSpecial_TREND_PARAM(ByVal index As Integer, ByVal connected As Boolean) As String
         Dim screen As String = ""
-        Dim setupform As String = "TrendParamSelection"
+        Dim table As String = "TrendParamSelection"
         Select Case index
             Case Else
                 Dim val As Boolean = AppUtils.DataLog.Trending.GetSelectedValue(index, AppUtils.Settings)
@@ -272,16 +272,16 @@ Public Class SpecialCase
 
     Private Function GetSpecial_TST_PARAM(ByVal index As Integer, ByVal connected As Boolean) As String
         Dim screen As String = ""
-        Dim setupform As String = "TST"
+        Dim table As String = "TST"
         Dim tempVal As Integer
         Dim tempVal2 As Integer
         Select Case index
             Case 13, 14, 15, 16
                 ' Dither percent
-                tempVal = CInt(AppUtils.Settings(setupform)(index).Current / AppUtils.AppSettingsUtils.GetScale(setupform, index))
+                tempVal = CInt(AppUtils.Settings(table)(index).Current / AppUtils.AppSettingsUtils.GetScale(table, index))
                 screen = CStr(tempVal - 1)
             Case 58, 82, 83 'Triac Firing Frequency
-                tempVal2 = AppUtils.Settings(setupform)(index).Current
+                tempVal2 = AppUtils.Settings(table)(index).Current
                 ' Stored frequencies not listed here show as position 0, the same as 100.
                 Select Case tempVal2
                     Case 100
@@ -324,15 +324,15 @@ Public Class SpecialCase
     ''' </summary>
     Private Function GetSpecial_MDV(ByVal index As Integer, ByVal connected As Boolean) As String
         Dim screen As String = ""
-        Dim setupform As String = "MDV"
+        Dim table As String = "MDV"
         Dim UnitValue As Integer
         With AppUtils.AppSettingsUtils
             Select Case index
                 Case 11 'Meter driver 1 curve point 5
-                    UnitValue = CInt(AppUtils.Settings(setupform)(index).Current / .GetScale(setupform, index))
+                    UnitValue = CInt(AppUtils.Settings(table)(index).Current / .GetScale(table, index))
                     screen = CStr(UnitValue - 1)
                 Case 21 'Meter driver 2 curve point 5
-                    UnitValue = CInt(AppUtils.Settings(setupform)(index).Current / .GetScale(setupform, index))
+                    UnitValue = CInt(AppUtils.Settings(table)(index).Current / .GetScale(table, index))
                     screen = CStr(UnitValue - 1)
             End Select
         End With

@@ -6,7 +6,7 @@ Public Class Limiter
         Public Delegate Sub UpdateLogEventHandler(ByVal Message As String)
         Public Event UpdateLog As UpdateLogEventHandler
 
-        Public Delegate Sub CalculateCurveParamErrorEventHandler(ByVal MinMaxRation As Single)
+        Public Delegate Sub CalculateCurveParamErrorEventHandler(ByVal MaxMinRatio As Single)
         Public Event CalculateCurveParamError As CalculateCurveParamErrorEventHandler
 
         Public Structure CurveConstants

@@ -146,22 +146,22 @@ Namespace DECS
                 ' "/" is floating-point division, so an odd character count is not truncated.
                 Dim numOfBits As Double = numOfChars / 2 * _NUM_OF_BITS_PER_BYTE
 
-                ' Despite the suffix this value is in seconds; the multiply by 1000 below converts
-                ' it. The rate is fixed at 9600 whatever the link actually runs at.
-                Dim unitStartTimeMs As Double = numOfBits / baudRate
+                ' This value is in seconds; the multiply by 1000 below converts it. The rate is
+                ' fixed at 9600 whatever the link actually runs at.
+                Dim unitStartTime As Double = numOfBits / baudRate
 
                 Const multiplier As Double = 0.4
 
-                Dim unitLastTimeMs As Double = unitStartTimeMs * multiplier
+                Dim unitLastTime As Double = unitStartTime * multiplier
 
                 ' For any nonzero start time this ratio is always 1 / 0.4 * 1.5 = 3.75, so the
                 ' result is the transfer time times 3.75. For zero characters it is 0/0 (NaN), the
                 ' conversion below overflows, and the catch returns 750 ms.
-                Dim utilSpreadMultiplier As Double = unitStartTimeMs / unitLastTimeMs * 1.5
+                Dim utilSpreadMultiplier As Double = unitStartTime / unitLastTime * 1.5
 
                 ' Worked numbers: GetWaitTime(2000) gives 10000 bits, 1.0417 s, times 3.75 and
                 ' 1000, about 3906 ms. GetWaitTime(6) gives 30 bits, 0.003125 s, about 12 ms.
-                waitTime = CInt(unitStartTimeMs * utilSpreadMultiplier * 1000)
+                waitTime = CInt(unitStartTime * utilSpreadMultiplier * 1000)
 
             Catch ex As Exception
                 RaiseEvent AddExceptionToLog(ex, True)
