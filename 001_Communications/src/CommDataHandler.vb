@@ -149,7 +149,7 @@ Public Class CommDataHandler
         Select Case connMethod
             Case Communications.ICommunicationPort.ConnectionMethod.Telnet, Communications.ICommunicationPort.ConnectionMethod.Ethernet
                 ' create a new instance of the telnet client object
-                _port = New Communications.Telnet(ipAddress, 2101)
+                _port = New Communications.Telnet(ipAddress, Communications.Telnet.DEFAULT_IPPORT)
             Case Communications.ICommunicationPort.ConnectionMethod.SerialRS232
                 _port = New Communications.RS232(False, comPort, baudRate)
             Case Communications.ICommunicationPort.ConnectionMethod.Modem

@@ -39,7 +39,7 @@ Public Class ChangePasswordForm
         If Me.uiNewPassword.Text.Length > _MAX_CHARS Then 'Verify that no more than 6 characters were entered
             Beep()
             'Inform user of error
-            Me.uiNewPassword.Text = Me.uiNewPassword.Text.Substring(0, 6)
+            Me.uiNewPassword.Text = Me.uiNewPassword.Text.Substring(0, _MAX_CHARS)
             ' %0 becomes _MAX_CHARS, giving "Maximum of 6 characters allowed for passwords."
             Dim errorMsg As String = AppObjects.AppUtils.Substitute(MLString.ml_string(1323, "Maximum of %0 characters allowed for passwords."), New Object() {_MAX_CHARS})
             MessageBox.Show(errorMsg, _INVALID_PASSWORD, MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -123,7 +123,7 @@ Public Class ChangePasswordForm
         If Me.uiRetypedNewPassword.Text.Length > _MAX_CHARS Then 'Verify that no more than 6 characters were entered
             Beep()
             'Inform user of error
-            Me.uiRetypedNewPassword.Text = Me.uiRetypedNewPassword.Text.Substring(0, 6)
+            Me.uiRetypedNewPassword.Text = Me.uiRetypedNewPassword.Text.Substring(0, _MAX_CHARS)
             Dim errorMsg As String = AppObjects.AppUtils.Substitute(MLString.ml_string(1323, "Maximum of %0 characters allowed for passwords."), New Object() {_MAX_CHARS})
             MessageBox.Show(errorMsg, _INVALID_PASSWORD, MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If

@@ -405,7 +405,7 @@ LEAVE_SUB:
         UpdateWaitBox(True, DATA_LIMITS_TOTAL + If(CInt(tokens(4)) > 4, 3, 0) + If(CInt(tokens(4)) > 7, 4, 0))
 
         ' Process IN Buffer gates.
-        For inc = 1 To 66
+        For inc = 1 To LogicDataLimits.IN_BUFFER
             ' Any failed item aborts the whole pass and returns False. Items already stored in
             ' _logicData stay there.
             If Not ProcessLayer0Item(inc, read, preCmd, postCmd) Then Return False
@@ -452,7 +452,7 @@ LEAVE_SUB:
             For gate = 1 To 5
                 Select Case gate
                     Case 1 To 4
-                        For element = 1 To 16
+                        For element = 1 To LogicDataLimits.GATE_X_ELEMENT
                             ' The reference digit is 3 for gates 1 to 4 (elements 1 to 16) and
                             ' for gate 5 elements 1 and 2. It is 4 for gate 5 elements 1 to 3
                             ' and 11 to 13. For example, layer 2, gate 5, reference 4, element

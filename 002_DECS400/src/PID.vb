@@ -277,7 +277,7 @@ Public Class PID
         End If
 
         ' verify option number is within range
-        If gainOption > 20 Then
+        If gainOption > PIDTableSize Then
             Exit Sub
         End If
 

@@ -655,17 +655,17 @@ Public Class Setpoints
 		' Each pair is cross-linked. The max-limit setting's Min becomes the min-limit's current
 		' value, and the min-limit's Max becomes the max-limit's current value, so the two limits
 		' cannot cross. CLng rounds both.
-		MinimumValueValidated(77, 81)
-		MaximumValueValidated(77, 81)
+		MinimumValueValidated(DataParams.AVR_MIN_NDX, DataParams.AVR_MAX_NDX)
+		MaximumValueValidated(DataParams.AVR_MIN_NDX, DataParams.AVR_MAX_NDX)
 
-		MinimumValueValidated(76, 80)
-		MaximumValueValidated(76, 80)
+		MinimumValueValidated(DataParams.FCR_MIN_NDX, DataParams.FCR_MAX_NDX)
+		MaximumValueValidated(DataParams.FCR_MIN_NDX, DataParams.FCR_MAX_NDX)
 
-		MinimumValueValidated(102, 103)
-		MaximumValueValidated(102, 103)
+		MinimumValueValidated(DataParams.FVR_MIN_NDX, DataParams.FVR_MAX_NDX)
+		MaximumValueValidated(DataParams.FVR_MIN_NDX, DataParams.FVR_MAX_NDX)
 
-		MinimumValueValidated(78, 82)
-		MaximumValueValidated(78, 82)
+		MinimumValueValidated(DataParams.VAR_MIN_NDX, DataParams.VAR_MAX_NDX)
+		MaximumValueValidated(DataParams.VAR_MIN_NDX, DataParams.VAR_MAX_NDX)
 	End Sub
 
 #End Region

@@ -9,8 +9,8 @@ Imports System.Xml.Serialization
 ''' <remarks></remarks>
 Public Class UserConfiguration
     ''' <summary>
-    ''' Only the initial capacity; AddFileToList uses a literal 5 and Settings.filenameList has five
-    ''' slots, so all three must stay in step.
+    ''' The number of recent files kept; Settings.filenameList has five slots, so the two must stay
+    ''' in step.
     ''' </summary>
     Private Const QUEUE_SIZE As Integer = 5
     Private Const _USER_CONFIG_FILENAME As String = "\Decs400 UserConfigSettings.xml"
@@ -60,7 +60,7 @@ Public Class UserConfiguration
         ' A file that is already listed moves to the newest position instead of appearing twice.
         If _filenameQueue.Contains(filename) Then RemoveFilenameFromQ(filename)
         ' Drops the oldest entry so the list never exceeds five.
-        If _filenameQueue.Count >= 5 Then _filenameQueue.Dequeue()
+        If _filenameQueue.Count >= QUEUE_SIZE Then _filenameQueue.Dequeue()
         _filenameQueue.Enqueue(filename)
     End Sub
 
@@ -118,7 +118,7 @@ Public Class UserConfiguration
         ' find out how many files in list to add to file name queue.
         fileNameIndex = 0
         _filenameQueue.Clear()
-        Do While fileNameIndex < 5
+        Do While fileNameIndex < QUEUE_SIZE
             ' Loading stops at the first empty slot, so any entries after a gap are ignored.
             If _settings.filenameList(fileNameIndex) <> "" Then
                 _filenameQueue.Enqueue(_settings.filenameList(fileNameIndex))

@@ -268,14 +268,14 @@ Public Class Limiter
             Dim i As Integer
 
             'good idea to initialize curve to zeros before starting...
-            For i = 0 To 151
+            For i = 0 To CurveConstants.AUTO_MAX_POINTS + 1
                 CCAutoX(i) = 0
                 CCAutoY(i) = 0
             Next
 
             CCAutoX(0) = kVarValue
 
-            For i = 1 To 150
+            For i = 1 To CurveConstants.AUTO_MAX_POINTS
                 CCAutoX(i) = kVarMax * CSng((CurveConstants.AUTO_MAX_POINTS - (i - 1)) / 100)
                 Dim x As Single = kVarValue * CSng((CurveConstants.AUTO_MAX_POINTS - (i - 1)) / 100) '-- y = mx + b (b set to zero)
                 ' A kVarValue of 0 would make the ratio 0/0, so the curve stays flat at zero

@@ -221,7 +221,7 @@ Namespace DECS
 
                     _discoveryController.Initialize(ICommunicationPort.ConnectionMethod.Telnet, _
                                                     False, _
-                                                    CInt(2101).ToString, _
+                                                    Telnet.DEFAULT_IPPORT.ToString, _
                                                     _expectedModelName, _
                                                     "BASLER_DEVICE_DISCOVERY", _
                                                     "BASLER_DEVICE_REPLY")
