@@ -752,7 +752,7 @@ Public Class AppDataLog
 
         AppScreens.MainMDI.ClearStatusBar()
         'Refresh the screen
-        AppUtils.RefreshScreen(7)
+        AppUtils.RefreshScreen(Screens.Index.DATALOG)
     End Sub
 
     Public Shared Sub ReadAllLogParams()
@@ -769,7 +769,7 @@ Public Class AppDataLog
 
         AppScreens.MainMDI.ClearStatusBar()
         'Refresh the screen
-        AppUtils.RefreshScreen(7)
+        AppUtils.RefreshScreen(Screens.Index.DATALOG)
     End Sub
 
     Public Sub InitTrendingSampleRate(ByRef sender As Form)
@@ -841,7 +841,7 @@ Public Class AppDataLog
     ''' <remarks></remarks>
     Public Shared Sub RefreshTrendingDurationControls()
         ' Screen 7 must be the DataLogForm, or this cast fails.
-        Dim screen As DataLogForm = CType(AppScreens.r(AppScreens.ScnName(7)), DataLogForm)
+        Dim screen As DataLogForm = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.DATALOG)), DataLogForm)
 
         With AppUtils.DataLog.Trending
             ' Marks the selections below as made by code. UpdateTrendingSampleRate checks this
@@ -987,7 +987,7 @@ Public Class AppDataLog
     End Sub
 
     Private Sub TrendSelectionsRemainingChanged_Handler() Handles Trending.SelectionsRemainingChanged
-        Dim screen As DataLogForm = CType(AppScreens.r(AppScreens.ScnName(7)), DataLogForm)
+        Dim screen As DataLogForm = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.DATALOG)), DataLogForm)
     End Sub
 
 #Region "DataLog Trigger Subroutines"

@@ -9,7 +9,7 @@ Public Class AppLimiter
     Public Sub RefreshAllGraphs()
 
         ' Screen name 4 must resolve to the LimiterForm, or the cast fails.
-        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(4)), LimiterForm)
+        With CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.LIMITERS)), LimiterForm)
 
             ' Both OEL groups and both UEL groups are replotted so every chart on the screen
             ' reflects the current settings.
@@ -1494,7 +1494,7 @@ Public Class AppLimiter
 
             Dim uelCurve As DECSLibrary.Limiter.UEL.CurveOptions
             Dim i As Integer
-            Dim limiterScreen As LimiterForm = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(4)), LimiterForm)
+            Dim limiterScreen As LimiterForm = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.LIMITERS)), LimiterForm)
             Dim flagEnableControl(4) As Boolean
             ' This is actually the count of pairs left enabled: 1 unless the curve is Custom, then
             ' 3 or 5 depending on the three-point check box.

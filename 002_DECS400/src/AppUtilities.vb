@@ -247,7 +247,7 @@ Public Class AppUtilities
         AppObjects.AppScreens.MainMDI.InitScreenButtons()
 
         ' Initializations are done; we should now switch to the primary screen, the PC screen.
-        CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(1)), Form).BringToFront()
+        CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.CFG)), Form).BringToFront()
 
         ' Version controls are refreshed last, once all screens holding them exist.
         BuildInfo.RefreshVersionControls()

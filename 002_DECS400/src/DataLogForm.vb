@@ -457,7 +457,7 @@ Partial Public Class DataLogForm
 
         ' Repaints after the selected-params arrays are rebuilt, so the reloaded combos show the
         ' stored selections.
-        AppScreens.RefreshScreen(7)
+        AppScreens.RefreshScreen(Screens.Index.DATALOG)
 
     End Sub
 

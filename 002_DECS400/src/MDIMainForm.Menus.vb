@@ -703,7 +703,7 @@ Partial Public Class MDIMainForm
         AppObjects.AppUtils.RefreshScreen(-1)
 
         'Set limiters after reading file
-        Dim form As SysConfigForm = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(1)), SysConfigForm)
+        Dim form As SysConfigForm = CType(AppObjects.AppScreens.r(AppObjects.AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
         ' Both the online and offline paths reach this. It assumes the first registered screen is
         ' a SysConfigForm; any other type fails the cast and is reported as an open error.
         form.LimiterSettings()

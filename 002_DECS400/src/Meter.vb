@@ -744,7 +744,7 @@ Public Class Meter
         Private Sub RefreshOperatingControls()
             Try
                 AppUtils.Operating.RefreshUnitMode()
-                AppUtils.Operating.RefreshControlMode(CBool(AppScreens.r(AppScreens.ScnName(8))))
+                AppUtils.Operating.RefreshControlMode(CBool(AppScreens.r(AppScreens.ScnName(Screens.Index.METER))))
             Catch ex As Exception
                 UpdateTestWindow("RefreshOperatingControls" & ex.Message, "")
             End Try

@@ -20,7 +20,7 @@ Public Class MeterDrivers
     ''' without sending.
     ''' </summary>
     Public Sub UpdateParamList()
-        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
         AppUtils.MeterDrivers.UpdateParamList(theScreen.uiMeterDriver1Param, Driver.One)
         AppUtils.MeterDrivers.UpdateParamList(theScreen.uiMeterDriver2Param, Driver.Two)
     End Sub
@@ -197,7 +197,7 @@ Public Class MeterDrivers
     ''' <param name="refreshControls">True (default) to refresh the controls after validating the input</param>
     ''' <remarks></remarks>
     Public Sub UpdateAllMinMax(Optional ByVal sendValues As Boolean = True, Optional ByVal refreshControls As Boolean = True, Optional ByVal resetToDefaults As Boolean = False)
-        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
 
         ' The list position plus one is the parameter number. With no selection (-1), parameter 0
         ' is looked up.
@@ -315,7 +315,7 @@ Public Class MeterDrivers
     End Sub
 
     Private Sub RefreshMinMaxControls(ByVal driver As Driver)
-        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
         Dim indexMax As String = ""
         Dim indexMin As String = ""
         Dim theScale As Integer
@@ -415,7 +415,7 @@ Public Class MeterDrivers
     Public Sub UpdateDriver1ParamsAndMinMaxValues(ByVal minValue As String, ByVal maxValue As String)
         Dim theScale As Integer = AppUtils.Settings(TABLE)(Index.Param1).Scale
         Dim theParam1 As Integer = CInt(AppUtils.Settings(TABLE)(Index.Param1).Current) / theScale
-        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
         theScreen.uiMeterDriver1Param.SelectedIndex = theParam1 - 1
         ' The "0" passed for the unused side has no effect on the setting.
         UpdateValues(CStr(theParam1), Driver.One, CStr(Index.Min1), True, minValue, "0")
@@ -427,7 +427,7 @@ Public Class MeterDrivers
     Public Sub UpdateDriver2ParamsAndMinMaxValues(ByVal minValue As String, ByVal maxValue As String)
         Dim theScale As Integer = AppUtils.Settings(TABLE)(Index.Param2).Scale
         Dim theParam2 As Integer = CInt(AppUtils.Settings(TABLE)(Index.Param2).Current) / theScale
-        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+        Dim theScreen As SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
         theScreen.uiMeterDriver2Param.SelectedIndex = theParam2 - 1
         UpdateValues(CStr(theParam2), Driver.Two, CStr(Index.Min2), True, minValue, "0")
         UpdateValues(CStr(theParam2), Driver.Two, CStr(Index.Max2), False, "0", maxValue)

@@ -313,7 +313,7 @@ Public Class NVRAMUpgrade
 
                 ' If the screen at ScnName(1) is not a SysConfigForm, the CType throws and the
                 ' Catch returns False, even though settings were already written.
-                sysConfigScn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+                sysConfigScn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
                 sysConfigScn.LimiterSettings()
                 AppUtils.Special.HandleUELCurveSelectionFromFileOrUpload()
 

@@ -385,7 +385,7 @@ Public Class Operating
         End If
 
         If (result = DialogResult.Yes) Then
-            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
             Dim btnUnitMode As Button = frm.btnUnitMode
             ' The button stays disabled until RefreshUnitMode sees the mode change, or until its
             ' eleven-refresh count runs out.
@@ -449,7 +449,7 @@ Public Class Operating
             With AppUtils.AppSettingsUtils
                 Dim unitModeStatus As Integer = .GetCurrent(_GROUP, CStr(DataParams.UNIT_MODE_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.UNIT_MODE_STATUS_NDX))
 
-                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                 With frm
                     Dim ledUnitModeStop As CalnoVex.led = .ledUnitStop
                     Dim ledUnitModeStart As CalnoVex.led = .ledUnitStart
@@ -545,7 +545,7 @@ Public Class Operating
         ' dividing by the scale, so the caller must pass a scaled value. The device receives a
         ' toggle, not the selection itself.
         If p_UserSelection <> CurrentControlMode Then
-            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
             Dim cboControlMode As CalnoVex.CustomComboBox = frm.cboControlMode
             ' The combo stays disabled until RefreshControlMode sees the status change, or until
             ' eleven unchanged refreshes have passed.
@@ -561,7 +561,7 @@ Public Class Operating
         Dim CurrentControlMode As Integer = AppUtils.AppSettingsUtils.GetCurrent(_GROUP, CStr(DataParams.CONTROL_MODE_NDX))
         Dim CurrentControlModeStatus As Integer = AppUtils.AppSettingsUtils.GetCurrent(_GROUP, CStr(DataParams.CONTROL_MODE_STATUS_NDX))
         If p_UserSelection <> CurrentControlModeStatus Then
-            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
             AppUtils.Comm.EditSetting(_GROUP, CStr(DataParams.CONTROL_MODE_NDX), CStr(CurrentControlMode), CStr(p_UserSelection))
         End If
     End Sub
@@ -574,7 +574,7 @@ Public Class Operating
         ' The comparison uses the read-back mode, and the edit is sent with the current write
         ' value as the old value.
         If p_UserSelection <> CurrentOpModeRead Then
-            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
             AppUtils.Comm.EditSetting(_GROUP, CStr(DataParams.OPERATING_MODE_NDX), CStr(CurrentOpMode), CStr(p_UserSelection))
         End If
     End Sub
@@ -586,7 +586,7 @@ Public Class Operating
         Try
             With AppUtils.AppSettingsUtils
                 Dim controlModeStatus As Integer = .GetCurrent(_GROUP, CStr(DataParams.CONTROL_MODE_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.CONTROL_MODE_STATUS_NDX))
-                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                 Dim cboControlMode As ComboBox = frm.cboControlMode
                 Dim ledControlManual As CalnoVex.led = frm.ledControlManual
                 Dim ledControlAVR As CalnoVex.led = frm.ledControlAVR
@@ -679,7 +679,7 @@ Public Class Operating
         With AppUtils.AppSettingsUtils
             Dim CurrentManualMode As Integer = AppUtils.AppSettingsUtils.GetCurrent(_GROUP, CStr(DataParams.MANUAL_MODE_STATUS_NDX))
             If p_UserSelection <> CurrentManualMode Then
-                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                 Dim cboManualMode As CalnoVex.CustomComboBox = frm.cboManualMode
                 SetEnable(cboManualMode, False)
                 DoToggle(AppScreens.MainMDI, DataParams.MANUAL_MODE_NDX, True)
@@ -706,7 +706,7 @@ Public Class Operating
         ' The comparison uses the stored status as stored, so userSelection must already be
         ' scaled.
         If userSelection <> CurrentEnableMode Then
-            Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+            Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
             DoToggle(AppScreens.MainMDI, DataParams.INT_TRACKING_NDX, True)
         End If
     End Sub
@@ -717,8 +717,8 @@ Public Class Operating
             With AppUtils.AppSettingsUtils
                 Dim internalMode As Integer = .GetCurrent(_GROUP, CStr(DataParams.INT_TRACKING_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.INT_TRACKING_STATUS_NDX))
 
-                Dim frmSysConfig As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
-                Dim frmMeter As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                Dim frmSysConfig As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
+                Dim frmMeter As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                 Dim cb As CalnoVex.ToggleCheckBox = frmSysConfig.uiInternalTracking
                 Dim lbl As Label = frmMeter.uiInternalTracking
                 If Not AppUtils.Comm.IsConnected Then
@@ -776,7 +776,7 @@ Public Class Operating
 
         Dim CurrentEnableMode As Integer = AppUtils.AppSettingsUtils.GetCurrent(_GROUP, CStr(DataParams.EXT_TRACKING_STATUS_NDX))
         If p_UserSelection <> CurrentEnableMode Then
-            Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+            Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
             DoToggle(AppScreens.MainMDI, DataParams.EXT_TRACKING_NDX, True)
         End If
     End Sub
@@ -787,8 +787,8 @@ Public Class Operating
             With AppUtils.AppSettingsUtils
                 Dim extMode As Integer = .GetCurrent(_GROUP, CStr(DataParams.EXT_TRACKING_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.EXT_TRACKING_STATUS_NDX))
 
-                Dim frmSysConfig As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
-                Dim frmMeter As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                Dim frmSysConfig As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
+                Dim frmMeter As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                 Dim cb As CalnoVex.ToggleCheckBox = frmSysConfig.uiExternalTracking
                 Dim lbl As Label = frmMeter.uiExternalTracking
                 If Not AppUtils.Comm.IsConnected Then
@@ -848,7 +848,7 @@ Public Class Operating
             With AppUtils.AppSettingsUtils
                 Dim OpMode As Integer = .GetCurrent(_GROUP, CStr(DataParams.OPERATING_MODE_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.OPERATING_MODE_STATUS_NDX))
 
-                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                 Dim ledOperatingModeOff As CalnoVex.led = frm.ledOperatingOff
                 Dim ledOperatingModePF As CalnoVex.led = frm.ledOperatingPF
                 Dim ledOperatingModeVAR As CalnoVex.led = frm.ledOperatingVAR
@@ -921,7 +921,7 @@ Public Class Operating
                     Dim manualModeStatus As Integer
                     With AppUtils.AppSettingsUtils
                         manualModeStatus = .GetCurrent(_GROUP, CStr(DataParams.MANUAL_MODE_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.MANUAL_MODE_STATUS_NDX))
-                        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                         Dim cboManualMode As ComboBox = frm.cboManualMode
                         Dim ledManualControlModeFCR As CalnoVex.led = frm.ledControlFCR
                         Dim ledManualControlModeFVR As CalnoVex.led = frm.ledControlFVR
@@ -989,7 +989,7 @@ Public Class Operating
                 With AppUtils.AppSettingsUtils
                     Dim manualModeStatus As Integer = .GetCurrent(_GROUP, CStr(DataParams.MANUAL_MODE_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.MANUAL_MODE_STATUS_NDX))
 
-                    Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                    Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                     Dim cboManualMode As ComboBox = frm.cboManualMode
                     Dim ledManualControlModeFCR As CalnoVex.led = frm.ledControlFCR
                     Dim ledManualControlModeFVR As CalnoVex.led = frm.ledControlFVR
@@ -1045,7 +1045,7 @@ Public Class Operating
     End Sub
 
     Private Sub RefreshOperatingControl(ByVal p_Status As Integer)
-        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
         Dim cboOperatingMode As ComboBox = frm.cboOperatingMode
 
         With AppUtils.AppSettingsUtils
@@ -1059,14 +1059,14 @@ Public Class Operating
     End Sub
 
     Public Sub PrePosition1(ByRef sender As Object)
-        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
         Dim btnPrePosition1 As Button = frm.btnPrePosition1
         btnPrePosition1.Enabled = False
         DoToggle(sender, DataParams.PREPOSITION1_NDX, True)
     End Sub
 
     Public Sub PrePosition2(ByRef sender As Object)
-        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
         Dim btnPrePosition2 As Button = frm.btnPrePosition2
         btnPrePosition2.Enabled = False
         DoToggle(sender, DataParams.PREPOSITION2_NDX, True)
@@ -1075,7 +1075,7 @@ Public Class Operating
     ' Invoke required or not, refresh Preposition readings and controls.
     Public Sub RefreshPrePosition()
         Try
-            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+            Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
             Dim ledPrePosition1 As CalnoVex.led = frm.ledPrePosition1
             Dim ledPrePosition2 As CalnoVex.led = frm.ledPrePosition2
             Dim btnPrePosition1 As Button = frm.btnPrePosition1
@@ -1284,7 +1284,7 @@ Public Class Operating
 
     ' Refresh Limiter inputs configuration with measured parameter.
     Private Sub RefreshLimiterControls(ByVal p_LimiterStatus As Integer)
-        Dim frm As DECS400.LimiterForm = AppScreens.r(AppScreens.ScnName(4))
+        Dim frm As DECS400.LimiterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.LIMITERS))
 
         With AppUtils.AppSettingsUtils
             ' Any nonzero raw value counts as enabled; no scaling is applied.
@@ -1334,7 +1334,7 @@ Public Class Operating
                 End Select
                 Dim value As Integer = .GetCurrent(_GROUP, CStr(DataParams.DROOP_NDX)) / .GetScale(_GROUP, CStr(DataParams.DROOP_NDX))
 
-                Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+                Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
                 Dim chk As CalnoVex.CustomCheckBox = frm.CustomCheckBox1
                 If p_RefreshControl Then
                     ' The setting value is used directly as a CheckState: 0 means unchecked and 1
@@ -1360,7 +1360,7 @@ Public Class Operating
                 Dim LineDropStatus As Integer = .GetCurrent(_GROUP, CStr(DataParams.LINE_DROP_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.LINE_DROP_STATUS_NDX))
                 Dim value As Integer = .GetCurrent(_GROUP, CStr(DataParams.LINE_DROP_NDX)) / .GetScale(_GROUP, CStr(DataParams.LINE_DROP_NDX))
 
-                Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+                Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
                 Dim chk As CalnoVex.CustomCheckBox = frm.CustomCheckBox2
                 Select Case LineDropStatus
                     Case 0
@@ -1406,7 +1406,7 @@ Public Class Operating
                 End Select
                 Dim value As Integer = .GetCurrent(_GROUP, CStr(DataParams.CROSS_CURRENT_NDX)) / .GetScale(_GROUP, CStr(DataParams.CROSS_CURRENT_NDX))
 
-                Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+                Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
                 Dim chk As CalnoVex.CustomCheckBox = frm.CustomCheckBox3
                 If p_RefreshControl Then
                     chk.CheckState = value
@@ -1430,7 +1430,7 @@ Public Class Operating
                 Dim VoltageMatchingStatus As Integer = .GetCurrent(_GROUP, CStr(DataParams.VOLTAGE_MATCHING_STATUS_NDX)) / .GetScale(_GROUP, CStr(DataParams.VOLTAGE_MATCHING_STATUS_NDX))
                 Dim enable As Integer = .GetCurrent(_GROUP, CStr(DataParams.VOLTAGE_MATCHING_NDX)) / .GetScale(_GROUP, CStr(DataParams.VOLTAGE_MATCHING_NDX))
 
-                Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(1))
+                Dim frm As DECS400.SysConfigForm = AppScreens.r(AppScreens.ScnName(Screens.Index.CFG))
                 Dim chk As System.Windows.Forms.CheckBox = frm.chkVoltageMatchingEnable
                 If Not AppUtils.Comm.IsConnected Then
                     _VoltageMatching = _OFFLINE_MESSAGE
@@ -1498,7 +1498,7 @@ Public Class Operating
                 ' online and offline.
                 Dim value As Integer = .GetCurrent(_FRONT_PANEL, CStr(DataParams.PSS_STATUS_NDX)) / .GetScale(_FRONT_PANEL, CStr(DataParams.PSS_STATUS_NDX))
 
-                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+                Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
                 Dim lbl As Label = frm.uiPssStatus
                 If Not AppUtils.Comm.IsConnected Then
                     _pssStatus = _OFFLINE_MESSAGE
@@ -1807,7 +1807,7 @@ Public Class Operating
     ''' is set directly, so this must run on the UI thread.
     ''' </summary>
     Private Sub HandleStepResponseMode()
-        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(8))
+        Dim frm As DECS400.MeterForm = AppScreens.r(AppScreens.ScnName(Screens.Index.METER))
 
         With frm
             Select Case _stepResponseMode

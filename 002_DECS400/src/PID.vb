@@ -308,7 +308,7 @@ Public Class PID
         End Select
 
         ' update the Kp, Ki, and Kd screen fields
-        RaiseEvent RefreshScreen(3)
+        RaiseEvent RefreshScreen(Screens.Index.GNS)
 
         AppObjects.AppUtils.DoDelay(AppObjects.AppScreens.MainMDI, 1000)
 
@@ -373,7 +373,7 @@ Public Class PID
             If AppObjects.AppUtils.Comm.IsConnected Then
                 ' set screen status bar to empty
                 AppObjects.AppScreens.MainMDI.ClearStatusBar()
-                RaiseEvent RefreshScreen(3)
+                RaiseEvent RefreshScreen(Screens.Index.GNS)
                 AppObjects.AppUtils.DoDelay(AppObjects.AppScreens.MainMDI, 1000)
             End If
         End Try
@@ -452,7 +452,7 @@ Public Class PID
                               ByVal kiPreValue As String, ByVal kdPreValue As String)
 
         ' update the Kp, Ki, and Kd screen fields
-        RaiseEvent RefreshScreen(3)
+        RaiseEvent RefreshScreen(Screens.Index.GNS)
     End Sub
 
     ' -----------------------------------------------------------------------------
@@ -515,7 +515,7 @@ Public Class PID
         End With
 
         ' update the Kp, Ki, & Kd screen fields
-        RaiseEvent RefreshScreen(3)
+        RaiseEvent RefreshScreen(Screens.Index.GNS)
 
         ' set screen status bar to empty
         AppObjects.AppScreens.MainMDI.ClearStatusBar()

@@ -285,7 +285,7 @@ Partial Public Class PssForm
 
         ' The screen registered under ScnName(1) must be a SysConfigForm, or CType throws
         ' InvalidCastException; if it is Nothing, the sensing lookups throw instead.
-        Dim sysConfig As SysConfigForm = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+        Dim sysConfig As SysConfigForm = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
 
         ' CDbl throws if either sensing setting is not numeric. And/Or do not short-circuit, so
         ' both settings are always read. The checkbox is disabled only when the style code has PSS
@@ -304,7 +304,7 @@ Partial Public Class PssForm
     Handles backgroundWorker1.RunWorkerCompleted
 
 
-        Dim sysConfig As SysConfigForm = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+        Dim sysConfig As SysConfigForm = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
 
         ' This compares the raw text to "0", so "0.0" or "00" count as non-zero here, while the
         ' TaskCompleted handler converts with CDbl and treats them as zero.

@@ -89,10 +89,10 @@ Public Class Screens
       If _screenCompatibility < 3 Then
         ' The pre-CC3 form replaces the gain screen under the same key, so lookups by ScnName(3)
         ' and ActiveGainScreen both reach the replacement.
-        Dim tmpGNS As GainForm = CType(r.Item(ScnName(3)), GainForm)
+        Dim tmpGNS As GainForm = CType(r.Item(ScnName(Index.GNS)), GainForm)
         tmpGNS.Visible = False
-        r.Remove(ScnName(3)) 'this actually calls the gain screen dispose sub
-        r.Add(pGainForm, ScnName(3))
+        r.Remove(ScnName(Index.GNS)) 'this actually calls the gain screen dispose sub
+        r.Add(pGainForm, ScnName(Index.GNS))
         pGainForm.MdiParent = CType(AppObjects.AppScreens.MainMDI, System.Windows.Forms.Form)
         ActiveGainScreen = pGainForm
       End If
@@ -127,9 +127,9 @@ Public Class Screens
         PSS.InitControlsByCC()
 
         'refresh the screens
-        RefreshScreen(4) 'Limiters
-        RefreshScreen(2) 'SetAdjust
-        RefreshScreen(6) 'PSS
+        RefreshScreen(Index.LIMITERS) 'Limiters
+        RefreshScreen(Index.SETADJUST) 'SetAdjust
+        RefreshScreen(Index.PSS) 'PSS
 
       End If
 
@@ -253,26 +253,26 @@ Public Class Screens
 
     ' Placeholder, so that the screen numbers start at 1 like Index.
     ScnName(0) = "<<NULL>>"
-    ScnName(1) = CFG.Name
-    ScnName(2) = SetAdjust.Name
-    ScnName(3) = GNS.Name
-    ScnName(4) = Limiters.Name
-    ScnName(5) = Protection.Name
-    ScnName(6) = PSS.Name
-    ScnName(7) = DataLog.Name
-    ScnName(8) = Meter.Name
-    ScnName(9) = RTM.Name
+    ScnName(Index.CFG) = CFG.Name
+    ScnName(Index.SETADJUST) = SetAdjust.Name
+    ScnName(Index.GNS) = GNS.Name
+    ScnName(Index.LIMITERS) = Limiters.Name
+    ScnName(Index.PRT) = Protection.Name
+    ScnName(Index.PSS) = PSS.Name
+    ScnName(Index.DATALOG) = DataLog.Name
+    ScnName(Index.METER) = Meter.Name
+    ScnName(Index.RTM) = RTM.Name
 
     ' Form Names serve as keys, so they must be unique.
-    r.Add(CFG, ScnName(1))
-    r.Add(SetAdjust, ScnName(2))
-    r.Add(GNS, ScnName(3))
-    r.Add(Limiters, ScnName(4))
-    r.Add(Protection, ScnName(5))
-    r.Add(PSS, ScnName(6))
-    r.Add(DataLog, ScnName(7))
-    r.Add(Meter, ScnName(8))
-    r.Add(RTM, ScnName(9))
+    r.Add(CFG, ScnName(Index.CFG))
+    r.Add(SetAdjust, ScnName(Index.SETADJUST))
+    r.Add(GNS, ScnName(Index.GNS))
+    r.Add(Limiters, ScnName(Index.LIMITERS))
+    r.Add(Protection, ScnName(Index.PRT))
+    r.Add(PSS, ScnName(Index.PSS))
+    r.Add(DataLog, ScnName(Index.DATALOG))
+    r.Add(Meter, ScnName(Index.METER))
+    r.Add(RTM, ScnName(Index.RTM))
 
     'set the active gain screen
     ActiveGainScreen = GNS

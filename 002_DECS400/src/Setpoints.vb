@@ -525,7 +525,7 @@ Public Class Setpoints
 		If (Not ReadingOnly) Then
 			AppObjects.AppScreens.MainMDI.ClearStatusBar()
 			UpdateAllSetpointRanges()
-			RaiseEvent RefreshScreen(2)
+			RaiseEvent RefreshScreen(Screens.Index.SETADJUST)
 		End If
 
 	End Sub		' ReadAllSetpoints
@@ -623,14 +623,14 @@ Public Class Setpoints
 				UpdateAllSetpointRanges()
 				UpdatePrimaryVarLimiter()		' update VAR limiter setpoint range
 				UpdateSecondaryVarLimiter()		' update VAR limiter setpoint range
-				RaiseEvent RefreshScreen(2)
-				RaiseEvent RefreshScreen(4)
+				RaiseEvent RefreshScreen(Screens.Index.SETADJUST)
+				RaiseEvent RefreshScreen(Screens.Index.LIMITERS)
 			End If
 
 			' need to update the metering screen that gets these values from application MetersUtils Params.RatedVA and Params.RateW
 			UpdateGenRatedCurrent(AppObjects.AppUtils.Comm.IsConnected)
 			UpdateGenRatedW(AppObjects.AppUtils.Comm.IsConnected)
-			RaiseEvent RefreshScreen(1)
+			RaiseEvent RefreshScreen(Screens.Index.CFG)
 			' update the status bar
 			AppObjects.AppUtils.UpdateStatusBar(sender, "", "")
 		End If

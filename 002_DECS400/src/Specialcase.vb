@@ -128,12 +128,12 @@ Public Class SpecialCase
                     ' exactly, or the position is -1. HandleGenFrequency runs on every read, so
                     ' the data log sample intervals follow a frequency loaded from the device or a
                     ' file.
-                    scrn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+                    scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
                     ScreenValue = CStr(AppUtils.Settings(table)(index).Current / .GetScale(table, index))
                     screen = CStr(scrn.uiGenFreq.Items.IndexOf(ScreenValue))
                     HandleGenFrequency(CDbl(ScreenValue))
                 Case 57 'Field Voltage Isolation Board
-                    scrn2 = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+                    scrn2 = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
                     ScreenValue2 = CStr(AppUtils.Settings(table)(index).Current / .GetScale(table, index))
                     screen = CStr(scrn2.cboFieldVoltIsolation.Items.IndexOf(ScreenValue2))
                 Case Else
@@ -150,7 +150,7 @@ Public Class SpecialCase
         Dim ScreenValue As String
         Dim table As String = "UnitStyle"
 
-        scrn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+        scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
         With AppUtils.AppSettingsUtils
             Select Case index
                 Case 0 'PSSEnabled
@@ -409,7 +409,7 @@ Public Class SpecialCase
                     UnitValue = CInt(value + .GetScale(table, index))
                     .SetCurrent(table, index, UnitValue)
                 Case 51 'Rated Frequency
-                    scrn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+                    scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
                     scale = .GetScale(table, index)
                     ' value / scale picks the list position, and the item text there is the
                     ' frequency stored back, times scale. A position outside the list throws
@@ -419,7 +419,7 @@ Public Class SpecialCase
                     .SetCurrent(table, index, ScreenValue * scale)
                     HandleGenFrequency(ScreenValue)
                 Case 57 'Field Voltage Isolation Board
-                    scrn2 = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+                    scrn2 = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
                     scale2 = .GetScale(table, index)
                     ' Same lookup as rated frequency, without the data log update.
                     ScreenValue2 = CInt(value / scale2)
@@ -547,7 +547,7 @@ Public Class SpecialCase
         Dim scrn As SysConfigForm
         Dim ScreenValue As String
 
-        scrn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+        scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
         With AppUtils.AppSettingsUtils
             Select Case index
                 Case 0 'PSSEnabled
@@ -686,7 +686,7 @@ Public Class SpecialCase
     ''' </summary>
     Public Sub SysConfigDataChanged(ByVal index As Integer)
         Dim scrn As SysConfigForm
-        scrn = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+        scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
 
         Select Case index
             Case 63    'Rated kVA value
@@ -851,8 +851,8 @@ Public Class SpecialCase
         Dim scrnSystem As SysConfigForm
         Dim scrnPss As PssForm
 
-        scrnSystem = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
-        scrnPss = CType(AppScreens.r(AppScreens.ScnName(6)), PssForm)
+        scrnSystem = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
+        scrnPss = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.PSS)), PssForm)
         Select Case selectedIndex
             Case 0 'Single CT-Self Powered
                 scrnSystem.cboCTSelection.Enabled = False
@@ -879,8 +879,8 @@ Public Class SpecialCase
         Dim scrnSystem As SysConfigForm
         Dim scrnPss As PssForm
 
-        scrnSystem = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
-        scrnPss = CType(AppScreens.r(AppScreens.ScnName(6)), PssForm)
+        scrnSystem = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
+        scrnPss = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.PSS)), PssForm)
         Select Case selectedIndex
             Case 0 'Single phase Volt Sense
                 If AppUtils.UnitStyleCodes.PSSEnabled Then
@@ -905,7 +905,7 @@ Public Class SpecialCase
         Dim scrnProt As Protection
 
         Try
-            scrnSystem = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+            scrnSystem = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
             scrnProt = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.PRT)), Protection)
             With scrnSystem
                 Select Case fieldType
@@ -935,7 +935,7 @@ Public Class SpecialCase
     ''' </summary>
     Public Sub HandleGenRatedkVA()
         Dim scrnLim As LimiterForm
-        scrnLim = CType(AppScreens.r(AppScreens.ScnName(4)), LimiterForm)
+        scrnLim = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.LIMITERS)), LimiterForm)
 
         scrnLim.UEL.UpdateMaxValues()
     End Sub
@@ -1047,7 +1047,7 @@ Public Class SpecialCase
 
     Public Sub HandleUELCurveSelectionFromFileOrUpload()
         Dim scrn As LimiterForm
-        scrn = CType(AppScreens.r(AppScreens.ScnName(4)), LimiterForm)
+        scrn = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.LIMITERS)), LimiterForm)
 
         ' A set flag selects the 5-point curve and is then cleared, so the next load shows the
         ' 3-point curve unless the flag is raised again first.
@@ -1108,7 +1108,7 @@ Public Class SpecialCase
 
         AppUtils.MeterDrivers.UpdateDriver1ParamsAndMinMaxValues(meter1str, meter1max)
         AppUtils.MeterDrivers.UpdateDriver2ParamsAndMinMaxValues(meter2str, meter2max)
-        AppUtils.RefreshScreen(1)
+        AppUtils.RefreshScreen(Screens.Index.CFG)
         Return result
     End Function
 
@@ -1123,7 +1123,7 @@ Public Class SpecialCase
         Dim scrnVal As Integer
         Dim unitVal As Integer
 
-        scrnSystem = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+        scrnSystem = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
         scrnIntTrk = scrnSystem.uiInternalTracking
         With AppUtils.AppSettingsUtils
             unitVal = CInt(.GetCurrent(table, 46) / .GetScale(table, 46))
@@ -1155,7 +1155,7 @@ Public Class SpecialCase
         Dim scrnVal As Integer
         Dim unitVal As Integer
 
-        scrnSystem = CType(AppScreens.r(AppScreens.ScnName(1)), SysConfigForm)
+        scrnSystem = CType(AppScreens.r(AppScreens.ScnName(Screens.Index.CFG)), SysConfigForm)
         scrnExtTrk = scrnSystem.uiExternalTracking
         With AppUtils.AppSettingsUtils
             unitVal = CInt(.GetCurrent(table, 47) / .GetScale(table, 47))
