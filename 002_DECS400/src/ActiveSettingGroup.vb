@@ -131,7 +131,7 @@ Public Class ActiveSettingGroup
 
     'Filter based on the firmware version
     If AppUtils.Comm.IsConnected = True Then
-      firmware = AppUtils.Settings.Item("FIRMWARE").Item(2).Current.Split(CChar("."))
+      firmware = AppUtils.Settings.Item("FIRMWARE").Item(2).Current.Split("."c)
       ' Older firmware is detected from the fifth dot-separated field of the firmware string.
       ' Below build 8 only the first seven groups (indexes 0 to 6) are shown, which drops VARL at
       ' index 7.
@@ -164,7 +164,7 @@ Public Class ActiveSettingGroup
 
     'Filter based on the firmware version
     If AppUtils.Comm.IsConnected = True Then
-      firmware = AppUtils.Settings.Item("FIRMWARE").Item(2).Current.Split(CChar("."))
+      firmware = AppUtils.Settings.Item("FIRMWARE").Item(2).Current.Split("."c)
       version = CInt(firmware(4))
       If version < 8 Then
         count = lastBuildNumber
@@ -203,7 +203,7 @@ Public Class ActiveSettingGroup
       'Filter based on the firmware version
       count = AppUtils.Settings(TABLE).Count
       If connectionState = True Then
-        firmware = AppUtils.Settings.Item("FIRMWARE").Item(2).Current.Split(CChar("."))
+        firmware = AppUtils.Settings.Item("FIRMWARE").Item(2).Current.Split("."c)
         version = CInt(firmware(4))
         If version < 8 Then
           count = lastBuildNumber

@@ -154,7 +154,7 @@ Public Class AppPrinting
                 Else
                     maxLineWidth = 60
                 End If
-                Dim aseparator() As Char = New Char(0) {CChar(":")}
+                Dim aseparator() As Char = New Char(0) {":"c}
                 Dim astringencoded() As String
                 Dim arightText As Integer
                 Dim arighttext_string As String

@@ -97,10 +97,10 @@ Partial Public Class CommEthernet
     ' Setup default values
     '
     Private Sub SetViewDefaultUserValues()
-        uiIPAddress1.Text = CStr(0)
-        uiIPAddress2.Text = CStr(0)
-        uiIPAddress3.Text = CStr(0)
-        uiIPAddress4.Text = CStr(0)
+        uiIPAddress1.Text = "0"
+        uiIPAddress2.Text = "0"
+        uiIPAddress3.Text = "0"
+        uiIPAddress4.Text = "0"
 
         uiIPPort.Text = DEFAULT_CONNECTION_IPPORT
         uiIPPort.ReadOnly = True

@@ -780,7 +780,7 @@ Partial Public Class DataLogForm
                     ' in progress, the box is toggled back below. That raises this handler again
                     ' through the unchecked branch, which sends the disable command and stores 0,
                     ' so the device ends with trending off.
-                    AppUtils.AppSettingsUtils.SetCurrent("DLG", CStr(13), 100)
+                    AppUtils.AppSettingsUtils.SetCurrent("DLG", "13", 100)
                     AppUtils.UpdateStatusBar(sender, "", "")
 
                     ' InStr returns the match position, and any nonzero position counts as True.
@@ -800,7 +800,7 @@ Partial Public Class DataLogForm
                 ' Unlike the enable branch, this always sends the command, even when the stored
                 ' value is already 0.
                 AppUtils.Comm.SendCommandGetResponse("epc DLG 13=0", returnedText, ">", False, 0, -1, False, True)
-                AppUtils.AppSettingsUtils.SetCurrent("DLG", CStr(13), 0)
+                AppUtils.AppSettingsUtils.SetCurrent("DLG", "13", 0)
                 AppUtils.UpdateStatusBar(sender, "", "")
             End If
         End If
@@ -853,7 +853,7 @@ Partial Public Class DataLogForm
                     unit = ""
                 End If
 
-                If BuildInfo.CCCheckOk(AppUtils.Settings.Item("FIRMWARE").Item(CStr(2)).Current, AppUtils.Settings.Item(table).Item(i.ToString).CCField) = True Then
+                If BuildInfo.CCCheckOk(AppUtils.Settings.Item("FIRMWARE").Item("2").Current, AppUtils.Settings.Item(table).Item(i.ToString).CCField) = True Then
                     ctl.Items.Add(descr & " " & unit)
                 End If
 

@@ -65,8 +65,8 @@ Partial Public Class DeviceComConfig
 
         sbin = ""
 
-        AppUtils.Comm.ReadSetting(AppScreens.MainMDI, "NET", CStr(10), False, False)
-        _tcp_val = AppUtils.Settings("NET")(CStr(10)).Current
+        AppUtils.Comm.ReadSetting(AppScreens.MainMDI, "NET", "10", False, False)
+        _tcp_val = AppUtils.Settings("NET")("10").Current
         stmp = Hex(_tcp_val)
         ' Hex gives one digit for values below 16, so a leading zero keeps the flag at the same
         ' position. For example, 5 becomes "05" rather than "5".
@@ -160,7 +160,7 @@ Partial Public Class DeviceComConfig
         txtCom2TimeDelay.Text = _com2TimeDelay
     End Sub
     Public Sub InitControlsByCC()
-        Dim firmware_rev As String = AppUtils.Settings("FIRMWARE")(CStr(2)).Current
+        Dim firmware_rev As String = AppUtils.Settings("FIRMWARE")("2").Current
         Dim stmp() As String
 
         stmp = firmware_rev.Split(".")
@@ -223,15 +223,15 @@ Partial Public Class DeviceComConfig
                 ' Only reached when the box differs from what ReadTCP found, so adding 64 sets a
                 ' clear flag and subtracting clears a set one. For example, 3 becomes 67 and goes
                 ' back to 3.
-                strvalue = AppUtils.Settings("NET")(CStr(10)).Current + 64
-                comm.EditSetting("NET", CStr(10), "", strvalue, True, False)
+                strvalue = AppUtils.Settings("NET")("10").Current + 64
+                comm.EditSetting("NET", "10", "", strvalue, True, False)
                 AppUtils.UpdateStatusBar(sender, "", "")
-                AppUtils.Settings("NET")(CStr(10)).Current = strvalue
+                AppUtils.Settings("NET")("10").Current = strvalue
             Else
-                strvalue = AppUtils.Settings("NET")(CStr(10)).Current - 64
-                comm.EditSetting("NET", CStr(10), "", strvalue, True, False)
+                strvalue = AppUtils.Settings("NET")("10").Current - 64
+                comm.EditSetting("NET", "10", "", strvalue, True, False)
                 AppUtils.UpdateStatusBar(sender, "", "")
-                AppUtils.Settings("NET")(CStr(10)).Current = strvalue
+                AppUtils.Settings("NET")("10").Current = strvalue
 
             End If
             ' Only sent when the NET setting was edited.

@@ -15,23 +15,23 @@ Public Class Factory
 
             ' 38 settings in five index ranges: 1-12, 101-106, 151-162, 201-204 and 700-703.
             For i As Integer = 1 To 12
-                InitSetting(i, "Calibration Bias Values", TABLE, CStr(0), newGroup)
+                InitSetting(i, "Calibration Bias Values", TABLE, "0", newGroup)
             Next
 
             For i As Integer = 101 To 106
-                InitSetting(i, "Calibration Angles", TABLE, CStr(0), newGroup)
+                InitSetting(i, "Calibration Angles", TABLE, "0", newGroup)
             Next
 
             For i As Integer = 151 To 162
-                InitSetting(i, "Calibration Gains", TABLE, CStr(0), newGroup)
+                InitSetting(i, "Calibration Gains", TABLE, "0", newGroup)
             Next
 
             For i As Integer = 201 To 204
-                InitSetting(i, "Calibration Meter Driver Parameters", TABLE, CStr(0), newGroup)
+                InitSetting(i, "Calibration Meter Driver Parameters", TABLE, "0", newGroup)
             Next
 
             For i As Integer = 700 To 703
-                InitSetting(i, "Calibration Style Options", TABLE, CStr(0), newGroup)
+                InitSetting(i, "Calibration Style Options", TABLE, "0", newGroup)
             Next
 
             ' The new group is fully built before this point, so an exception while building

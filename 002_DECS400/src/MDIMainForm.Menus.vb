@@ -688,7 +688,7 @@ Partial Public Class MDIMainForm
 
           ' This runs only after EditAllSettings, so the firmware value read here is the one
           ' loaded from the file.
-          ver = AppObjects.AppUtils.Settings("FIRMWARE").Item(2).Current.Split(CChar("."))
+          ver = AppObjects.AppUtils.Settings("FIRMWARE").Item(2).Current.Split("."c)
           ' The FIRMWARE setting's current value must have at least five dot-separated fields. Its
           ' fifth field decides whether the extra PLC edit is sent. Fewer fields throw here, and
           ' the outer handler reports that as an open error.
@@ -881,7 +881,7 @@ Partial Public Class MDIMainForm
         ' _screenPath comes from TreeNode.FullPath, so the tree's PathSeparator must be "|". With
         ' any other separator the path does not split, pathList(1) throws, and the error is only
         ' logged.
-        Dim searchDelimiter() As Char = {CType("|", Char)}
+        Dim searchDelimiter() As Char = {"|"c}
 
         'Display the correct tab
         Dim pathList() As String = _screenPath.Split(searchDelimiter)

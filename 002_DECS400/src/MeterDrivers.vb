@@ -40,7 +40,7 @@ Public Class MeterDrivers
             ' The parameter table is keyed from 1, hence paramIndex + 1.
             For paramIndex As Integer = 0 To theSettings.Count - 1
                 ' Entries that fail the firmware check are left out of the list.
-                If (BuildInfo.CCCheckOk(AppUtils.Settings("FIRMWARE")(CStr(2)).Current, theSettings(paramIndex + 1).CCField)) Then
+                If (BuildInfo.CCCheckOk(AppUtils.Settings("FIRMWARE")("2").Current, theSettings(paramIndex + 1).CCField)) Then
 
                     theStep = theSettings(paramIndex + 1).BestcomsUnit
                     theUnit = AppUtils.AppSettingsUtils.GetDescription(PARAM_TABLE, paramIndex + 1)
@@ -100,7 +100,7 @@ Public Class MeterDrivers
             paramList.Items.Clear()
 
             For paramIndex As Integer = 0 To theSettings.Count - 1
-                If (BuildInfo.CCCheckOk(AppUtils.Settings("FIRMWARE")(CStr(2)).Current, theSettings(paramIndex + 1).CCField)) Then
+                If (BuildInfo.CCCheckOk(AppUtils.Settings("FIRMWARE")("2").Current, theSettings(paramIndex + 1).CCField)) Then
 
                     theStep = theSettings(paramIndex + 1).BestcomsUnit
                     theUnit = AppUtils.AppSettingsUtils.GetDescription(PARAM_TABLE, paramIndex + 1)

@@ -239,7 +239,7 @@ Public Class MeterForm
     Private Sub cboControlMode_SelectionChangeCommitted(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboControlMode.SelectionChangeCommitted
         Try
             With AppObjects.AppUtils
-                If .Comm.IsConnected AndAlso CInt(.Settings("FIRMWARE")(CStr(2)).Current.Split("."c)(4)) > 3 Then
+                If .Comm.IsConnected AndAlso CInt(.Settings("FIRMWARE")("2").Current.Split("."c)(4)) > 3 Then
                     .Operating.ControlMode_CC4(sender)
                 Else
                     .Operating.ControlMode(sender)

@@ -633,7 +633,7 @@ Public Class Operating
                 ' The rev level is the fifth dot-separated field of firmware setting 2. If there
                 ' are fewer than five fields, an exception is thrown and logged, and the rest of
                 ' the refresh is skipped.
-                Dim myFirmware As String() = AppUtils.Settings.Item("FIRMWARE").Item(CStr(2)).Current.Split(CChar("."))
+                Dim myFirmware As String() = AppUtils.Settings.Item("FIRMWARE").Item("2").Current.Split("."c)
                 Dim revLevel As Integer = CInt(myFirmware(4))
                 ' This assignment is direct rather than through SetCboSelectedIndex, so this path
                 ' must run on the UI thread.
@@ -915,7 +915,7 @@ Public Class Operating
             ' On firmware with rev level 3 or lower, nothing in this method runs while connected,
             ' and _ManualMode keeps its last value.
             If AppUtils.Comm.IsConnected Then
-                firmwareMajorVersion = AppUtils.Settings.Item("FIRMWARE").Item(CStr(2)).Current.Split(CChar("."))
+                firmwareMajorVersion = AppUtils.Settings.Item("FIRMWARE").Item("2").Current.Split("."c)
                 revLevel = CInt(firmwareMajorVersion(4))
                 If revLevel > 3 Then
                     Dim manualModeStatus As Integer
@@ -1736,7 +1736,7 @@ Public Class Operating
             Exit Sub
         End If
 
-        Dim firmwareMajorVersion() As String = AppUtils.Settings.Item("FIRMWARE").Item(CStr(2)).Current.Split(CChar("."))
+        Dim firmwareMajorVersion() As String = AppUtils.Settings.Item("FIRMWARE").Item("2").Current.Split("."c)
         Dim revLevel As Integer = CInt(firmwareMajorVersion(4))
 
         If revLevel > 3 Then

@@ -98,36 +98,36 @@ Partial Public Class PoleRatioCalculator
 
     Private Sub RefreshPoleRatioControlValue()
         'Get formating for control
-        Dim prFormat As String = AppUtils.AppSettingsUtils.GetFormat("EDM", CStr(31))
+        Dim prFormat As String = AppUtils.AppSettingsUtils.GetFormat("EDM", "31")
         ' The scale must be numeric text for CInt. For example, a scaled ratio of 350 with a
         ' scale of 100 displays as 3.5.
-        Dim prScale As String = AppUtils.AppSettingsUtils.GetScale("EDM", CStr(31))
+        Dim prScale As String = AppUtils.AppSettingsUtils.GetScale("EDM", "31")
         'Format pole ratio before displaying on calculator
         Me.uiPoleRatio.Text = Format(Me._poleRatioUtils.ScaledPoleRatio / CInt(prScale), prFormat)
     End Sub
 
     Private Sub RefreshExciterPolesControlValue()
         'Get formating for control
-        Dim exFormat As String = AppUtils.AppSettingsUtils.GetFormat("EDM", CStr(2))
+        Dim exFormat As String = AppUtils.AppSettingsUtils.GetFormat("EDM", "2")
         'Format exciter pole setting before displaying on calculator
         Me.uiExciterPoles.Text = Format(Me._poleRatioUtils.ExcPoles, exFormat)
     End Sub
 
     Private Sub RefreshGeneratorPolesControlValue()
         'Get formating for control
-        Dim gpFormat As String = AppUtils.AppSettingsUtils.GetFormat("EDM", CStr(1))
+        Dim gpFormat As String = AppUtils.AppSettingsUtils.GetFormat("EDM", "1")
         'Format generator pole setting before displaying on calculator
         Me.uiGeneratorPoles.Text = Format(Me._poleRatioUtils.GenPoles, gpFormat)
     End Sub
 
     Private Sub ApplyCalculatedPoleRatio()
-        Dim prFormat As String = AppUtils.AppSettingsUtils.GetFormat("EDM", CStr(31))
+        Dim prFormat As String = AppUtils.AppSettingsUtils.GetFormat("EDM", "31")
         Dim refObj As Refresh.RefreshMethods
-        Dim prScale As String = AppUtils.AppSettingsUtils.GetScale("EDM", CStr(31))
+        Dim prScale As String = AppUtils.AppSettingsUtils.GetScale("EDM", "31")
 
         'The last pole ratio (that was either entered or calculated) is available and stored in the CurrentSettings file as it was set by the user or Logic
         'Update the pole rating settings to logic settings file then send to Logic
-        AppUtils.AppSettingsUtils.SetCurrent("EDM", CStr(31), Me._poleRatioUtils.ScaledPoleRatio)
+        AppUtils.AppSettingsUtils.SetCurrent("EDM", "31", Me._poleRatioUtils.ScaledPoleRatio)
         ' CSng throws if the parent's pole ratio text is empty or not numeric. In that case
         ' nothing after this line runs.
         Me._poleRatioUtils.SendPoleRatio(Me._poleRatioUtils.ScaledPoleRatio, CSng(Me._parentForm.uiPoleRatioEdit.Text))

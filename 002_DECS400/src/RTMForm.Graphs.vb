@@ -18,7 +18,7 @@ Partial Public Class RTMForm
 
         Dim Sep(0) As Char
         GetFRTestResult = New FRTestResultType
-        Sep(0) = CType(";", Char)
+        Sep(0) = ";"c
 
         'Trim up the response
         Response = Response.Replace(" ", "")

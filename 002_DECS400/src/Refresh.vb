@@ -673,7 +673,7 @@ Public Class Refresh
                 ' Refreshes only when the firmware setting passes CCCheckOk for this setting's
                 ' CCField and the control is already enabled. A control disabled by the Else
                 ' branch is never re-enabled by this path.
-                If BuildInfo.CCCheckOk(AppUtils.Settings("FIRMWARE")(CStr(2)).Current, AppUtils.Settings(table)(tableNdx).CCField) And (ctl.Enabled) Then
+                If BuildInfo.CCCheckOk(AppUtils.Settings("FIRMWARE")("2").Current, AppUtils.Settings(table)(tableNdx).CCField) And (ctl.Enabled) Then
                     RefreshValues(ctl)
                 Else
                     Me.SetEnable(ctl, False)

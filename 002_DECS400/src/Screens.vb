@@ -82,7 +82,7 @@ Public Class Screens
 
       ' The fifth dot-separated field of the firmware string is the compatibility level, e.g.
       ' "1.2.3.4.7" gives 7. Fewer than five fields, or a non-numeric fifth field, throws.
-      Dim parse As String() = AppObjects.AppUtils.Settings.Item("FIRMWARE").Item(CStr(2)).Current.Split(".")
+      Dim parse As String() = AppObjects.AppUtils.Settings.Item("FIRMWARE").Item("2").Current.Split(".")
       _screenCompatibility = CInt(parse(4))
 
       'swap the gain screen if necessary

@@ -269,7 +269,7 @@ Partial Public Class SettingsAdjustForm
         With VoltsPerHz
             ' The format is fetched on every refresh, so a changed display format takes effect on
             ' the next event.
-            Dim fmt As String = AppUtils.AppSettingsUtils.GetFormat("STP", CStr(24))
+            Dim fmt As String = AppUtils.AppSettingsUtils.GetFormat("STP", "24")
             ' Only the high limit is redrawn here. The low and time limiter boxes are not touched
             ' by this event.
             uiVoltsHzHighLimiter.Text = Format(.GetHighValue(True), fmt)

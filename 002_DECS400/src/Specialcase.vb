@@ -807,7 +807,7 @@ Public Class SpecialCase
                         valueTo = valueFrom
                     End If
                     'Force timer setting to change, if needed, as a result of change in index 8
-                    AppUtils.Control.PreValue = CStr(0)
+                    AppUtils.Control.PreValue = "0"
                 End If
             Case Else
                 If fromUnitValue = True Then

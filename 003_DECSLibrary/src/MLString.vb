@@ -31,7 +31,7 @@ Module MLString
         ' An empty Params runs no pass. Each pass sees earlier replacements, so an inserted value
         ' containing "%N" is replaced again.
         For N = LBound(Params) To UBound(Params)
-            FormatString = Replace(FormatString, "%" & CStr(N), CType(Params(N), String))
+            FormatString = Replace(FormatString, "%" & CStr(N), Params(N))
         Next
         Substitute = FormatString
     End Function

@@ -21,8 +21,8 @@ Public Class Timer
         ' Starts with no mode chosen and both timers at 0, which passes validation.
         cboMode.SelectedIndex = -1
         cboMode.Text = ml_string(130, "Select..")
-        txtT1.Text = CStr(0)
-        txtT2.Text = CStr(0)
+        txtT1.Text = "0"
+        txtT2.Text = "0"
     End Sub
 
     ''' <summary>
