@@ -403,12 +403,9 @@ Public Class AppSettingsUtilities
         Try
             If (AppObjects.AppUtils.SettingsUtils.IsXMLTable(table)) Then
 
-                Dim cultureName As String = System.Windows.Forms.Application.CurrentCulture.EnglishName
                 Dim currentUICultureInfo As CultureInfo = Thread.CurrentThread.CurrentUICulture
-                Dim currentCultureInfo As CultureInfo = Thread.CurrentThread.CurrentCulture
 
-                Dim CurrentValue As String = DBStringRes.GetString(table + "-" + index, currentUICultureInfo)
-                Return CurrentValue
+                Return DBStringRes.GetString(table + "-" + index, currentUICultureInfo)
             Else
                 Return AppObjects.AppUtils.Settings(table)(index).Description
             End If
@@ -630,8 +627,7 @@ Public Class AppSettingsUtilities
 
     Public Function GetBESTCOMSUnit(ByVal sender As Object) As String
         Try
-            Dim bestcomsunit As String = GetBESTCOMSUnit(GetTable(sender), GetTableNdx(sender))
-            Return bestcomsunit
+            Return GetBESTCOMSUnit(GetTable(sender), GetTableNdx(sender))
         Catch ex As Exception
             AppObjects.AppUtils.FileIO.UpdateLog("   ==> " + ex.Message + ControlChars.NewLine + ex.StackTrace, "")
             Return ErrorMsg
@@ -640,8 +636,7 @@ Public Class AppSettingsUtilities
 
     Public Function GetBESTCOMSUnit(ByVal table As String, ByVal index As String) As String
         Try
-            Dim bestcomsunit As String = AppObjects.AppUtils.Settings(table)(index).BestcomsUnit
-            Return bestcomsunit
+            Return AppObjects.AppUtils.Settings(table)(index).BestcomsUnit
         Catch ex As Exception
             AppObjects.AppUtils.FileIO.UpdateLog("   ==> " + ex.Message + ControlChars.NewLine + ex.StackTrace, "")
             Return ErrorMsg
