@@ -50,8 +50,9 @@ Public Class MainWindow
     End Sub
 
     ' Without pump, the calling thread only waits: under Mono every thread that lets messages run
-    ' reads the one X connection's events, and a graph that scrolls (the RTM window's) waits in
-    ' XplatUIX11.ScrollWindow for an event that the other thread may have taken, for ever.
+    ' reads the one X connection's events, and a graph or tree that scrolls (the RTM window's, the
+    ' explorer tree) waits in XplatUIX11.ScrollWindow for an event that the other thread may have
+    ' taken, for ever.
     Public Sub Run(ByVal job As Action, Optional ByVal pump As Boolean = True)
         Dim result As IAsyncResult = Main.BeginInvoke(job)
         If pump Then MainWindow.Pump(Function() result.AsyncWaitHandle.WaitOne(5))
@@ -214,7 +215,7 @@ Public Class JobTests
     ' Job 2: the screen buttons, the explorer tree and the View and Window menus.
     <JobFact>
     Public Sub NavigateShowsScreensByButtonAndTreeAndHidesThemByTheMenus()
-        _window.Run(AddressOf Navigate)
+        _window.Run(AddressOf Navigate, False)
     End Sub
 
     Private Sub Navigate()
