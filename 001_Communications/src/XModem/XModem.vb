@@ -189,7 +189,8 @@ Namespace XModem
                     ' expectedSeq and passes Check. A repeat of the previous packet is acknowledged
                     ' again without being kept. Otherwise the NAK asks for a resend and
                     ' expectedSeq stays unchanged.
-                    If (packetComplete AndAlso (xbuff(1) = CByte(Not (xbuff(2)))) AndAlso (xbuff(1) = expectedSeq) AndAlso Check(crcEnabled, xbuff, 3, packetSize)) Then
+                    Dim seqValid As Boolean = packetComplete AndAlso (xbuff(1) = CByte(Not (xbuff(2))))
+                    If (seqValid AndAlso (xbuff(1) = expectedSeq) AndAlso Check(crcEnabled, xbuff, 3, packetSize)) Then
                         ' got valid packet.
                         result.Write(xbuff, 3, packetSize)
                         _port.WriteByte(ACK)
@@ -201,7 +202,7 @@ Namespace XModem
                         End If
                         ' trigger progress event
                         RaiseEvent DataPacketTransferred(result.Length, GetDuration)
-                    ElseIf (packetComplete AndAlso (xbuff(1) = CByte(Not (xbuff(2)))) AndAlso (xbuff(1) = ((expectedSeq + 255) Mod 256)) AndAlso Check(crcEnabled, xbuff, 3, packetSize)) Then
+                    ElseIf (seqValid AndAlso (xbuff(1) = ((expectedSeq + 255) Mod 256)) AndAlso Check(crcEnabled, xbuff, 3, packetSize)) Then
                         ' the sender missed our ACK and sent the previous packet again
                         _port.WriteByte(ACK)
                     Else
