@@ -51,11 +51,9 @@ Public Class GraphXAxisScroll
 
 
   Private Sub uiXAxisLeftPoint_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles uiXAxisLeftPoint.ValueChanged
-    ' Out-of-range values are ignored and XAxisChange is not raised.
-    If CInt(uiXAxisLeftPoint.Value) < CInt(uiXAxisLeftPoint.Minimum) Then Exit Sub
-    If CInt(uiXAxisLeftPoint.Value) > CInt(uiXAxisLeftPoint.Maximum) Then Exit Sub
+    ' Value always lies between Minimum and Maximum, which SetupScrolling sets.
     Me._currentLeftPoint = CInt(uiXAxisLeftPoint.Value)
-    RaiseEvent XAxisChange(CInt(uiXAxisLeftPoint.Value))
+    RaiseEvent XAxisChange(Me._currentLeftPoint)
 
   End Sub
 
