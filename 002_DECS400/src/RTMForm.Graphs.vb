@@ -260,8 +260,8 @@ Partial Public Class RTMForm
                 Ok = True
                 Try
 
-                    bf = New BinaryFormatter()
-                    FS = New FileStream(GraphFile.FileName, FileMode.Open)
+                    bf = New BinaryFormatter() With {.Binder = New AppSerializationBinder()}
+                    FS = New FileStream(GraphFile.FileName, FileMode.Open, FileAccess.Read)
                     Obj = bf.Deserialize(FS)
                     GC = CType(Obj, RTMGraphCollection)
 

@@ -23,13 +23,13 @@ Public Class Persistence
         results = "Failed to Init Deserialization of File:  " & filename
         fil = New FileInfo((filename))
         If fil.Exists Then
-            sr = New FileStream(filename, FileMode.Open)
+            sr = New FileStream(filename, FileMode.Open, FileAccess.Read)
             Try
                 ' first, try deserializing with the current
                 ' configured type (no surrogate)
                 fmt = CreateFormatter()
                 If Path.GetExtension(filename) = ".xml" Then
-                    obj = New SoapFormatter().Deserialize(sr)
+                    obj = New SoapFormatter() With {.Binder = fmt.Binder}.Deserialize(sr)
                 Else
                     obj = fmt.Deserialize(sr)
                 End If
@@ -89,12 +89,13 @@ Public Class Persistence
         Dim selector As ISurrogateSelector = New AppSerializationSurrogate(type.Assembly)
         Dim context As StreamingContext = New StreamingContext _
                                           (StreamingContextStates.All)
-        Return New BinaryFormatter(selector, context)
+        Return New BinaryFormatter(selector, context) With {.Binder = New AppSerializationBinder()}
     End Function
 
     Private Function CreateFormatter() As BinaryFormatter
         Dim fmt As BinaryFormatter = New BinaryFormatter
         fmt.Context = New StreamingContext(StreamingContextStates.Persistence)
+        fmt.Binder = New AppSerializationBinder()
         Return fmt
     End Function
 

@@ -232,9 +232,10 @@ Public Class AppFileIO
         Dim holdData As New PLCCommandClass
         Dim resultString As String = ""
 
-        Dim readStrm As New System.IO.FileStream(filePathAndName, System.IO.FileMode.Open)
+        Dim readStrm As New System.IO.FileStream(filePathAndName, System.IO.FileMode.Open, System.IO.FileAccess.Read)
         Dim formatter As System.Runtime.Serialization.IFormatter = New BinaryFormatter()
         If filePathAndName.EndsWith(".xml", StringComparison.Ordinal) Then formatter = New SoapFormatter()
+        formatter.Binder = New DECSLibrary.AppSerializationBinder()
 
         Try
 
