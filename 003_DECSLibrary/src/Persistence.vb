@@ -62,7 +62,7 @@ Public Class Persistence
                      ByRef results As String)
         results = "Failed to Init Serialization of File:  " & filename
         Dim fmt As BinaryFormatter
-        Dim sr As New FileStream(filename, FileMode.Create)
+        Dim sr As New MemoryStream()
         Dim soap As New SoapFormatter
 
         Dim extension As String = Path.GetExtension(filename)
@@ -83,6 +83,9 @@ Public Class Persistence
         Finally
             sr.Close()
         End Try
+        ' The file is written only once the whole object has been serialized, so a failure leaves
+        ' an existing file as it was; a path that cannot be written throws to the caller.
+        If results.StartsWith(SAVE_SUCCESS) Then File.WriteAllBytes(filename, sr.ToArray())
     End Sub
 
     Private Function CreateFormatter(ByVal type As System.Type) As BinaryFormatter
