@@ -44,10 +44,11 @@ Partial Public Class RTMForm
         Next
 
         'The magnitude is in db.  Need to convert.
+        Avg /= 10
         If Avg > 0 Then
-            Avg = CType(20 * Math.Log10(Avg / 10), Single)
+            Avg = CType(20 * Math.Log10(Avg), Single)
         End If
-        GetFRTestResult.Magnitude = Format(Avg / 10, "###0.00")
+        GetFRTestResult.Magnitude = Format(Avg, "###0.00")
 
         'Get Avg phase
         Avg = 0
