@@ -102,8 +102,8 @@ Public Class AppPrinting
                     For Each control In screen.Controls
                         GetScreenData(control, screenData, maxLineWidth, settings, allData)
                     Next
-                    ' A CheckedListBox writes its own lines to allData and sets screenData to
-                    ' Nothing through ByRef, which this check accounts for.
+                    ' A CheckedListBox writes its own lines to allData; the other controls are
+                    ' added here.
                     If screenData IsNot Nothing Then AddScreenDataToAllData(screenData, allData)
                 End If
 
@@ -383,9 +383,7 @@ Public Class AppPrinting
             Case "System.Windows.Forms.CheckedListBox"
                 GetScreenDataCheckedListBox(ctl, screenData, maxLineWidth, settings, allData)
                 ' The box's lines go straight into allData, so they appear before the controls
-                ' collected in screenData. Setting screenData to Nothing reaches the caller
-                ' through ByRef.
-                screenData = Nothing
+                ' collected in screenData.
             Case "System.Windows.Forms.Button"
                 'do not add
             Case Else
