@@ -307,7 +307,9 @@ Public Class ComtradeDownload
 		Else
 			' Command failed -- cleanup
 			uiTransferState.Text = XModemFileTransfer.TransferStatus.Failed.ToString()
-			ClearTransferStatus()
+			ClearTransferStatus(False)
+			Cursor = Cursors.Default
+			Return False
 		End If
 
 
@@ -338,7 +340,7 @@ Public Class ComtradeDownload
 
 		Finally
 			Cursor = Cursors.Default
-			uiTransferState.Text = _transfer.Status.ToString()
+			If _transfer IsNot Nothing Then uiTransferState.Text = _transfer.Status.ToString()
 
 		End Try
 

@@ -194,7 +194,9 @@ Public Class TrendingDownload
             _commandSent = True
         Else
             Me.uiTransferState.Text = XModemFileTransfer.TransferStatus.Failed.ToString()
-            Me.ClearTransferStatus(True)
+            Me.ClearTransferStatus(False)
+            Me.Cursor = Cursors.Default
+            Return False
         End If
 
 
@@ -228,7 +230,7 @@ Public Class TrendingDownload
 
         Finally
             Me.Cursor = Cursors.Default
-            Me.uiTransferState.Text = _transfer.Status.ToString()
+            If _transfer IsNot Nothing Then Me.uiTransferState.Text = _transfer.Status.ToString()
         End Try
 
         '-----------------------------------------------------------------
