@@ -218,9 +218,9 @@ Public Class RTMBodePlotForm
                 End If
                 Dim fs As System.IO.StreamWriter = System.IO.File.CreateText(filename)
                 Dim quote As String = String.Empty
-                ' Values are quoted only when the current culture's decimal separator is a period.
-                ' The loader strips quotes either way.
-                If (0.5).ToString("0.0").IndexOf(".") <> -1 Then
+                ' Values are quoted only when the current culture's decimal separator is not a
+                ' period, as they then hold commas. The loader reads both forms.
+                If (0.5).ToString("0.0").IndexOf(".") = -1 Then
                     quote = Chr(34)
                 End If
                 fs.WriteLine(ml_string(1648, "TestFrequency") & "," & _
@@ -272,20 +272,33 @@ Public Class RTMBodePlotForm
         Dim item() As String
         Dim FR As RTMForm.FRTestResultType
 
-        ' Existing results are cleared first. A malformed row throws and leaves only the rows read
-        ' before it.
+        ' The rows are read before the existing results are cleared, so a malformed row leaves
+        ' the results and the graph as they were.
+        Dim rows As New List(Of RTMForm.FRTestResultType)
+        Try
+            For i = 0 To lines.Length - 2
+                ' A quoted value keeps its commas (the decimal commas of some cultures).
+                Using parser As New Microsoft.VisualBasic.FileIO.TextFieldParser(New System.IO.StringReader(lines(i)))
+                    parser.SetDelimiters(",")
+                    item = parser.ReadFields()
+                End Using
+                FR.TestFrequency = item(0).Replace("""", "")
+                FR.Magnitude = item(1).Trim(Chr(34))
+                FR.Phase = item(2).Trim(Chr(34))
+                ' if phase is positive, subtract 360 to get equivalent negative angle
+                ' SSX needs the negative angle, firmware needs positive angle
+                If CDbl(FR.Phase) > 0.0 Then
+                    ' For example, 30 becomes -330. A phase of exactly 0 is kept.
+                    FR.Phase = CStr(CDbl(FR.Phase) - 360.0#)
+                End If
+                rows.Add(FR)
+            Next
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, ml_string(1669, "Graph File Error"), MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Exit Sub
+        End Try
         _testResults.Clear()
-        For i = 0 To lines.Length - 2
-            item = lines(i).Split(",".ToCharArray)
-            FR.TestFrequency = item(0).Replace("""", "")
-            FR.Magnitude = item(1).Trim(Chr(34))
-            FR.Phase = item(2).Trim(Chr(34))
-            ' if phase is positive, subtract 360 to get equivalent negative angle
-            ' SSX needs the negative angle, firmware needs positive angle
-            If CDbl(FR.Phase) > 0.0 Then
-                ' For example, 30 becomes -330. A phase of exactly 0 is kept.
-                FR.Phase = CStr(CDbl(FR.Phase) - 360.0#)
-            End If
+        For Each FR In rows
             _testResults.Add(FR)
         Next
 
