@@ -213,16 +213,16 @@ Public Class RealTimeClockSetupForm
         End If
 
         Dim splitchars() As Char = New Char() {"-"c}
-        Dim splitchars1() As Char = New Char() {"/"c}
         Dim dateparts() As String
 
         'While connected, a 12:31:00 date causes the device to return it as 12.31.00
         'rather than 12/31/00 for MM_dd_yy or 31/12/00 for dd_MM_yy time. This messes up the format resulting in an error 
         'We never detected this when disconnected. So we need to verify the date before updating the set point.
-        If (Format(0.5, "0.0").IndexOf(".") = 1) Then
-            ' Format(0.5, "0.0") puts "." at index 1 only when the culture's decimal separator is
-            ' a period. This branch expects a "-" separated date and swaps day and month for D, so
-            ' "31-12-00" becomes "12/31/00".
+        ' The device's date is "-" separated (GetDeviceDate checks it). It is put in the order of
+        ' the PC's date format, which the controls read it with.
+        Dim pcDateFormat As String = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern
+        If pcDateFormat.IndexOf("M"c) < pcDateFormat.IndexOf("d"c) Then
+            ' Month first: day and month are swapped for D, so "31-12-00" becomes "12/31/00".
             dateparts = deviceDate.Split(splitchars)
             If _values.DateFormat = DateFormats.DEVICE_SETUP_DAY Then
                 deviceDate = String.Format("{0}/{1}/{2}", dateparts(1), dateparts(0), dateparts(2))
@@ -231,9 +231,8 @@ Public Class RealTimeClockSetupForm
                 _values.DateValue = deviceDate
             End If
         Else
-            ' This branch expects a "/" separated date and swaps the first two parts for M, so
-            ' "12/31/00" becomes "31/12/00". A reply with fewer than three parts throws here.
-            dateparts = deviceDate.Split(splitchars1)
+            ' Day first: the first two parts are swapped for M, so "12-31-00" becomes "31/12/00".
+            dateparts = deviceDate.Split(splitchars)
 
             If _values.DateFormat = DateFormats.DEVICE_SETUP_MONTH Then
                 deviceDate = String.Format("{0}/{1}/{2}", dateparts(1), dateparts(0), dateparts(2))
@@ -288,8 +287,9 @@ Public Class RealTimeClockSetupForm
         AppUtils.Comm.SendCommandGetResponse(Commands.DEVICE_TIME, response, "> ", False, 0, -1, False, True)
         response = response.Replace(">", "").Trim
 
-        ' A 12-hour reply carries the A/P letter form that this dialog sends (HOUR_12_DEVICE).
-        If Not Date.TryParseExact(response, If(hours12, TimeFormats.HOUR_12_DEVICE, TimeFormats.HOUR_24), Nothing, Globalization.DateTimeStyles.None, Nothing) Then
+        ' A 12-hour reply carries the A/P letter form that this dialog sends (HOUR_12_DEVICE). The
+        ' letters are the device's, whatever the PC's AM/PM designators.
+        If Not Date.TryParseExact(response, If(hours12, TimeFormats.HOUR_12_DEVICE, TimeFormats.HOUR_24), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, Nothing) Then
             MessageBox.Show(ml_string(1624, "There was an error reading Time from the device."), ml_string(1623, "Error Reading Time Info"), MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             AppUtils.FileIO.UpdateLog("ERROR Reading Device Real-Time Clock Time ==>  " & response, "")
             response = GENERAL_ERROR
@@ -326,7 +326,7 @@ Public Class RealTimeClockSetupForm
                 If _values.TimeFormat = TimeFormats.DEVICE_SETUP_12 Then
                     ' Only the 12-hour device form carries the AM/PM letter. The 24-hour form
                     ' matches what the picker shows.
-                    _values.TimeValue = Format(uiTime.Value, TimeFormats.HOUR_12_DEVICE)
+                    _values.TimeValue = uiTime.Value.ToString(TimeFormats.HOUR_12_DEVICE, Globalization.CultureInfo.InvariantCulture)
                 Else
                     _values.TimeValue = Format(uiTime.Value, TimeFormats.HOUR_24)
                 End If
