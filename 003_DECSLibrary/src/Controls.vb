@@ -837,16 +837,15 @@ Public Class Controls
                 ' only the range is checked.
                 If Double.TryParse(stepVal, stepDouble) And Double.TryParse(scale, scaleDouble) Then
                     Dim resultLong As Long
-                    Dim scaleLong, stepLong As Long
+                    Dim scaleLong As Long
                     Dim currentValDouble As Double = CDbl(currentStr)
-                    ' Step and scale are assigned to Long, so fractional strings are rounded
-                    ' first. A step that becomes 0 makes Mod throw, and the catch returns False.
+                    ' Scale is assigned to Long, so a fractional scale string is rounded first. The
+                    ' step is scaled as given, so a step of 0.5 with scale 10 tests multiples of 5.
                     scaleLong = scale
-                    stepLong = stepVal
                     ' Scale turns the value into a whole number before the step test. With step
                     ' "1" and scale "10", 7.5 gives CLng(75) Mod 10 = 5 and is invalid, while 7
                     ' gives 70 Mod 10 = 0 and passes. CLng rounds halves to even.
-                    resultLong = CLng(currentValDouble * scaleLong) Mod (stepLong * scaleLong)
+                    resultLong = CLng(currentValDouble * scaleLong) Mod CLng(stepDouble * scaleLong)
                     If Math.Abs(resultLong) > 0 Then
                         isValid = False
                     End If
