@@ -145,12 +145,17 @@ Public Class NVRAMUpgrade
                         MyFileSettings.Logic = AppUtils.Logic.LogicData
                         Dim fn As String = ""
                         MessageBox.Show(ml_string(3463, "A settings file will be saved in case of a disruption in the upgrade."), ml_string(3464, "Save All Settings"))
-                        ' The upgrade continues whatever SaveFile returns. Only the returned name
-                        ' is logged.
+                        ' The upgrade goes on only once the settings file is saved; a cancelled or
+                        ' failed save stops it here, as a cancel below does.
                         fn = AppUtils.FileIO.SaveFile(Me, MyFileSettings, filter, "", True)
                         AppUtils.FileIO.UpdateLog(fn, "")
 
                         AppUtils.Settings("FIRMWARE")(5).Access = "N"
+                        If Not fn.StartsWith(Persistence.SAVE_SUCCESS) Then
+                            btnDownloadAllSettings.Enabled = True
+                            FileToolStripMenuItem.Enabled = True
+                            Exit Sub
+                        End If
 
                         ' Codes other than R, F or E leave LangModule as Nothing, which
                         ' concatenates as an empty string in the prompt below.
