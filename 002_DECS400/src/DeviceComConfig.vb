@@ -256,13 +256,13 @@ Partial Public Class DeviceComConfig
             End If
         End If
         'send the commands only if changes were detected
-        If (Me._com2Baud <> Me.cboCom2Baud.SelectedItem.ToString) Or _
-              (Me._com2Parity <> Microsoft.VisualBasic.Mid$(Me.cboCom2Parity.SelectedItem.ToString, 1, 1)) Or _
-            (Me._com2StopBits <> Me.cboCom2StopBits.SelectedItem.ToString) Then
+        If (Me._com2Baud <> If(CStr(Me.cboCom2Baud.SelectedItem), Me._com2Baud)) Or _
+              (Me._com2Parity <> Microsoft.VisualBasic.Mid$(If(CStr(Me.cboCom2Parity.SelectedItem), Me._com2Parity), 1, 1)) Or _
+            (Me._com2StopBits <> If(CStr(Me.cboCom2StopBits.SelectedItem), Me._com2StopBits)) Then
 
             'send command first
-            command = COM2_COMMAND & "=" & Me.cboCom2Baud.SelectedItem.ToString & "," & _
-            Microsoft.VisualBasic.Mid$(Me.cboCom2Parity.SelectedItem.ToString, 1, 1) & "," & Me.cboCom2StopBits.SelectedItem.ToString
+            command = COM2_COMMAND & "=" & If(CStr(Me.cboCom2Baud.SelectedItem), Me._com2Baud) & "," & _
+            Microsoft.VisualBasic.Mid$(If(CStr(Me.cboCom2Parity.SelectedItem), Me._com2Parity), 1, 1) & "," & If(CStr(Me.cboCom2StopBits.SelectedItem), Me._com2StopBits)
             AppUtils.Comm.SendCommandGetResponse(command, response, "> ", False, 0, -1, False, True)
             'On the DECS-400 the response came back as S-COM2=19200,N,1, which caused an error to be displayed.
             If InStr(UCase(response), UCase(command)) = 0 Then
@@ -273,8 +273,8 @@ Partial Public Class DeviceComConfig
         End If
 
         'send the commands only if changes were detected
-        If (Me._com0Baud <> Me.cboCom0Baud.SelectedItem.ToString) Then
-            command = COM0_COMMAND & "=" & Me.cboCom0Baud.SelectedItem.ToString
+        If (Me._com0Baud <> If(CStr(Me.cboCom0Baud.SelectedItem), Me._com0Baud)) Then
+            command = COM0_COMMAND & "=" & If(CStr(Me.cboCom0Baud.SelectedItem), Me._com0Baud)
             ' This reply is read up to "BAUD" rather than the prompt. Only a reply containing
             ' "CHANGE COMM0" counts as success.
             AppUtils.Comm.SendCommandGetResponse(command, response, "BAUD", False, 0, -1, False, True)
@@ -283,7 +283,7 @@ Partial Public Class DeviceComConfig
                 AppUtils.Comm.Disconnect()
                 AppUtils.Comm.EnableDisableOptions()
                 ' Stored locally so the next connection opens at the rate the device now uses.
-                AppUtils.Comm.CommSettings.BAUD = Me.cboCom0Baud.SelectedItem.ToString()
+                AppUtils.Comm.CommSettings.BAUD = If(CStr(Me.cboCom0Baud.SelectedItem), Me._com0Baud)
                 AppUtils.Comm.CommSettings.Save()
 
             Else
