@@ -391,12 +391,11 @@ Public Class Refresh
                             HandleSpecialControls(False)
                         End If
                     End If
-                    ' If an exception is thrown before this line, the sleep is skipped and the
-                    ' next iteration starts at once.
-                    System.Threading.Thread.Sleep(_refreshRate)
                 Catch ex As Exception
                     RaiseEvent UpdateTestWindow(ex.Message)
                 End Try
+                ' The sleep follows a failed pass too, so a lasting error is not retried at once.
+                System.Threading.Thread.Sleep(_refreshRate)
             Loop Until Me._stopTask
 
         End Sub
@@ -971,10 +970,11 @@ Public Class Refresh
                     End If
                     _taskcompleted = True
                     RaiseEvent TaskCompleted()
-                    System.Threading.Thread.Sleep(_refreshRate)
                 Catch ex As Exception
                     RaiseEvent UpdateTestWindow(ex.Message)
                 End Try
+                ' The sleep follows a failed pass too, so a lasting error is not retried at once.
+                System.Threading.Thread.Sleep(_refreshRate)
             Loop Until Me._stopTask
         End Sub
 
