@@ -264,10 +264,11 @@ Public Class RTMBodePlotForm
         fields = s.ReadLine().Split(",".ToCharArray)
         filename = s.ReadToEnd
         s.Close()
-        ' Splitting on vbCr leaves the vbLf of each CrLf at the start of the following element.
-        ' The last element holds whatever follows the final vbCr, and the loop skips it by
+        ' The lines are split at their line feeds with any carriage returns dropped, so a file
+        ' written with either line end (WriteLine gives CrLf on Windows, Lf under Mono) is read.
+        ' The last element holds whatever follows the final line end, and the loop skips it by
         ' stopping at Length - 2.
-        Dim lines() As String = filename.Split(vbCr)
+        Dim lines() As String = filename.Replace(vbCr, "").Split(vbLf)
         Dim i As Integer
         Dim item() As String
         Dim FR As RTMForm.FRTestResultType
@@ -719,7 +720,7 @@ Public Class RTMBodePlotForm
             Dim fs As System.IO.StreamWriter = System.IO.File.CreateText(filename)
             Dim quote As String = String.Empty
             ' Same quoting rule as the results file.
-            If (0.5).ToString("0.0").IndexOf(".") <> -1 Then
+            If (0.5).ToString("0.0").IndexOf(".") = -1 Then
                 quote = Chr(34)
             End If
             fs.WriteLine(ml_string(3479, "Phase Time Constants"))
@@ -770,9 +771,9 @@ Public Class RTMBodePlotForm
 
         filename = s.ReadToEnd
         s.Close()
-        ' Same vbCr split as the results file. At least eight lines must follow the header or
+        ' Same line split as the results file. At least eight lines must follow the header or
         ' indexing throws. Values are taken as they are, without reformatting or validation.
-        Dim lines() As String = filename.Split(vbCr)
+        Dim lines() As String = filename.Replace(vbCr, "").Split(vbLf)
 
         uiT1Phase.Text = lines(0).Replace("""", "")
         uiT2Phase.Text = lines(1).Replace("""", "")
