@@ -179,4 +179,32 @@ Public Class DECSLibraryTests
         Next
         Assert.Equal(600, log.EventLog.Count)
     End Sub
+
+    ' The settings files' store and load (jobs 3 and 4): a store that fails (a value that cannot be
+    ' serialized) leaves the file as it was, and a file that holds another type is refused before
+    ' an object of that type is made.
+    <Fact>
+    Public Sub PersistenceKeepsTheFileWhenAStoreFailsAndRefusesAFileOfAnotherType()
+        Dim file As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".de4")
+        Dim persist As New Persistence()
+        Dim results As String = ""
+        Try
+            persist.Store(file, New Hashtable From {{"bus", 1}}, GetType(Hashtable), results)
+            Dim saved() As Byte = IO.File.ReadAllBytes(file)
+            JobTests.Answering(Sub() persist.Store(file, New Hashtable From {{"bus", New Control()}}, GetType(Hashtable), results), "OK")
+            Assert.StartsWith("Failed to serialize", results)
+            Assert.Equal(saved, IO.File.ReadAllBytes(file))
+
+            Using stream As New FileStream(file, FileMode.Create)
+                Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(stream, New DECSLogicTests.Stranger())
+            End Using
+            DECSLogicTests.Stranger.Built = False
+            Dim loaded As Object = Nothing
+            JobTests.Answering(Sub() loaded = persist.Load(file, GetType(Hashtable), False, results), "OK")
+            Assert.Null(loaded)
+            Assert.False(DECSLogicTests.Stranger.Built)
+        Finally
+            IO.File.Delete(file)
+        End Try
+    End Sub
 End Class

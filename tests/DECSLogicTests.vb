@@ -7,6 +7,17 @@ Imports DECSLogic
 ''' </summary>
 Public Class DECSLogicTests
 
+    ''' <summary>A type that no file of the program holds; Built tells whether a formatter made one.</summary>
+    <Serializable>
+    Public Class Stranger
+        Public Shared Built As Boolean
+
+        <Runtime.Serialization.OnDeserialized>
+        Private Sub OnDeserialized(ByVal context As Runtime.Serialization.StreamingContext)
+            Built = True
+        End Sub
+    End Class
+
     ''' <summary>Input 5 of the input buffer to input 2 of AND gate 1 on layer 1.</summary>
     Private Shared Sub SaveMapping(data As PLCCommandClass)
         Dim source As New PLCData With {.layer = 0, .gate_type = 0, .reference = 3, .element = 5}
@@ -71,6 +82,8 @@ Public Class DECSLogicTests
         SaveTimer(data, 11)
         Dim fileIO As New AppFileIO
         AddHandler fileIO.LogicFileOpened, AddressOf LogicFileOpened
+        ' Read as the editor shows them before a save (the list then keeps its value list too).
+        Dim saved() As String = Commands(data)
         For Each ext As String In {".del", ".xml"}
             Dim fileName As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ext)
             Try
@@ -79,12 +92,26 @@ Public Class DECSLogicTests
                     Dim opened As New PLCCommandClass
                     Assert.StartsWith("Attempt to deserialize successful", fileIO.DeserializeAllData(owner, fileName, opened))
                     Assert.NotSame(data, opened)
-                    Assert.Equal(Commands(data), Commands(opened))
+                    Assert.Equal(saved, Commands(opened))
                 End Using
             Finally
                 File.Delete(fileName)
             End Try
         Next
+        ' A file that holds another type: it is refused before an object of that type is made.
+        Dim other As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".del")
+        Try
+            Using stream As New FileStream(other, FileMode.Create)
+                Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(stream, New Stranger())
+            End Using
+            Stranger.Built = False
+            Using owner As New Form
+                Assert.StartsWith("Failed to deserialize", fileIO.DeserializeAllData(owner, other, New PLCCommandClass))
+            End Using
+            Assert.False(Stranger.Built)
+        Finally
+            File.Delete(other)
+        End Try
     End Sub
 
     <Fact>

@@ -122,6 +122,36 @@ Public Class DialogTests
                 Assert.Equal(New Date(2027, 1, 31), Find(Of DateTimePicker)(form, "uiDate").Value.Date)
                 Assert.Equal(13, Find(Of DateTimePicker)(form, "uiTime").Value.Hour)
             End Using
+            ' A PC whose dates are day first, with a decimal point and with a decimal comma.
+            Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+            For Each name As String In {"en-GB", "de-DE"}
+                Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(name)
+                Try
+                    Using form As New RealTimeClockSetupForm()
+                        form.Show()
+                        Assert.Equal(New Date(2027, 1, 31), Find(Of DateTimePicker)(form, "uiDate").Value.Date)
+                    End Using
+                Finally
+                    Threading.Thread.CurrentThread.CurrentCulture = culture
+                End Try
+            Next
+            Assert.Equal({"Real-Time Clock Updated"}, boxes)
+        End Sub)
+    End Sub
+
+    ' Job 13: a COM 2 baud rate that the dialog's list lacks leaves the list without a choice; OK
+    ' keeps the device's value and sends nothing for COM 2.
+    <Fact>
+    Public Sub DeviceComConfigOkKeepsAValueItsListLacks()
+        OnDevice(Sub(boxes)
+            Send("S-COM2=300,N,1")
+            Using form As New DeviceComConfig()
+                form.Show()
+                Assert.Null(Find(Of ComboBox)(form, "cboCom2Baud").SelectedItem)
+                Find(Of Button)(form, "btnOK").PerformClick()
+            End Using
+            Assert.Empty(boxes)
+            Assert.Contains("S-COM2=300,N,1", Send("S-COM2"))
         End Sub)
     End Sub
 

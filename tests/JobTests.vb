@@ -647,6 +647,14 @@ Public Class JobTests
             AppObjects.AppUtils.Comm.EditSetting("CFG", "58", "")
             bus.Current = bus.Min
             others.ForEach(Sub(item) item.Access = "N")
+            ' The settings file's save cancelled: the upgrade stops there, with the link open.
+            Answering(Sub() ClickMenu("mnuCOMMNVRAMUpgrade"),
+                      OnForm("NVRAMUpgrade", Sub(upgrade)
+                                                 Press(Member(upgrade, "btnDownloadAllSettings"))
+                                                 upgrade.Close()
+                                             End Sub), "Yes", "OK", OnForm("DialogForm", Sub(dialog) dialog.Close()))
+            Assert.True(AppObjects.AppUtils.Comm.IsConnected)
+            bus.Current = bus.Min
             messages = Answering(Sub() ClickMenu("mnuCOMMNVRAMUpgrade"),
                       OnForm("NVRAMUpgrade", Sub(upgrade) Press(Member(upgrade, "btnDownloadAllSettings"))), "Yes", "OK", FileName(file), "OK", "OK", "OK",
                       OnForm("NVRAMUpgrade", Sub(upgrade) upgrade.Close()))
@@ -757,6 +765,12 @@ Public Class JobTests
     Private Sub AnalysisGraphFile()
         Dim file As String = Path.Combine(_folder, "graph.dg4")
         IO.File.Delete(file)
+        ' A graph file that holds another type: refused before an object of that type is made.
+        Dim other As String = Path.Combine(_folder, "other.dg4")
+        Using stream As New FileStream(other, FileMode.Create)
+            Call New Runtime.Serialization.Formatters.Binary.BinaryFormatter().Serialize(stream, New DECSLogicTests.Stranger())
+        End Using
+        DECSLogicTests.Stranger.Built = False
         Dim points As Double() = {1.5, 2.25, -0.5}
         Dim collected As Func(Of Form, ZedGraph.PointPairList) = Function(rtm) CType(Member(rtm, "_CollectedGraphPoints"), ZedGraph.PointPairList())(0)
         Dim yMax As String = "", reopened As New List(Of Double), yMaxBack As String = ""
@@ -773,9 +787,11 @@ Public Class JobTests
                                         ClickBar(rtm, "btnOpen")
                                         reopened.AddRange(collected(rtm).Select(Function(point) point.Y))
                                         yMaxBack = AppObjects.AppUtils.AppSettingsUtils.GetCurrent(limit)
+                                        ClickBar(rtm, "btnOpen")
                                         ClickBar(rtm, "btnExit")
-                                    End Sub), FileName(file), FileName(file))
-        Assert.Empty(messages)
+                                    End Sub), FileName(file), FileName(file), FileName(other), "OK")
+        Assert.Contains("is not a valid", Assert.Single(messages))
+        Assert.False(DECSLogicTests.Stranger.Built)
         Assert.Equal(points, reopened)
         Assert.Equal(yMax, yMaxBack)
     End Sub
@@ -863,8 +879,12 @@ Public Class JobTests
 
     Private Sub AnalysisFrequencyResponse()
         Dim device As TcpListener = Connect()
-        Dim phase As String = "", frequency As String = ""
+        Dim phase As String = "", frequency As String = "", magnitude As String = ""
         Dim plotted As ZedGraph.PointPair = Nothing, bodeClosed As Boolean
+        Dim data As String = Path.Combine(_folder, "bode.csv"), malformed As String = Path.Combine(_folder, "malformed.csv")
+        IO.File.Delete(data)
+        IO.File.WriteAllText(malformed, "TestFrequency,Magnitude,Phase" & vbCrLf & "x" & vbCrLf)
+        Dim reopened As New RTMForm.FRTestResultType, kept As Integer
         Dim messages As List(Of String)
         Try
             messages = Answering(Sub() Press(Member(_main, "sbtnRTM")),
@@ -879,23 +899,55 @@ Public Class JobTests
                                         Press(start)
                                         Until(Function() start.Text = "Start", 20)
                                         phase = CType(Member(response, "uiPhase"), TextBox).Text
+                                        magnitude = CType(Member(response, "uiMagnitude"), TextBox).Text
                                         frequency = CType(Member(response, "uiTestFreq"), TextBox).Text
                                         Press(Member(response, "uiBodePlot"))
                                         Dim bode As Form = CType(Member(response, "BodePlotForm"), Form)
                                         plotted = CType(Member(bode, "uiPhaseGraph"), ZedGraph.ZedGraphControl).GraphPane.CurveList(0).Points(0)
+                                        ' On a PC with a decimal comma the results hold commas: saved as data
+                                        ' and opened again they are the same; a malformed row leaves them.
+                                        Dim results As Collection = CType(Member(bode, "_testResults"), Collection)
+                                        Dim culture As Globalization.CultureInfo = Thread.CurrentThread.CurrentCulture
+                                        Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                                        Try
+                                            results.Clear()
+                                            results.Add(New RTMForm.FRTestResultType With {.TestFrequency = "0,5", .Magnitude = "18,55", .Phase = "-32,25"})
+                                            Press(Member(bode, "uiSave"))
+                                            Press(Member(bode, "uiOpen"))
+                                            reopened = CType(results(1), RTMForm.FRTestResultType)
+                                            Press(Member(bode, "uiOpen"))
+                                            kept = results.Count
+                                        Finally
+                                            Thread.CurrentThread.CurrentCulture = culture
+                                        End Try
                                         Press(Member(bode, "uiClose"))
                                         bodeClosed = bode.IsDisposed AndAlso Member(response, "BodePlotForm") Is Nothing
                                         Press(Member(response, "uiExit"))
                                         ClickBar(rtm, "btnExit")
-                                    End Sub), "OK")
+                                    End Sub), "OK",
+                  OnForm("RTMBodeSaveOptionsForm", Sub(options)
+                                                       ' Ended by its result: its OK hides it, which under Mono leaves the
+                                                       ' windows after it unable to close.
+                                                       CType(Member(options, "uiSaveMagnitudeImage"), CheckBox).Checked = False
+                                                       CType(Member(options, "uiSavePhaseImage"), CheckBox).Checked = False
+                                                       CType(Member(options, "uiSaveData"), CheckBox).Checked = True
+                                                       options.DialogResult = DialogResult.OK
+                                                   End Sub), FileName(data), FileName(data), FileName(malformed), "OK")
         Finally
             Disconnect(device)
         End Try
-        Assert.Contains("finished", Assert.Single(messages))
+        Assert.Equal(2, messages.Count)
+        Assert.Contains("finished", messages(0))
+        Assert.Equal({"0,5", "18,55", "-32,25"}, {reopened.TestFrequency, reopened.Magnitude, reopened.Phase})
+        Assert.Equal(1, kept)
         Assert.Equal("10", frequency)
         ' The frequency picked in the box is kept as the device's value for it (TST 58, in mHz).
         Assert.Equal("10000", Setting("TST", "58").Current)
         Assert.Equal(-Math.Atan(2 * Math.PI * 10 * 0.01) * 180 / Math.PI - 0.05, CDbl(phase), 1)
+        ' The magnitude in dB of the readings' average (the stand-in's ten times the loop's gain,
+        ' its readings 0.1 % lower on average).
+        Dim gain As Double = Math.Max(1, CDbl(Setting("GNS", "1").Current) / 10) * 10 / Math.Sqrt(1 + (2 * Math.PI * 10 * 0.01) ^ 2) * 0.999
+        Assert.InRange(CDbl(magnitude), 20 * Math.Log10(gain) - 0.01, 20 * Math.Log10(gain) + 0.01)
         ' The Bode plot draws the result at its frequency, and its Close closes it.
         Assert.Equal(10, plotted.X)
         Assert.Equal(CDbl(phase), plotted.Y, 3)

@@ -52,6 +52,9 @@ Public Class ProgramTests
         Assert.True(control.CheckValue("GNS", "1", 123))
         Assert.False(control.CheckValue("GNS", "2", 1000))
         Assert.True(control.CheckValue("GNS", "2", 1001))
+        ' A step of a half with scale 10: 7.5 is a multiple of it, 7.3 is not.
+        Assert.True(control.CheckForValueWithinRange("7.5", "0", "10", "0.5", "10", "GainPri.Kp"))
+        Assert.False(control.CheckForValueWithinRange("7.3", "0", "10", "0.5", "10", "GainPri.Kp"))
     End Sub
 
 End Class

@@ -42,4 +42,22 @@ Public Class RefreshTests
         End Using
     End Sub
 
+    ' A pass that fails every time (here: no form to refresh) is tried again only after the
+    ' refresh rate, by the meter's and the setting screens' refresh alike.
+    <Fact>
+    Public Sub AFailingRefreshPassWaitsTheRefreshRateBeforeTheNext()
+        Dim meter As New Refresh.MeterRefreshTask(Nothing, Nothing, 200)
+        Dim screen As New Refresh.SettingFormRefreshTask(Nothing, Nothing, 200)
+        Dim failures As Integer
+        AddHandler meter.UpdateTestWindow, Sub(message) Threading.Interlocked.Increment(failures)
+        AddHandler screen.UpdateTestWindow, Sub(message) Threading.Interlocked.Increment(failures)
+        meter.Start()
+        screen.Start()
+        Threading.Thread.Sleep(1000)
+        meter.StopTask = True
+        screen.StopTask = True
+        Assert.True(meter.Thread.Join(2000) AndAlso screen.Thread.Join(2000))
+        Assert.InRange(failures, 2, 14)
+    End Sub
+
 End Class
