@@ -240,6 +240,12 @@ Partial Public Class DeviceComConfig
         ' This only clears the local reference. The later steps use AppUtils.Comm directly.
         comm = Nothing
         Dim command As String
+        ' A list left without a choice (a failed read, or a value the list lacks) keeps the
+        ' device's value.
+        Dim com0Baud As String = If(CStr(Me.cboCom0Baud.SelectedItem), Me._com0Baud)
+        Dim com2Baud As String = If(CStr(Me.cboCom2Baud.SelectedItem), Me._com2Baud)
+        Dim com2Parity As String = Microsoft.VisualBasic.Mid$(If(CStr(Me.cboCom2Parity.SelectedItem), Me._com2Parity), 1, 1)
+        Dim com2StopBits As String = If(CStr(Me.cboCom2StopBits.SelectedItem), Me._com2StopBits)
         ' Set by the Validating handlers whenever a field passes validation, even with unchanged
         ' text. Address and delay are always sent together in one command.
         If Me._com2Changed Then
@@ -256,13 +262,10 @@ Partial Public Class DeviceComConfig
             End If
         End If
         'send the commands only if changes were detected
-        If (Me._com2Baud <> If(CStr(Me.cboCom2Baud.SelectedItem), Me._com2Baud)) Or _
-              (Me._com2Parity <> Microsoft.VisualBasic.Mid$(If(CStr(Me.cboCom2Parity.SelectedItem), Me._com2Parity), 1, 1)) Or _
-            (Me._com2StopBits <> If(CStr(Me.cboCom2StopBits.SelectedItem), Me._com2StopBits)) Then
+        If (Me._com2Baud <> com2Baud) Or (Me._com2Parity <> com2Parity) Or (Me._com2StopBits <> com2StopBits) Then
 
             'send command first
-            command = COM2_COMMAND & "=" & If(CStr(Me.cboCom2Baud.SelectedItem), Me._com2Baud) & "," & _
-            Microsoft.VisualBasic.Mid$(If(CStr(Me.cboCom2Parity.SelectedItem), Me._com2Parity), 1, 1) & "," & If(CStr(Me.cboCom2StopBits.SelectedItem), Me._com2StopBits)
+            command = COM2_COMMAND & "=" & com2Baud & "," & com2Parity & "," & com2StopBits
             AppUtils.Comm.SendCommandGetResponse(command, response, "> ", False, 0, -1, False, True)
             'On the DECS-400 the response came back as S-COM2=19200,N,1, which caused an error to be displayed.
             If InStr(UCase(response), UCase(command)) = 0 Then
@@ -273,8 +276,8 @@ Partial Public Class DeviceComConfig
         End If
 
         'send the commands only if changes were detected
-        If (Me._com0Baud <> If(CStr(Me.cboCom0Baud.SelectedItem), Me._com0Baud)) Then
-            command = COM0_COMMAND & "=" & If(CStr(Me.cboCom0Baud.SelectedItem), Me._com0Baud)
+        If (Me._com0Baud <> com0Baud) Then
+            command = COM0_COMMAND & "=" & com0Baud
             ' This reply is read up to "BAUD" rather than the prompt. Only a reply containing
             ' "CHANGE COMM0" counts as success.
             AppUtils.Comm.SendCommandGetResponse(command, response, "BAUD", False, 0, -1, False, True)
@@ -283,7 +286,7 @@ Partial Public Class DeviceComConfig
                 AppUtils.Comm.Disconnect()
                 AppUtils.Comm.EnableDisableOptions()
                 ' Stored locally so the next connection opens at the rate the device now uses.
-                AppUtils.Comm.CommSettings.BAUD = If(CStr(Me.cboCom0Baud.SelectedItem), Me._com0Baud)
+                AppUtils.Comm.CommSettings.BAUD = com0Baud
                 AppUtils.Comm.CommSettings.Save()
 
             Else
