@@ -221,9 +221,9 @@ Public Class RealTimeClockSetupForm
         ' The device's date is "-" separated (GetDeviceDate checks it). It is put in the order of
         ' the PC's date format, which the controls read it with.
         Dim pcDateFormat As String = Globalization.CultureInfo.CurrentCulture.DateTimeFormat.ShortDatePattern
+        dateparts = deviceDate.Split(splitchars)
         If pcDateFormat.IndexOf("M"c) < pcDateFormat.IndexOf("d"c) Then
             ' Month first: day and month are swapped for D, so "31-12-00" becomes "12/31/00".
-            dateparts = deviceDate.Split(splitchars)
             If _values.DateFormat = DateFormats.DEVICE_SETUP_DAY Then
                 deviceDate = String.Format("{0}/{1}/{2}", dateparts(1), dateparts(0), dateparts(2))
                 _values.DateValue = deviceDate
@@ -232,8 +232,6 @@ Public Class RealTimeClockSetupForm
             End If
         Else
             ' Day first: the first two parts are swapped for M, so "12-31-00" becomes "31/12/00".
-            dateparts = deviceDate.Split(splitchars)
-
             If _values.DateFormat = DateFormats.DEVICE_SETUP_MONTH Then
                 deviceDate = String.Format("{0}/{1}/{2}", dateparts(1), dateparts(0), dateparts(2))
                 _values.DateValue = deviceDate
