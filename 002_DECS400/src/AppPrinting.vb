@@ -104,7 +104,7 @@ Public Class AppPrinting
                     Next
                     ' A CheckedListBox writes its own lines to allData; the other controls are
                     ' added here.
-                    If screenData IsNot Nothing Then AddScreenDataToAllData(screenData, allData)
+                    AddScreenDataToAllData(screenData, allData)
                 End If
 
             End If
@@ -279,7 +279,7 @@ Public Class AppPrinting
 
         ' screen data is filled if there were not tabs on the tab
         ' add data to all data
-        If Not screenData Is Nothing Then AddScreenDataToAllData(screenData, allData)
+        AddScreenDataToAllData(screenData, allData)
 
     End Sub
 
